@@ -1,0 +1,90 @@
+Imports System.Data.OleDb
+Imports System.IO
+
+''' <summary>
+''' Each instance opens its own connection when it is built, so every reader taken from
+''' GetReader(sql) depends on this instance staying open.
+''' </summary>
+Public Class SysDB
+
+    Private cn As OleDbConnection
+
+    Public Sub New()
+        cn = New OleDbConnection
+        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
+        cn.Open()
+    End Sub
+
+    Public Sub CloseConnection()
+        ' Refreshes State so the check below sees the connection's actual state before closing.
+        cn.ResetState()
+        If cn.State <> ConnectionState.Closed Then
+            cn.Close()
+        End If
+    End Sub
+
+    Public Sub Compact()
+    End Sub
+
+    Public Sub Reopen()
+        CloseConnection()
+        cn.Open()
+    End Sub
+
+    Public Function GetDataTable(ByVal sql As String) As DataTable
+        Dim ds As New DataSet
+        Dim da As OleDbDataAdapter
+        da = New OleDbDataAdapter(sql, cn)
+        ' Only the first table is returned; the name "Charts" is just the name it gets inside the
+        ' data set.
+        da.Fill(ds, "Charts")
+        Return ds.Tables(0)
+    End Function
+
+    Public Function GetReader(ByVal sql As String) As OleDbDataReader
+        Return GetReader(sql, cn)
+
+    End Function
+
+    ''' <summary>
+    ''' On failure this shows the error dialog and returns Nothing, so callers must allow for a
+    ''' missing reader.
+    ''' </summary>
+    Public Function GetReader(ByVal sql As String, ByVal conn As OleDbConnection) As OleDbDataReader
+        Try
+            Dim olecmdS As New OleDbCommand(sql, conn)
+            Dim rs As OleDbDataReader
+            rs = olecmdS.ExecuteReader
+            Return rs
+        Catch ex As Exception
+            Dim ef As New ErrorForm(ex, sql)
+            ef.ShowDialog()
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' An empty string is skipped. Each command opens and closes its own connection, and errors are
+    ''' shown rather than thrown.
+    ''' </summary>
+    Public Sub Execute(ByVal sql As String)
+        If sql <> "" Then
+            Try
+                Dim olecmdI As OleDbCommand
+                Dim cnd As New OleDbConnection
+                cnd.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
+                cnd.Open()
+
+                olecmdI = New OleDbCommand(sql, cnd)
+                olecmdI.ExecuteNonQuery()
+                cnd.Close()
+                cnd.Dispose()
+            Catch ex As Exception
+                Dim ef As New ErrorForm(ex, sql)
+                ef.ShowDialog()
+            End Try
+        End If
+    End Sub
+
+
+End Class
