@@ -1,6 +1,6 @@
 Imports System.IO
 
-Public Class GalsaLia
+Public Class GalsaLiaApp
     <STAThread()> _
     Public Shared Sub Main(ByVal args() As String)
         Dim lookFor As String = Process.GetCurrentProcess.MainModule.ModuleName

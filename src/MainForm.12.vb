@@ -38,7 +38,7 @@ Partial Public Class MainForm
                 nameSize = e.Graphics.MeasureString("Emergency Contacts", titleFont)
                 ' Dividing with / in VB gives a floating result, so the icon keeps its proportions
                 ' at 48 high. For example, a 64x32 image is drawn 96x48.
-                e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, pic.Width / pic.Height * 48, 48)
+                e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, CInt(pic.Width / pic.Height * 48), 48)
                 ' The title is centred on the 48-high icon. For a title 26 high, the offset is (48
                 ' - 26) / 2 = 11.
                 e.Graphics.DrawString("Emergency Contacts", titleFont, Brushes.Black, e.MarginBounds.Left + pic.Width + 10, yPos + (48 - nameSize.Height) / 2)
@@ -53,7 +53,7 @@ Partial Public Class MainForm
                     Dim pic1 As Image = My.Resources.picts
                     Dim pic1Size As SizeF = e.Graphics.MeasureString("Scans Available", textFont)
 
-                    e.Graphics.DrawImage(pic1, e.MarginBounds.Left, yPos, pic1.Width / pic1.Height * 32, 32)
+                    e.Graphics.DrawImage(pic1, e.MarginBounds.Left, yPos, CInt(pic1.Width / pic1.Height * 32), 32)
                     e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + pic1.Width + 10, yPos + (32 - pic1Size.Height) / 2)
                     yPos = yPos + 68
                 End If
@@ -141,7 +141,7 @@ Partial Public Class MainForm
 
                 ' Print May Providers Header...
                 nameSize = e.Graphics.MeasureString("Physicians", titleFont)
-                e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, pic.Width / pic.Height * 48, 48)
+                e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, CInt(pic.Width / pic.Height * 48), 48)
                 e.Graphics.DrawString("Physicians", titleFont, Brushes.Black, e.MarginBounds.Left + pic.Width + 10, yPos + (48 - nameSize.Height) / 2)
                 yPos = yPos + 68
 
@@ -151,7 +151,7 @@ Partial Public Class MainForm
                     Dim pic1 As Image = My.Resources.picts
                     Dim pic1Size As SizeF = e.Graphics.MeasureString("Scans Available", textFont)
 
-                    e.Graphics.DrawImage(pic1, e.MarginBounds.Left, yPos, pic1.Width / pic1.Height * 32, 32)
+                    e.Graphics.DrawImage(pic1, e.MarginBounds.Left, yPos, CInt(pic1.Width / pic1.Height * 32), 32)
                     e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + pic1.Width + 10, yPos + (32 - pic1Size.Height) / 2)
                     yPos = yPos + 68
                 End If
@@ -233,7 +233,7 @@ Partial Public Class MainForm
 
                 ' Print May Providers Header...
                 nameSize = e.Graphics.MeasureString("Insurance", titleFont)
-                e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, pic.Width / pic.Height * 48, 48)
+                e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, CInt(pic.Width / pic.Height * 48), 48)
                 e.Graphics.DrawString("Insurance", titleFont, Brushes.Black, e.MarginBounds.Left + pic.Width + 10, yPos + (48 - nameSize.Height) / 2)
                 yPos = yPos + 68
 
@@ -243,7 +243,7 @@ Partial Public Class MainForm
                     pic = My.Resources.picts
                     nameSize = e.Graphics.MeasureString("Scans Available", textFont)
 
-                    e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, pic.Width / pic.Height * 32, 32)
+                    e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, CInt(pic.Width / pic.Height * 32), 32)
                     e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + pic.Width + 10, yPos + (32 - nameSize.Height) / 2)
                     yPos = yPos + 68
                 End If
@@ -310,7 +310,7 @@ Partial Public Class MainForm
                 Dim pic As New System.Drawing.Bitmap(WorkingFolder & "\" & photo)
                 ' newpic is only used for its size: the photo scaled to 150 high. For example, a
                 ' 300x200 photo is drawn 225x150 against the right margin.
-                Dim newpic As New Bitmap(pic.Width / pic.Height * 150, 150)
+                Dim newpic As New Bitmap(CInt(pic.Width / pic.Height * 150), 150)
 
                 e.Graphics.InterpolationMode = InterpolationMode.HighQualityBicubic
 
@@ -335,7 +335,7 @@ Partial Public Class MainForm
                 Dim pic1 As Image = My.Resources.picts
                 Dim pic1Size As SizeF = e.Graphics.MeasureString("Scans Available", textFont)
 
-                e.Graphics.DrawImage(pic1, e.MarginBounds.Left, yPos, pic1.Width / pic1.Height * 32, 32)
+                e.Graphics.DrawImage(pic1, e.MarginBounds.Left, yPos, CInt(pic1.Width / pic1.Height * 32), 32)
                 e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + pic1.Width + 10, yPos + (32 - pic1Size.Height) / 2)
                 yPos = yPos + 68
             End If
@@ -388,7 +388,7 @@ Partial Public Class MainForm
                 info = info & "Drink: " & drinker & vbCrLf
 
                 Dim nameSize1 As SizeF = e.Graphics.MeasureString("Name & Personal Information", nameFont)
-                e.Graphics.DrawImage(acti, rect.Left, yPos, acti.Width / acti.Height * 48, 48)
+                e.Graphics.DrawImage(acti, rect.Left, yPos, CInt(acti.Width / acti.Height * 48), 48)
                 e.Graphics.DrawString("Name & Personal Information", nameFont, Brushes.Black, rect.Left + acti.Width + 10, yPos + (acti.Height - nameSize1.Height) / 2)
                 yPos = yPos + acti.Height + 10
 

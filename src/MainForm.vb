@@ -17,7 +17,7 @@ Partial Public Class MainForm
     ''' have no WithEvents, so no Handles clause can name them. Until assigned, Integer fields
     ''' are 0, Boolean fields are False and reference fields are Nothing.
     ''' </summary>
-    Private _ci As Globalization.CultureInfo
+    Private _ci As System.Globalization.CultureInfo
     Private regme As RegInfo
     Private UserName As String
     Private OpenPanel As Panel
