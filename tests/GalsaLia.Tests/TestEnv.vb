@@ -45,6 +45,51 @@ Public Module TestEnv
         Return Answering(Sub(f) f.DialogResult = DialogResult.Cancel, act)
     End Function
 
+    ''' <summary>
+    ''' Creates the main window with these command-line arguments, as Main does, and shows it; fails
+    ''' if loading opens any window (an ErrorForm, say).
+    ''' </summary>
+    Public Function StartMain(ByVal ParamArray args() As String) As GalsaLia.MainForm
+        Dim mf As GalsaLia.MainForm = Nothing
+        Dim seen As List(Of Form) = Dismissing(Sub()
+                                                   mf = New GalsaLia.MainForm(args)
+                                                   mf.Show()
+                                                   Pump()
+                                               End Sub)
+        Assert.Empty(seen.Select(Function(f) f.GetType().Name & ": " & f.Text))
+        Return mf
+    End Function
+
+    ''' <summary>
+    ''' Makes a profile through the sign-in panel's &lt;New Profile&gt; entry, as a user does, and
+    ''' leaves it selected; fails if any other window opens.
+    ''' </summary>
+    Public Sub NewProfile(ByVal mf As GalsaLia.MainForm, ByVal name As String)
+        Dim seen As List(Of Form) = Answering(
+            Sub(f)
+                Dim uf As GalsaLia.UserForm = TryCast(f, GalsaLia.UserForm)
+                If uf Is Nothing Then
+                    f.DialogResult = DialogResult.Cancel
+                Else
+                    uf.TextBox1.Text = name
+                    uf.Button1.PerformClick()
+                End If
+            End Sub,
+            Sub() mf.cbUserName.SelectedIndex = mf.cbUserName.Items.IndexOf("<New Profile>"))
+        Assert.Equal({"UserForm"}, seen.Select(Function(f) f.GetType().Name).ToArray())
+        Assert.Equal(name, mf.cbUserName.Text)
+    End Sub
+
+    ''' <summary>Calls a private method of the program's, as its own events would.</summary>
+    Public Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
+    End Function
+
+    ''' <summary>Reads a private field of the program's.</summary>
+    Public Function GetField(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
+    End Function
+
     ''' <summary>Lets the window's queued events run.</summary>
     Public Sub Pump()
         For i As Integer = 1 To 5
