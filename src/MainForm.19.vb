@@ -110,8 +110,6 @@ Partial Public Class MainForm
             rdr.Close()
             cn.Close()
             cbEyeExamDate.SelectedIndex = sel
-            btnRenameEyeExam.Enabled = cbEyeExamDate.Items.Count > 0
-            btnRemoveEyeExam.Enabled = cbEyeExamDate.Items.Count > 0
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Eye Exams")
             f.ShowDialog()
@@ -201,8 +199,6 @@ Partial Public Class MainForm
             rdr.Close()
             cn.Close()
             cbResearchTitle.SelectedIndex = sel
-            btnRenameTopic.Enabled = cbResearchTitle.Items.Count > 0
-            btnRemoveTopic.Enabled = cbResearchTitle.Items.Count > 0
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Research")
             f.ShowDialog()

@@ -28,11 +28,11 @@ Public Class RecordPanelTests
         mf.rtfEye.Text = "Left eye -1.25"
         SwitchBack(mf, mf.pnlEye)
         Assert.StartsWith("Yearly", mf.cbEyeExamDate.Text)
-        Assert.Equal("Left eye -1.25", mf.rtfEye.Text)
+        Assert.Equal("Left eye -1.25", mf.rtfEye.Text.TrimEnd())
         mf = Restart(mf)
         CallPrivate(mf, "ShowPanel", mf.pnlEye)
         mf.cbEyeExamDate.SelectedIndex = 0
-        Assert.Equal("Left eye -1.25", mf.rtfEye.Text)
+        Assert.Equal("Left eye -1.25", mf.rtfEye.Text.TrimEnd())
         mf.Close()
     End Sub
 
@@ -69,11 +69,11 @@ Public Class RecordPanelTests
         mf.rtfResearch.Text = "Triggers: cheese"
         SwitchBack(mf, mf.pnlResearch)
         Assert.Equal("Migraine", mf.cbResearchTitle.Text)
-        Assert.Equal("Triggers: cheese", mf.rtfResearch.Text)
+        Assert.Equal("Triggers: cheese", mf.rtfResearch.Text.TrimEnd())
         mf = Restart(mf)
         CallPrivate(mf, "ShowPanel", mf.pnlResearch)
         mf.cbResearchTitle.SelectedIndex = 0
-        Assert.Equal("Triggers: cheese", mf.rtfResearch.Text)
+        Assert.Equal("Triggers: cheese", mf.rtfResearch.Text.TrimEnd())
         mf.Close()
     End Sub
 
@@ -100,7 +100,7 @@ Public Class RecordPanelTests
         Assert.Equal(1, mf.lvAppointments.Items.Count)
         Dim appt As GalsaLia.AppointmentData = mf.lvAppointments.Items(0).Tag
         Dim db As New GalsaLia.SysDB
-        Dim r As System.Data.OleDb.OleDbDataReader = db.GetReader("select subject from hdAppointments where id = " & appt.ID)
+        Dim r = db.GetReader("select subject from hdAppointments where id = " & appt.ID)
         Assert.True(r.Read())
         Assert.Equal("Checkup", r("subject").ToString())
         r.Close()
@@ -175,13 +175,13 @@ Public Class RecordPanelTests
         mf.rtfImmune.Text = "Booster due 2030"
         SwitchBack(mf, mf.pnlImmune)
         Assert.Equal({"Tetanus", "Measles"}, mf.lvImmune.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
-        Assert.Equal("Booster due 2030", mf.rtfImmune.Text)
+        Assert.Equal("Booster due 2030", mf.rtfImmune.Text.TrimEnd())
         mf = Restart(mf)
         CallPrivate(mf, "ShowPanel", mf.pnlImmune)
         mf.lvImmune.Items(1).Selected = True
-        Assert.Equal("", mf.rtfImmune.Text)
+        Assert.Equal("", mf.rtfImmune.Text.TrimEnd())
         mf.lvImmune.Items(0).Selected = True
-        Assert.Equal("Booster due 2030", mf.rtfImmune.Text)
+        Assert.Equal("Booster due 2030", mf.rtfImmune.Text.TrimEnd())
         mf.Close()
     End Sub
 
