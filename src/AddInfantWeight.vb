@@ -1,0 +1,62 @@
+''' <summary>
+''' Dialog that writes one infant weight with the age in months to hdInfantWeight for UserID. It
+''' inserts a new row, or updates the row iw.ID when Updating is True.
+''' </summary>
+Public Class AddInfantWeight
+    Public UserID As Integer = -1
+    Public Updating As Boolean = False
+    Public iw As InfantWeight = Nothing
+
+    Private Sub AddInfantWeight_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If Not iw Is Nothing Then
+            TextBox1.Text = iw.Weight.ToString(Globalization.CultureInfo.InvariantCulture)
+            TextBox2.Text = iw.Age.ToString(Globalization.CultureInfo.InvariantCulture)
+            DateTimePicker1.Value = iw.DateStamp
+        End If
+        TextBox1.SelectAll()
+        TextBox1.Focus()
+    End Sub
+
+    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress
+        If Not Char.IsDigit(e.KeyChar) And Not e.KeyChar = "." And Not e.KeyChar = Convert.ToChar(Keys.Delete) And Not e.KeyChar = Convert.ToChar(Keys.Back) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Button1 has no DialogResult of its own, so an empty or unparsable box keeps the dialog open.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim weight, age As Decimal
+        If Not Decimal.TryParse(TextBox1.Text, Globalization.NumberStyles.AllowDecimalPoint, Globalization.CultureInfo.InvariantCulture, weight) Or Not Decimal.TryParse(TextBox2.Text, Globalization.NumberStyles.AllowDecimalPoint, Globalization.CultureInfo.InvariantCulture, age) Then
+            MessageBox.Show("Please enter the weight and the age in months, or press Cancel", "GalsaLia!™", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            TextBox1.Focus()
+            Exit Sub
+        End If
+
+        Try
+            Dim cn As New OleDb.OleDbConnection
+            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
+            cn.Open()
+            Dim cmd As OleDb.OleDbCommand
+            If Updating Then
+                cmd = New OleDb.OleDbCommand("update hdInfantWeight set weight = ?, age = ?, datestamp = ? where userid = ? and id = ?", cn)
+            Else
+                cmd = New OleDb.OleDbCommand("insert into hdInfantWeight(weight, age, datestamp, userid) values(?, ?, ?, ?)", cn)
+            End If
+            cmd.Parameters.AddWithValue("?", weight)
+            cmd.Parameters.AddWithValue("?", age)
+            cmd.Parameters.AddWithValue("?", DateTimePicker1.Value)
+            cmd.Parameters.AddWithValue("?", UserID)
+            If Updating Then cmd.Parameters.AddWithValue("?", iw.ID)
+            cmd.ExecuteNonQuery()
+            cn.Close()
+
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        Catch ex As Exception
+            Dim ef As New ErrorForm(ex, "Save Infant Weight")
+            ef.ShowDialog()
+        End Try
+    End Sub
+
+End Class
