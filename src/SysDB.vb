@@ -87,4 +87,43 @@ Public Class SysDB
     End Sub
 
 
+    ''' <summary>
+    ''' For new SQL: each ? in sql takes the next of values as a parameter. Errors are shown as
+    ''' GetReader shows them, and Nothing is returned.
+    ''' </summary>
+    Public Function GetParamReader(ByVal sql As String, ByVal ParamArray values() As Object) As OleDbDataReader
+        Try
+            Return ParamCommand(sql, cn, values).ExecuteReader
+        Catch ex As Exception
+            Dim ef As New ErrorForm(ex, sql)
+            ef.ShowDialog()
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' For new SQL: as Execute, with each ? in sql taking the next of values as a parameter.
+    ''' </summary>
+    Public Sub ExecuteParams(ByVal sql As String, ByVal ParamArray values() As Object)
+        Try
+            Dim cnd As New OleDbConnection
+            cnd.ConnectionString = cn.ConnectionString
+            cnd.Open()
+            ParamCommand(sql, cnd, values).ExecuteNonQuery()
+            cnd.Close()
+            cnd.Dispose()
+        Catch ex As Exception
+            Dim ef As New ErrorForm(ex, sql)
+            ef.ShowDialog()
+        End Try
+    End Sub
+
+    Private Function ParamCommand(ByVal sql As String, ByVal conn As OleDbConnection, ByVal values() As Object) As OleDbCommand
+        Dim cmd As New OleDbCommand(sql, conn)
+        For Each v As Object In values
+            cmd.Parameters.AddWithValue("?", v)
+        Next
+        Return cmd
+    End Function
+
 End Class

@@ -48,7 +48,7 @@ Public Class StartTests
         Assert.Equal(1, listed)
 
         Dim db As New GalsaLia.SysDB
-        Dim r As System.Data.OleDb.OleDbDataReader = db.GetReader("select descr, filename, type from hdScans")
+        Dim r = db.GetReader("select descr, filename, type from hdScans")
         Assert.True(r.Read())
         Assert.Equal("Insurance card", r("descr").ToString())
         Assert.Equal("insurance", r("type").ToString())

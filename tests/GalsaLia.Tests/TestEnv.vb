@@ -11,7 +11,9 @@ Public Module TestEnv
     Public Function FreshData() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "galsalia-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
-        System.Data.OleDb.OleDbConnection.DataFolder = dir
+        ' The program's own OleDb classes share their names with System.Data's, so the test reaches
+        ' them through the program's assembly.
+        GetType(GalsaLia.SysDB).Assembly.GetType("System.Data.OleDb.OleDbConnection").GetProperty("DataFolder").SetValue(Nothing, dir)
         Return dir
     End Function
 
