@@ -58,7 +58,8 @@ Public Class ProfilePanelTests
         Assert.Equal({"<New Profile>", "Ana", "Bo"}, mf.cbUserName.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray())
         Assert.Equal("Bo", mf.cbUserName.Text)
 
-        Answering(Sub(f) f.DialogResult = DialogResult.Yes, Sub() CallPrivate(mf, "BeginDeleteProfile"))
+        ' Yes to "delete?", then the "deleted" notice; an error window would make a third.
+        Assert.Equal(2, Answering(Sub(f) f.DialogResult = DialogResult.Yes, Sub() CallPrivate(mf, "BeginDeleteProfile")).Count)
         Assert.Equal({"<New Profile>", "Ana"}, mf.cbUserName.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray())
         Assert.Equal(-1, mf.cbUserName.SelectedIndex)
         Quietly(Sub() mf.Close())
