@@ -35,30 +35,15 @@ Public Class AddBPressure
             Exit Sub
         End If
 
-        Try
-            Dim cn As New OleDb.OleDbConnection
-            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-            cn.Open()
-            Dim cmd As OleDb.OleDbCommand
-            If Updating Then
-                cmd = New OleDb.OleDbCommand("update hdBloodPressure set systolic = ?, diastolic = ?, pulse = ?, datestamp = ? where userid = ? and id = ?", cn)
-            Else
-                cmd = New OleDb.OleDbCommand("insert into hdBloodPressure(systolic, diastolic, pulse, datestamp, userid) values(?, ?, ?, ?, ?)", cn)
-            End If
-            cmd.Parameters.AddWithValue("?", systolic)
-            cmd.Parameters.AddWithValue("?", diastolic)
-            cmd.Parameters.AddWithValue("?", pulse)
-            cmd.Parameters.AddWithValue("?", DateTimePicker1.Value)
-            cmd.Parameters.AddWithValue("?", UserID)
-            If Updating Then cmd.Parameters.AddWithValue("?", bp.ID)
-            cmd.ExecuteNonQuery()
-            cn.Close()
-
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-        Catch ex As Exception
-            Dim ef As New ErrorForm(ex, "Save Blood Pressure")
-            ef.ShowDialog()
-        End Try
+        Dim db As New SysDB
+        If Updating Then
+            db.ExecuteParams("update hdBloodPressure set systolic = ?, diastolic = ?, pulse = ?, datestamp = ? where userid = ? and id = ?", systolic, diastolic, pulse, DateTimePicker1.Value, UserID, bp.ID)
+        Else
+            db.ExecuteParams("insert into hdBloodPressure(systolic, diastolic, pulse, datestamp, userid) values(?, ?, ?, ?, ?)", systolic, diastolic, pulse, DateTimePicker1.Value, UserID)
+        End If
+        db.CloseConnection()
+        ' Setting DialogResult closes the dialog; SysDB has already shown any error.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
 End Class

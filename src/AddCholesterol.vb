@@ -37,32 +37,15 @@ Public Class AddCholesterol
             Exit Sub
         End If
 
-        Try
-            Dim cn As New OleDb.OleDbConnection
-            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-            cn.Open()
-            Dim cmd As OleDb.OleDbCommand
-            If Updating Then
-                cmd = New OleDb.OleDbCommand("update hdCholesterol set total = ?, ldl = ?, hdl = ?, triglycerides = ?, fasting = ?, datestamp = ? where userid = ? and id = ?", cn)
-            Else
-                cmd = New OleDb.OleDbCommand("insert into hdCholesterol(total, ldl, hdl, triglycerides, fasting, datestamp, userid) values(?, ?, ?, ?, ?, ?, ?)", cn)
-            End If
-            cmd.Parameters.AddWithValue("?", total)
-            cmd.Parameters.AddWithValue("?", ldl)
-            cmd.Parameters.AddWithValue("?", hdl)
-            cmd.Parameters.AddWithValue("?", trig)
-            cmd.Parameters.AddWithValue("?", Convert.ToInt32(udFasting.Value))
-            cmd.Parameters.AddWithValue("?", DateTimePicker1.Value)
-            cmd.Parameters.AddWithValue("?", UserID)
-            If Updating Then cmd.Parameters.AddWithValue("?", ch.ID)
-            cmd.ExecuteNonQuery()
-            cn.Close()
-
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-        Catch ex As Exception
-            Dim ef As New ErrorForm(ex, "Save Cholesterol")
-            ef.ShowDialog()
-        End Try
+        Dim db As New SysDB
+        If Updating Then
+            db.ExecuteParams("update hdCholesterol set total = ?, ldl = ?, hdl = ?, triglycerides = ?, fasting = ?, datestamp = ? where userid = ? and id = ?", total, ldl, hdl, trig, Convert.ToInt32(udFasting.Value), DateTimePicker1.Value, UserID, ch.ID)
+        Else
+            db.ExecuteParams("insert into hdCholesterol(total, ldl, hdl, triglycerides, fasting, datestamp, userid) values(?, ?, ?, ?, ?, ?, ?)", total, ldl, hdl, trig, Convert.ToInt32(udFasting.Value), DateTimePicker1.Value, UserID)
+        End If
+        db.CloseConnection()
+        ' Setting DialogResult closes the dialog; SysDB has already shown any error.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
 End Class

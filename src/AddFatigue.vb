@@ -17,28 +17,15 @@ Public Class AddFatigue
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Try
-            Dim cn As New OleDb.OleDbConnection
-            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-            cn.Open()
-            Dim cmd As OleDb.OleDbCommand
-            If Updating Then
-                cmd = New OleDb.OleDbCommand("update hdFatigue set fatiguelevel = ?, datestamp = ? where userid = ? and id = ?", cn)
-            Else
-                cmd = New OleDb.OleDbCommand("insert into hdFatigue(fatiguelevel, datestamp, userid) values(?, ?, ?)", cn)
-            End If
-            cmd.Parameters.AddWithValue("?", Convert.ToInt32(udLevel.Value))
-            cmd.Parameters.AddWithValue("?", DateTimePicker1.Value)
-            cmd.Parameters.AddWithValue("?", UserID)
-            If Updating Then cmd.Parameters.AddWithValue("?", fl.ID)
-            cmd.ExecuteNonQuery()
-            cn.Close()
-
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-        Catch ex As Exception
-            Dim ef As New ErrorForm(ex, "Save Fatigue Level")
-            ef.ShowDialog()
-        End Try
+        Dim db As New SysDB
+        If Updating Then
+            db.ExecuteParams("update hdFatigue set fatiguelevel = ?, datestamp = ? where userid = ? and id = ?", Convert.ToInt32(udLevel.Value), DateTimePicker1.Value, UserID, fl.ID)
+        Else
+            db.ExecuteParams("insert into hdFatigue(fatiguelevel, datestamp, userid) values(?, ?, ?)", Convert.ToInt32(udLevel.Value), DateTimePicker1.Value, UserID)
+        End If
+        db.CloseConnection()
+        ' Setting DialogResult closes the dialog; SysDB has already shown any error.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
 End Class

@@ -34,29 +34,15 @@ Public Class AddInfantLength
             Exit Sub
         End If
 
-        Try
-            Dim cn As New OleDb.OleDbConnection
-            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-            cn.Open()
-            Dim cmd As OleDb.OleDbCommand
-            If Updating Then
-                cmd = New OleDb.OleDbCommand("update hdInfantLength set length = ?, age = ?, datestamp = ? where userid = ? and id = ?", cn)
-            Else
-                cmd = New OleDb.OleDbCommand("insert into hdInfantLength(length, age, datestamp, userid) values(?, ?, ?, ?)", cn)
-            End If
-            cmd.Parameters.AddWithValue("?", length)
-            cmd.Parameters.AddWithValue("?", age)
-            cmd.Parameters.AddWithValue("?", DateTimePicker1.Value)
-            cmd.Parameters.AddWithValue("?", UserID)
-            If Updating Then cmd.Parameters.AddWithValue("?", il.ID)
-            cmd.ExecuteNonQuery()
-            cn.Close()
-
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-        Catch ex As Exception
-            Dim ef As New ErrorForm(ex, "Save Infant Length")
-            ef.ShowDialog()
-        End Try
+        Dim db As New SysDB
+        If Updating Then
+            db.ExecuteParams("update hdInfantLength set length = ?, age = ?, datestamp = ? where userid = ? and id = ?", length, age, DateTimePicker1.Value, UserID, il.ID)
+        Else
+            db.ExecuteParams("insert into hdInfantLength(length, age, datestamp, userid) values(?, ?, ?, ?)", length, age, DateTimePicker1.Value, UserID)
+        End If
+        db.CloseConnection()
+        ' Setting DialogResult closes the dialog; SysDB has already shown any error.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
 End Class

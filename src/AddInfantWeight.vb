@@ -34,29 +34,15 @@ Public Class AddInfantWeight
             Exit Sub
         End If
 
-        Try
-            Dim cn As New OleDb.OleDbConnection
-            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-            cn.Open()
-            Dim cmd As OleDb.OleDbCommand
-            If Updating Then
-                cmd = New OleDb.OleDbCommand("update hdInfantWeight set weight = ?, age = ?, datestamp = ? where userid = ? and id = ?", cn)
-            Else
-                cmd = New OleDb.OleDbCommand("insert into hdInfantWeight(weight, age, datestamp, userid) values(?, ?, ?, ?)", cn)
-            End If
-            cmd.Parameters.AddWithValue("?", weight)
-            cmd.Parameters.AddWithValue("?", age)
-            cmd.Parameters.AddWithValue("?", DateTimePicker1.Value)
-            cmd.Parameters.AddWithValue("?", UserID)
-            If Updating Then cmd.Parameters.AddWithValue("?", iw.ID)
-            cmd.ExecuteNonQuery()
-            cn.Close()
-
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-        Catch ex As Exception
-            Dim ef As New ErrorForm(ex, "Save Infant Weight")
-            ef.ShowDialog()
-        End Try
+        Dim db As New SysDB
+        If Updating Then
+            db.ExecuteParams("update hdInfantWeight set weight = ?, age = ?, datestamp = ? where userid = ? and id = ?", weight, age, DateTimePicker1.Value, UserID, iw.ID)
+        Else
+            db.ExecuteParams("insert into hdInfantWeight(weight, age, datestamp, userid) values(?, ?, ?, ?)", weight, age, DateTimePicker1.Value, UserID)
+        End If
+        db.CloseConnection()
+        ' Setting DialogResult closes the dialog; SysDB has already shown any error.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
 End Class

@@ -18,30 +18,15 @@ Public Class AddPain
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Try
-            Dim cn As New OleDb.OleDbConnection
-            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-            cn.Open()
-            Dim cmd As OleDb.OleDbCommand
-            If Updating Then
-                cmd = New OleDb.OleDbCommand("update hdPain set painlevel = ?, datestamp = ?, resolution = ? where topicid = ? and userid = ? and id = ?", cn)
-            Else
-                cmd = New OleDb.OleDbCommand("insert into hdPain(painlevel, datestamp, resolution, topicid, userid) values(?, ?, ?, ?, ?)", cn)
-            End If
-            cmd.Parameters.AddWithValue("?", Convert.ToInt32(udLevel.Value))
-            cmd.Parameters.AddWithValue("?", DateTimePicker1.Value)
-            cmd.Parameters.AddWithValue("?", TextBox1.Text)
-            cmd.Parameters.AddWithValue("?", TopicID)
-            cmd.Parameters.AddWithValue("?", UserID)
-            If Updating Then cmd.Parameters.AddWithValue("?", p.ID)
-            cmd.ExecuteNonQuery()
-            cn.Close()
-
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-        Catch ex As Exception
-            Dim ef As New ErrorForm(ex, "Save Pain Level")
-            ef.ShowDialog()
-        End Try
+        Dim db As New SysDB
+        If Updating Then
+            db.ExecuteParams("update hdPain set painlevel = ?, datestamp = ?, resolution = ? where topicid = ? and userid = ? and id = ?", Convert.ToInt32(udLevel.Value), DateTimePicker1.Value, TextBox1.Text, TopicID, UserID, p.ID)
+        Else
+            db.ExecuteParams("insert into hdPain(painlevel, datestamp, resolution, topicid, userid) values(?, ?, ?, ?, ?)", Convert.ToInt32(udLevel.Value), DateTimePicker1.Value, TextBox1.Text, TopicID, UserID)
+        End If
+        db.CloseConnection()
+        ' Setting DialogResult closes the dialog; SysDB has already shown any error.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
 End Class

@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class BloodPressure
 
+    Private db As New SysDB
     Private readings As New List(Of CBloodPressure)
     Private loading As Boolean = False
     ''' <summary>
@@ -14,8 +15,8 @@ Public Class BloodPressure
     Private Sub BloodPressure_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The date handlers skip their queries while the two pickers are set.
         loading = True
-        dtpStart.Value = CDate(FormatDateTime(Now.AddMonths(-1), DateFormat.ShortDate))
-        dtpEnd.Value = CDate(FormatDateTime(Now, DateFormat.ShortDate))
+        dtpStart.Value = Now.AddMonths(-1)
+        dtpEnd.Value = Now
         loading = False
         RefreshReadings()
     End Sub
@@ -25,25 +26,21 @@ Public Class BloodPressure
     ''' </summary>
     Private Sub RefreshReadings()
         Try
-            Dim cn As New OleDb.OleDbConnection
-            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-            cn.Open()
-            Dim cmd As New OleDb.OleDbCommand("select * from hdBloodPressure where userid = ? and datestamp >= ? and datestamp < ? order by datestamp", cn)
-            cmd.Parameters.AddWithValue("?", UserID)
-            cmd.Parameters.AddWithValue("?", dtpStart.Value.Date)
-            cmd.Parameters.AddWithValue("?", dtpEnd.Value.Date.AddDays(1))
-            Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
+            Dim dr As OleDb.OleDbDataReader = db.GetParamReader("select * from hdBloodPressure where userid = ? and datestamp >= ? and datestamp < ? order by datestamp", UserID, dtpStart.Value.Date, dtpEnd.Value.Date.AddDays(1))
             readings.Clear()
             While dr.Read
                 readings.Add(New CBloodPressure(Convert.ToInt32(dr("id")), Convert.ToInt32(dr("systolic")), Convert.ToInt32(dr("diastolic")), Convert.ToInt32(dr("pulse")), Convert.ToDateTime(dr("datestamp"))))
             End While
             dr.Close()
-            cn.Close()
         Catch ex As Exception
             Dim oForm As New ErrorForm(ex, "Load Blood Pressure Chart")
             oForm.ShowDialog()
         End Try
         Panel1.Invalidate()
+    End Sub
+
+    Private Sub BloodPressure_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        db.CloseConnection()
     End Sub
 
     ''' <summary>
