@@ -106,7 +106,7 @@ Public Class BloodPressure
                 ' A date is written under its reading unless it would overlap the one before it.
                 Dim label As String = FormatDateTime(readings(n).CurrentDate, DateFormat.ShortDate)
                 Dim labelSize As SizeF = g.MeasureString(label, font)
-                Dim labelX As Single = Math.Min(x - labelSize.Width / 2, r.Right - labelSize.Width)
+                Dim labelX As Single = Math.Max(Math.Min(x - labelSize.Width / 2, r.Right - labelSize.Width), 0)
                 If labelX > lastLabelRight Then
                     g.DrawString(label, font, Brushes.Black, labelX, r.Bottom + 4)
                     lastLabelRight = labelX + labelSize.Width + 4

@@ -9,8 +9,12 @@ Public Class DialogTests
         Return mf
     End Function
 
-    ''' <summary>Picks a chart in whichever of the three selectors lists it, as a user does.</summary>
+    ''' <summary>
+    ''' Opens the Charts panel and picks a chart in whichever of the three selectors lists it, as a
+    ''' user does.
+    ''' </summary>
     Private Sub PickChart(ByVal mf As GalsaLia.MainForm, ByVal chart As String)
+        CallPrivate(mf, "ShowPanel", mf.pnlChart)
         For Each cb As ComboBox In {mf.cbSelectChart, mf.cbSelectChart1, mf.cbSelectChart2}
             If cb.Items.Contains(chart) Then cb.SelectedIndex = cb.Items.IndexOf(chart)
         Next
@@ -36,19 +40,25 @@ Public Class DialogTests
 
     ''' <summary>
     ''' Clicks button; the dialog T it opens is filled in by fill and its OK clicked, which must
-    ''' show the program's message and leave the dialog open; then the dialog is cancelled.
+    ''' show the program's message and leave the dialog open; then the dialog is cancelled. The
+    ''' clicks are queued on the dialog, so each modal window is answered after the one before it
+    ''' has opened.
     ''' </summary>
     Private Sub Refused(Of T As Form)(ByVal button As Button, ByVal fill As Action(Of T))
+        Dim dialog As Form = Nothing
         Dim stayedOpen As Boolean = False
         Dim seen As List(Of Form) = Answering(
             Sub(f)
                 If TypeOf f Is T Then
+                    dialog = f
                     fill(DirectCast(f, T))
-                    f.AcceptButton.PerformClick()
-                    stayedOpen = f.Visible AndAlso f.DialogResult = DialogResult.None
-                    f.DialogResult = DialogResult.Cancel
+                    f.BeginInvoke(New MethodInvoker(AddressOf f.AcceptButton.PerformClick))
                 Else
                     f.DialogResult = DialogResult.OK
+                    dialog.BeginInvoke(New MethodInvoker(Sub()
+                                                             stayedOpen = dialog.Visible AndAlso dialog.DialogResult = DialogResult.None
+                                                             dialog.DialogResult = DialogResult.Cancel
+                                                         End Sub))
                 End If
             End Sub,
             Sub() button.PerformClick())
