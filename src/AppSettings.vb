@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.IO
 
 ''' <summary>
 ''' One profile's options, kept in hdConfig by option name and userid: sizes and flags in val_int,
@@ -23,23 +22,10 @@ Public Class AppSettings
         LoadSettings()
     End Sub
 
-    ''' <summary>
-    ''' A connection of its own, made as SysDB makes its connections, so the SQL can take
-    ''' parameters.
-    ''' </summary>
-    Private Function OpenConfig() As OleDbConnection
-        Dim cn As New OleDbConnection
-        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-        cn.Open()
-        Return cn
-    End Function
-
     Public Sub LoadSettings()
         Try
-            Dim cn As OleDbConnection = OpenConfig()
-            Dim cmd As New OleDbCommand("select [option], val_int, val_text from hdConfig where userid = ?", cn)
-            cmd.Parameters.AddWithValue("?", m_UserID)
-            Dim rdr As OleDbDataReader = cmd.ExecuteReader()
+            Dim db As New SysDB
+            Dim rdr As OleDbDataReader = db.GetParamReader("select [option], val_int, val_text from hdConfig where userid = ?", m_UserID)
             ' Rows of other options (the charts' ranges and styles) fall through the Select.
             While rdr.Read()
                 Select Case rdr("option").ToString()
@@ -64,7 +50,7 @@ Public Class AppSettings
                 End Select
             End While
             rdr.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Load Settings")
             ef.ShowDialog()
@@ -73,17 +59,17 @@ Public Class AppSettings
 
     Public Sub SaveSettings()
         Try
-            Dim cn As OleDbConnection = OpenConfig()
-            SaveOption(cn, "printerfont", "val_text", m_PrinterFont)
-            SaveOption(cn, "printerfontsize", "val_int", m_PrinterFontSize)
-            SaveOption(cn, "defaultfont", "val_text", m_DefaultFont)
-            SaveOption(cn, "defaultfontsize", "val_int", m_DefaultFontSize)
-            SaveOption(cn, "colorscheme", "val_text", m_ColorScheme)
-            SaveOption(cn, "backuponexit", "val_int", If(m_BackupOnExit, 1, 0))
-            SaveOption(cn, "backupdirectory", "val_text", m_BackupDirectory)
-            SaveOption(cn, "caloriedatetime", "val_int", If(m_CalorieDateTime, 1, 0))
-            SaveOption(cn, "sodiumdatetime", "val_int", If(m_SodiumDateTime, 1, 0))
-            cn.Close()
+            Dim db As New SysDB
+            SaveOption(db, "printerfont", "val_text", m_PrinterFont)
+            SaveOption(db, "printerfontsize", "val_int", m_PrinterFontSize)
+            SaveOption(db, "defaultfont", "val_text", m_DefaultFont)
+            SaveOption(db, "defaultfontsize", "val_int", m_DefaultFontSize)
+            SaveOption(db, "colorscheme", "val_text", m_ColorScheme)
+            SaveOption(db, "backuponexit", "val_int", If(m_BackupOnExit, 1, 0))
+            SaveOption(db, "backupdirectory", "val_text", m_BackupDirectory)
+            SaveOption(db, "caloriedatetime", "val_int", If(m_CalorieDateTime, 1, 0))
+            SaveOption(db, "sodiumdatetime", "val_int", If(m_SodiumDateTime, 1, 0))
+            db.CloseConnection()
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Save Settings")
             ef.ShowDialog()
@@ -91,19 +77,17 @@ Public Class AppSettings
     End Sub
 
     ''' <summary>
-    ''' Updates the profile's row for the option, and inserts it when there is none yet.
+    ''' Updates the profile's row for the option, and inserts it when there is none yet, so each
+    ''' option keeps a single row per profile.
     ''' </summary>
-    Private Sub SaveOption(ByVal cn As OleDbConnection, ByVal name As String, ByVal column As String, ByVal value As Object)
-        Dim cmd As New OleDbCommand("update hdConfig set " & column & " = ? where [option] = ? and userid = ?", cn)
-        cmd.Parameters.AddWithValue("?", value)
-        cmd.Parameters.AddWithValue("?", name)
-        cmd.Parameters.AddWithValue("?", m_UserID)
-        If cmd.ExecuteNonQuery() = 0 Then
-            cmd = New OleDbCommand("insert into hdConfig([option], userid, " & column & ") values(?, ?, ?)", cn)
-            cmd.Parameters.AddWithValue("?", name)
-            cmd.Parameters.AddWithValue("?", m_UserID)
-            cmd.Parameters.AddWithValue("?", value)
-            cmd.ExecuteNonQuery()
+    Private Sub SaveOption(ByVal db As SysDB, ByVal name As String, ByVal column As String, ByVal value As Object)
+        Dim rdr As OleDbDataReader = db.GetParamReader("select id from hdConfig where [option] = ? and userid = ?", name, m_UserID)
+        Dim found As Boolean = rdr.Read()
+        rdr.Close()
+        If found Then
+            db.ExecuteParams("update hdConfig set " & column & " = ? where [option] = ? and userid = ?", value, name, m_UserID)
+        Else
+            db.ExecuteParams("insert into hdConfig([option], userid, " & column & ") values(?, ?, ?)", name, m_UserID, value)
         End If
     End Sub
 

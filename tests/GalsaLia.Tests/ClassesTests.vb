@@ -54,15 +54,8 @@ Public Class ClassesTests
         FreshData()
         Dim userid As Integer = 1
         ' AddAppointment closes at once when the profile has no doctor.
-        Using cn As New System.Data.OleDb.OleDbConnection
-            cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;"
-            cn.Open()
-            Dim cmd As New System.Data.OleDb.OleDbCommand("insert into hdDoctor(userid, firstname, lastname) values(?, ?, ?)", cn)
-            cmd.Parameters.AddWithValue("?", userid)
-            cmd.Parameters.AddWithValue("?", "Rosa")
-            cmd.Parameters.AddWithValue("?", "Vidal")
-            cmd.ExecuteNonQuery()
-        End Using
+        Dim db As New GalsaLia.SysDB
+        db.ExecuteParams("insert into hdDoctor(userid, firstname, lastname) values(?, ?, ?)", userid, "Rosa", "Vidal")
 
         Dim appt As New GalsaLia.AddAppointment With {.UserID = userid}
         appt.Show()
@@ -81,8 +74,7 @@ Public Class ClassesTests
         Assert.Empty(Dismissing(Sub() appt.Button1.PerformClick()))
         appt.Close()
 
-        Dim db As New GalsaLia.SysDB
-        Dim r As System.Data.OleDb.OleDbDataReader = db.GetReader("select id from hdAppointments")
+        Dim r = db.GetReader("select id from hdAppointments")
         Assert.True(r.Read())
         Dim edit As New GalsaLia.AddAppointment With {.UserID = userid, .ForEdit = True, .AppointmentID = Convert.ToInt32(r("id"))}
         r.Close()
