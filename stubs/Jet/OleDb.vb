@@ -122,9 +122,9 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
-        ''' After an insert or update, date columns of that table that were given as text in the
-        ''' current culture ('" &amp; DateTimePicker1.Value &amp; "'), which Jet converts on the way in,
-        ''' are turned into stored dates the same way.
+        ''' After an insert or update, the date columns of that table that were given as quoted text
+        ''' in the current culture (as AddWeight writes DateTimePicker1.Value), which Jet converts on
+        ''' the way in, are turned into stored dates the same way.
         ''' </summary>
         Public Function ExecuteNonQuery() As Integer
             Dim n As Integer
@@ -134,7 +134,7 @@ Namespace Global.System.Data.OleDb
             Dim m As Match = Regex.Match(m_Sql, "^\s*(?:insert\s+into|update)\s+\[?(\w+)", RegexOptions.IgnoreCase)
             If m.Success Then
                 For Each col As String In DateColumns(m.Groups(1).Value)
-                    Using cmd As SqliteCommand = MakeCommand("update [" & m.Groups(1).Value & "] set [" & col & "] = cvdate([" & col & "]) where typeof([" & col & "]) = 'text' and [" & col & "] not like '____-__-__ __:__:__'")
+                    Using cmd As New SqliteCommand("update [" & m.Groups(1).Value & "] set [" & col & "] = cvdate([" & col & "]) where typeof([" & col & "]) = 'text' and [" & col & "] not like '____-__-__ __:__:__'", m_Connection.Lite)
                         cmd.ExecuteNonQuery()
                     End Using
                 Next
@@ -187,6 +187,7 @@ Namespace Global.System.Data.OleDb
                         While j < sql.Length - 1 AndAlso Not (sql(j) = "'"c AndAlso sql(j + 1) <> "'"c)
                             j += If(sql(j) = "'"c, 2, 1)
                         End While
+                        j = Math.Min(j, sql.Length - 1)
                         sb.Append(sql, i, j - i + 1)
                         afterString = True
                         i = j + 1
