@@ -1,5 +1,6 @@
 -- The schema of data.db, made by the Jet stand-in (stubs/Jet) when data.db does not exist yet.
--- Dates are DATETIME, yes/no values BIT, free text and notes (RTF) TEXT.
+-- Dates are DATETIME, yes/no values BIT, free text and notes (RTF) TEXT, numbers INTEGER or DOUBLE
+-- (Mono.Data.Sqlite reads REAL back as Single, DOUBLE as Double).
 
 CREATE TABLE hdUsers (userid INTEGER PRIMARY KEY AUTOINCREMENT, username TEXT);
 
