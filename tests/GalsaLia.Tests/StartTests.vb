@@ -23,6 +23,7 @@ Public Class StartTests
         Dim mf As GalsaLia.MainForm = StartMain()
         NewProfile(mf, "Ana")
         mf.WorkingFolder = dir
+        CallPrivate(mf, "ShowPanel", mf.pnlInsurance)
         Dim listed As Integer = -1
         Dim afterAcquire As String = ""
         Dim seen As List(Of Form) = Answering(
