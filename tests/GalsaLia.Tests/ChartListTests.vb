@@ -1,0 +1,126 @@
+' The Charts panel's lists and the diet day list: each shows what its entry dialog stored.
+Public Class ChartListTests
+
+    Private Shared Function Rows(ByVal lv As ListView) As String()
+        Return lv.Items.Cast(Of ListViewItem)().Select(Function(li) String.Join("|", li.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToArray()
+    End Function
+
+    ''' <summary>Opens the Charts panel and picks the chart group, as a user does.</summary>
+    Private Shared Sub ShowChart(ByVal mf As GalsaLia.MainForm, ByVal name As String)
+        CallPrivate(mf, "ShowPanel", mf.pnlChart)
+        For Each cb As ComboBox In {mf.cbSelectChart, mf.cbSelectChart1, mf.cbSelectChart2}
+            If cb.Items.Contains(name) Then cb.SelectedItem = name
+        Next
+    End Sub
+
+    ' The weight list stands for every list of (value, date) readings: they share one path.
+    <Fact>
+    Public Sub WeightListShowsTheProfilesReadingsNewestFirstAfterARestart()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        ShowChart(mf, "Weight Chart")
+        For Each reading In {Tuple.Create("150.5", New Date(2024, 3, 5)), Tuple.Create("149", New Date(2024, 3, 9))}
+            Answering(Sub(f)
+                          Dim aw As GalsaLia.AddWeight = f
+                          aw.TextBox1.Text = reading.Item1
+                          aw.DateTimePicker1.Value = reading.Item2
+                          aw.Button1.PerformClick()
+                      End Sub, Sub() mf.btnAddWeightItem.PerformClick())
+        Next
+        Dim expected As String() = {"149|" & New Date(2024, 3, 9).ToShortDateString(), "150.5|" & New Date(2024, 3, 5).ToShortDateString()}
+        Assert.Equal(expected, Rows(mf.lvWeight))
+        Assert.Equal(149D, DirectCast(mf.lvWeight.Items(0).Tag, GalsaLia.WeightClass).Weight)
+        mf.Close()
+
+        mf = StartMain()
+        Assert.Equal(expected, Rows(mf.lvWeight))
+        NewProfile(mf, "Ben")
+        Assert.Empty(Rows(mf.lvWeight))
+        mf.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PainListShowsTheSelectedTopicsEntries()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        ShowChart(mf, "Pain Level Chart")
+        Dim addTopic = Sub(name As String) Answering(Sub(f)
+                                                         Dim t As GalsaLia.AddPainTopic = f
+                                                         t.TextBox1.Text = name
+                                                         t.Button1.PerformClick()
+                                                     End Sub, Sub() mf.btnAddPainTopic.PerformClick())
+        addTopic("Knee")
+        Answering(Sub(f)
+                      Dim ap As GalsaLia.AddPain = f
+                      ap.udLevel.Value = 7
+                      ap.DateTimePicker1.Value = New Date(2024, 3, 5, 8, 30, 0)
+                      ap.TextBox1.Text = "Ice"
+                      ap.Button1.PerformClick()
+                  End Sub, Sub() mf.btnAddPain.PerformClick())
+        Dim kneeRows As String() = {"7|" & New Date(2024, 3, 5).ToShortDateString() & " " & New Date(2024, 3, 5, 8, 30, 0).ToShortTimeString() & "|Ice"}
+        Assert.Equal(kneeRows, Rows(mf.lvPainLevel))
+        Assert.IsType(Of GalsaLia.PainItem)(mf.lvPainLevel.Items(0).Tag)
+
+        addTopic("Back")
+        Assert.Equal("Back", mf.cbPainTopic.Text)
+        Assert.Empty(Rows(mf.lvPainLevel))
+        mf.Close()
+
+        mf = StartMain()
+        Assert.Equal({"Knee", "Back"}, mf.cbPainTopic.Items.Cast(Of Object)().Select(Function(t) t.ToString()).ToArray())
+        Assert.Equal("Knee", mf.cbPainTopic.Text)
+        Assert.Equal(kneeRows, Rows(mf.lvPainLevel))
+        mf.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DietListShowsTheDayDtDietShows()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        CallPrivate(mf, "ShowPanel", mf.pnlDiet)
+        mf.dtDiet.Value = New Date(2024, 3, 5)
+        Answering(Sub(f)
+                      Dim af As GalsaLia.AddFoodItem = f
+                      af.ComboBox1.Text = "Apple"
+                      af.TextBox2.Text = "95"
+                      af.Button1.PerformClick()
+                  End Sub, Sub() mf.btnAddFoodItem.PerformClick())
+        Assert.Equal({"Apple|95"}, Rows(mf.lvCalories))
+        Assert.Equal("Total Daily Calories: 95", mf.lblCalories.Text)
+
+        mf.dtDiet.Value = New Date(2024, 3, 6)
+        Assert.Empty(Rows(mf.lvCalories))
+        Assert.Equal("Total Daily Calories: 0", mf.lblCalories.Text)
+        mf.dtDiet.Value = New Date(2024, 3, 5)
+        Assert.Equal({"Apple|95"}, Rows(mf.lvCalories))
+        mf.Close()
+    End Sub
+
+    ' Duration counts both ends; Cycle runs from a period's last day to the day after the newer
+    ' period's last day, and the newest period has none.
+    <Fact>
+    Public Sub MenstrualListShowsDurationAndCycle()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        ShowChart(mf, "Menstrual Cycle Chart")
+        For Each days As Date() In {New Date() {New Date(2024, 1, 1), New Date(2024, 1, 5)}, New Date() {New Date(2024, 1, 29), New Date(2024, 2, 2)}}
+            Answering(Sub(f)
+                          Dim p As GalsaLia.AddPeriod = f
+                          For i As Integer = 0 To 1
+                              p.Button3.PerformClick()
+                              p.DateTimePicker3.Value = days(i)
+                              p.Button4.PerformClick()
+                          Next
+                          p.Button1.PerformClick()
+                      End Sub, Sub() mf.btnAddPeriod.PerformClick())
+        Next
+        Dim d = Function(y As Integer, m As Integer, dd As Integer) New Date(y, m, dd).ToShortDateString()
+        Assert.Equal({d(2024, 1, 29) & "|" & d(2024, 2, 2) & "|5|", d(2024, 1, 1) & "|" & d(2024, 1, 5) & "|5|29"}, Rows(mf.lvPeriod))
+        mf.Close()
+    End Sub
+
+End Class
