@@ -25,32 +25,10 @@ Partial Public Class MainForm
         LoadFatigueChart()
     End Sub
 
-    ''' <summary>
-    ''' A connection of its own to data.db, as SysDB opens one, for the chart lists' parameterized
-    ''' selects. The caller closes it after its reader.
-    ''' </summary>
-    Private Function OpenChartConnection() As OleDb.OleDbConnection
-        Dim cn As New OleDb.OleDbConnection
-        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-        cn.Open()
-        Return cn
-    End Function
-
-    ''' <summary>
-    ''' Runs sql on cn with one value for each ? in it, in order.
-    ''' </summary>
-    Private Function GetChartReader(ByVal cn As OleDb.OleDbConnection, ByVal sql As String, ByVal ParamArray values() As Object) As OleDb.OleDbDataReader
-        Dim cmd As New OleDb.OleDbCommand(sql, cn)
-        For Each v As Object In values
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        Return cmd.ExecuteReader
-    End Function
-
     Private Sub LoadWeightChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdWeight where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdWeight where userid = ? order by datestamp desc", UserID)
             lvWeight.Items.Clear()
             While r.Read
                 Dim wc As New WeightClass(Convert.ToInt32(r("id")), Convert.ToDecimal(r("weight")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -60,7 +38,7 @@ Partial Public Class MainForm
                 lvWeight.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Weight Chart")
             myerror.ShowDialog()
@@ -69,8 +47,8 @@ Partial Public Class MainForm
 
     Private Sub LoadHeightChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdHeight where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdHeight where userid = ? order by datestamp desc", UserID)
             lvHeight.Items.Clear()
             While r.Read
                 Dim h As New HeightClass(Convert.ToInt32(r("id")), Convert.ToDecimal(r("height")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -81,7 +59,7 @@ Partial Public Class MainForm
                 lvHeight.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Height Chart")
             myerror.ShowDialog()
@@ -90,8 +68,8 @@ Partial Public Class MainForm
 
     Private Sub LoadInfantLengthChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdInfantLength where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdInfantLength where userid = ? order by datestamp desc", UserID)
             lvInfantLength.Items.Clear()
             While r.Read
                 Dim il As New InfantLength(Convert.ToInt32(r("id")), Convert.ToDateTime(r("datestamp"), _ci), Convert.ToDecimal(r("age")), Convert.ToDecimal(r("length")))
@@ -102,7 +80,7 @@ Partial Public Class MainForm
                 lvInfantLength.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Infant Length Chart")
             myerror.ShowDialog()
@@ -111,8 +89,8 @@ Partial Public Class MainForm
 
     Private Sub LoadInfantWeightChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdInfantWeight where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdInfantWeight where userid = ? order by datestamp desc", UserID)
             lvInfantWeight.Items.Clear()
             While r.Read
                 Dim iw As New InfantWeight(Convert.ToInt32(r("id")), Convert.ToDateTime(r("datestamp"), _ci), Convert.ToDecimal(r("age")), Convert.ToDecimal(r("weight")))
@@ -123,7 +101,7 @@ Partial Public Class MainForm
                 lvInfantWeight.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Infant Weight Chart")
             myerror.ShowDialog()
@@ -132,8 +110,8 @@ Partial Public Class MainForm
 
     Private Sub LoadBPressureChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdBloodPressure where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdBloodPressure where userid = ? order by datestamp desc", UserID)
             lvBPressure.Items.Clear()
             While r.Read
                 Dim bp As New CBloodPressure(Convert.ToInt32(r("id")), Convert.ToInt32(r("systolic")), Convert.ToInt32(r("diastolic")), Convert.ToInt32(r("pulse")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -145,7 +123,7 @@ Partial Public Class MainForm
                 lvBPressure.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Blood Pressure Chart")
             myerror.ShowDialog()
@@ -154,8 +132,8 @@ Partial Public Class MainForm
 
     Private Sub LoadBGlucoseChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdBloodGlucose where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdBloodGlucose where userid = ? order by datestamp desc", UserID)
             lvBGlucose.Items.Clear()
             While r.Read
                 Dim bg As New CBloodGlucose(Convert.ToInt32(r("id")), Convert.ToDecimal(r("glucoselevel")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -165,7 +143,7 @@ Partial Public Class MainForm
                 lvBGlucose.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Blood Glucose Chart")
             myerror.ShowDialog()
@@ -174,8 +152,8 @@ Partial Public Class MainForm
 
     Private Sub LoadStepsChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdSteps where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdSteps where userid = ? order by datestamp desc", UserID)
             lvSteps.Items.Clear()
             While r.Read
                 Dim s As New CSteps(Convert.ToInt32(r("id")), Convert.ToInt32(r("steps")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -185,7 +163,7 @@ Partial Public Class MainForm
                 lvSteps.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Steps Chart")
             myerror.ShowDialog()
@@ -197,8 +175,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub LoadCalorieChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdCalories where userid = ? and datestamp >= ? and datestamp < ? order by datestamp", UserID, dtDiet.Value.Date, dtDiet.Value.Date.AddDays(1))
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdCalories where userid = ? and datestamp >= ? and datestamp < ? order by datestamp", UserID, dtDiet.Value.Date, dtDiet.Value.Date.AddDays(1))
             Dim total As Integer = 0
             lvCalories.Items.Clear()
             While r.Read
@@ -210,7 +188,7 @@ Partial Public Class MainForm
                 total += c.Calories
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
             lblCalories.Text = "Total Daily Calories: " & total
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Calorie Chart")
@@ -223,8 +201,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub LoadSodiumChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdSodium where userid = ? and datestamp >= ? and datestamp < ? order by datestamp", UserID, dtpSodium.Value.Date, dtpSodium.Value.Date.AddDays(1))
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdSodium where userid = ? and datestamp >= ? and datestamp < ? order by datestamp", UserID, dtpSodium.Value.Date, dtpSodium.Value.Date.AddDays(1))
             Dim total As Integer = 0
             lvSodium.Items.Clear()
             While r.Read
@@ -236,7 +214,7 @@ Partial Public Class MainForm
                 total += sd.Sodium
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
             lblTotalSodium.Text = "Total Daily Dietary Sodium: " & total
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Sodium Chart")
@@ -246,8 +224,8 @@ Partial Public Class MainForm
 
     Private Sub LoadSleepChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdSleep where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdSleep where userid = ? order by datestamp desc", UserID)
             lvSleep.Items.Clear()
             While r.Read
                 Dim s As New CSleep(Convert.ToInt32(r("id")), Convert.ToDecimal(r("hours")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -257,7 +235,7 @@ Partial Public Class MainForm
                 lvSleep.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Sleep Chart")
             myerror.ShowDialog()
@@ -266,8 +244,8 @@ Partial Public Class MainForm
 
     Private Sub LoadFeverChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdFever where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdFever where userid = ? order by datestamp desc", UserID)
             lvFever.Items.Clear()
             While r.Read
                 Dim f As New CFever(Convert.ToInt32(r("id")), Convert.ToDecimal(r("fever")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -277,7 +255,7 @@ Partial Public Class MainForm
                 lvFever.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Fever Chart")
             myerror.ShowDialog()
@@ -291,8 +269,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub LoadMenstrualChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdMenstrual where userid = ? order by startdate desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdMenstrual where userid = ? order by startdate desc", UserID)
             Dim newer As CPeriod = Nothing
             lvPeriod.Items.Clear()
             While r.Read
@@ -310,7 +288,7 @@ Partial Public Class MainForm
                 newer = p
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Menstrual Chart")
             myerror.ShowDialog()
@@ -319,8 +297,8 @@ Partial Public Class MainForm
 
     Private Sub LoadCholesterolChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdCholesterol where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdCholesterol where userid = ? order by datestamp desc", UserID)
             lvCholesterol.Items.Clear()
             While r.Read
                 Dim ch As New CCholesterol(Convert.ToInt32(r("id")), Convert.ToInt32(r("total")), Convert.ToInt32(r("hdl")), Convert.ToInt32(r("ldl")), Convert.ToInt32(r("triglycerides")), Convert.ToInt32(r("fasting")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -333,7 +311,7 @@ Partial Public Class MainForm
                 lvCholesterol.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Cholesterol Chart")
             myerror.ShowDialog()
@@ -342,8 +320,8 @@ Partial Public Class MainForm
 
     Private Sub LoadEstrogenChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdEstrogen where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdEstrogen where userid = ? order by datestamp desc", UserID)
             lvEstrogen.Items.Clear()
             While r.Read
                 Dim es As New EstrogenClass(Convert.ToInt32(r("id")), Convert.ToInt32(r("level")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -353,7 +331,7 @@ Partial Public Class MainForm
                 lvEstrogen.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Estrogen Chart")
             myerror.ShowDialog()
@@ -366,8 +344,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub LoadFatigueChart()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdFatigue where userid = ? order by datestamp desc", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdFatigue where userid = ? order by datestamp desc", UserID)
             lvFatigue.Items.Clear()
             While r.Read
                 Dim fl As New EstrogenClass(Convert.ToInt32(r("id")), Convert.ToInt32(r("fatiguelevel")), Convert.ToDateTime(r("datestamp"), _ci))
@@ -377,7 +355,7 @@ Partial Public Class MainForm
                 lvFatigue.Items.Add(li)
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Fatigue Chart")
             myerror.ShowDialog()
@@ -390,14 +368,14 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub LoadPainTopics()
         Try
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select id, topicname from hdPainTopics where userid = ? order by id", UserID)
+            Dim db As New SysDB
+            Dim r As OleDb.OleDbDataReader = db.GetParamReader("select id, topicname from hdPainTopics where userid = ? order by id", UserID)
             cbPainTopic.Items.Clear()
             While r.Read
                 cbPainTopic.Items.Add(New PainTopic(Convert.ToInt32(r("id")), r("topicname").ToString))
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
             If cbPainTopic.Items.Count > 0 Then
                 cbPainTopic.SelectedIndex = 0
             Else
@@ -417,8 +395,8 @@ Partial Public Class MainForm
             lvPainLevel.Items.Clear()
             If cbPainTopic.SelectedIndex <> -1 Then
                 Dim pt As PainTopic = DirectCast(cbPainTopic.SelectedItem, PainTopic)
-                Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-                Dim r As OleDb.OleDbDataReader = GetChartReader(cn, "select * from hdPain where topicid = ? and userid = ? order by datestamp desc", pt.ID, UserID)
+                Dim db As New SysDB
+                Dim r As OleDb.OleDbDataReader = db.GetParamReader("select * from hdPain where topicid = ? and userid = ? order by datestamp desc", pt.ID, UserID)
                 While r.Read
                     Dim pi As New PainItem(Convert.ToInt32(r("id")), Convert.ToInt32(r("topicid")), Convert.ToInt32(r("painlevel")), Convert.ToDateTime(r("datestamp"), _ci), r("resolution").ToString)
                     Dim li As New ListViewItem(pi.ToString)
@@ -428,7 +406,7 @@ Partial Public Class MainForm
                     lvPainLevel.Items.Add(li)
                 End While
                 r.Close()
-                cn.Close()
+                db.CloseConnection()
             End If
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Load Pain Chart")
@@ -461,8 +439,7 @@ Partial Public Class MainForm
             rtfPrinter.Clear()
             rtfPrinter.Font = printTextFont
             first = True
-            Dim cn As OleDb.OleDbConnection = OpenChartConnection()
-            Dim dr As OleDb.OleDbDataReader = GetChartReader(cn, "select systolic, diastolic, pulse, datestamp from hdBloodPressure where userid = ? and datestamp >= ? and datestamp < ? order by datestamp desc", UserID, dtPainData1.Date, dtPainData2.Date)
+            Dim dr As OleDb.OleDbDataReader = db.GetParamReader("select systolic, diastolic, pulse, datestamp from hdBloodPressure where userid = ? and datestamp >= ? and datestamp < ? order by datestamp desc", UserID, dtPainData1.Date, dtPainData2.Date)
             While dr.Read
                 If first Then
                     rtfPrinter.Rtf = "{\rtf1\ansi\fs24\b Blood Pressure Data\par \par \par }"
@@ -474,7 +451,6 @@ Partial Public Class MainForm
             End While
             rtfPrinter.Select(rtfPrinter.TextLength, 0)
             dr.Close()
-            cn.Close()
             Return rtfPrinter.FormatRange(False, e, start, rtfPrinter.TextLength, textHeight)
         Catch ex As Exception
             Dim w As New ErrorForm(ex, "Print Blood Pressure Data")
