@@ -91,9 +91,11 @@ Public Class ChartListTests
         Assert.Equal({"Apple|95"}, Rows(mf.lvCalories))
         Assert.Equal("Total Daily Calories: 95", mf.lblCalories.Text)
 
-        mf.dtDiet.Value = New Date(2024, 3, 6)
+        mf.dtDiet.Value = New Date(2024, 3, 4)
         Assert.Empty(Rows(mf.lvCalories))
         Assert.Equal("Total Daily Calories: 0", mf.lblCalories.Text)
+        mf.dtDiet.Value = New Date(2024, 3, 6)
+        Assert.Empty(Rows(mf.lvCalories))
         mf.dtDiet.Value = New Date(2024, 3, 5)
         Assert.Equal({"Apple|95"}, Rows(mf.lvCalories))
         mf.Close()
@@ -120,6 +122,42 @@ Public Class ChartListTests
         Next
         Dim d = Function(y As Integer, m As Integer, dd As Integer) New Date(y, m, dd).ToShortDateString()
         Assert.Equal({d(2024, 1, 29) & "|" & d(2024, 2, 2) & "|5|", d(2024, 1, 1) & "|" & d(2024, 1, 5) & "|5|29"}, Rows(mf.lvPeriod))
+        mf.Close()
+    End Sub
+
+    ' The blood-pressure data print takes the readings in the range the print button stores
+    ' (dtPainData1 up to, not including, dtPainData2), newest first.
+    <Fact>
+    Public Sub BloodPressurePrintListsTheReadingsOfTheRange()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        ShowChart(mf, "Blood Pressure Chart")
+        For d As Integer = 1 To 3
+            Answering(Sub(f)
+                          Dim a As GalsaLia.AddBPressure = f
+                          a.TextBox1.Text = (118 + d).ToString()
+                          a.TextBox2.Text = (78 + d).ToString()
+                          a.TextBox3.Text = (60 + d).ToString()
+                          a.DateTimePicker1.Value = New Date(2024, 3, d, 9, 0, 0)
+                          a.Button1.PerformClick()
+                      End Sub, Sub() mf.btnAddBPressure.PerformClick())
+        Next
+        Assert.Equal(3, mf.lvBPressure.Items.Count)
+        mf.GetType().GetField("dtPainData1", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(mf, New Date(2024, 3, 2))
+        mf.GetType().GetField("dtPainData2", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(mf, New Date(2024, 3, 3))
+        Dim seen As List(Of Form) = Dismissing(
+            Sub()
+                Using b As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(b)
+                    Dim db As New GalsaLia.SysDB
+                    CallPrivate(mf, "PrintBPData", db, 0, New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing))
+                    db.CloseConnection()
+                End Using
+            End Sub)
+        Assert.Empty(seen)
+        Dim t As String = New Date(2024, 3, 2, 9, 0, 0).ToShortTimeString()
+        Assert.Equal({"Blood Pressure Data", "120/80" & vbTab & "62" & vbTab & New Date(2024, 3, 2).ToShortDateString() & vbTab & t},
+                     mf.rtfPrinter.Text.Split({vbLf, vbCr}, StringSplitOptions.RemoveEmptyEntries))
         mf.Close()
     End Sub
 
