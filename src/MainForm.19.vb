@@ -1,32 +1,9 @@
 Imports System.Data.OleDb
-Imports System.IO
 
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region " Panel Data "
-
-    ''' <summary>
-    ''' A connection of its own to data.db, made as SysDB makes its connections, for the panels'
-    ''' SQL with parameters. The caller closes it.
-    ''' </summary>
-    Private Function OpenPanelData() As OleDbConnection
-        Dim cn As New OleDbConnection
-        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-        cn.Open()
-        Return cn
-    End Function
-
-    ''' <summary>
-    ''' A command for sql on cn with one value for each ? in it, in order.
-    ''' </summary>
-    Private Function PanelCommand(ByVal cn As OleDbConnection, ByVal sql As String, ByVal ParamArray values() As Object) As OleDbCommand
-        Dim cmd As New OleDbCommand(sql, cn)
-        For Each v As Object In values
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        Return cmd
-    End Function
+#Region " Panel Choices "
 
     ''' <summary>
     ''' Stores the check boxes, option buttons and date pickers directly inside box in hdConfig, one
@@ -35,7 +12,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub StorePanelChoices(ByVal box As Control)
         If UserID = -1 Then Exit Sub
-        Dim cn As OleDbConnection = OpenPanelData()
+        Dim db As New SysDB
         For Each c As Control In box.Controls
             Dim column As String = "val_int"
             Dim value As Object
@@ -49,11 +26,16 @@ Partial Public Class MainForm
             Else
                 Continue For
             End If
-            If PanelCommand(cn, "update hdConfig set " & column & " = ? where [option] = ? and userid = ?", value, c.Name, UserID).ExecuteNonQuery() = 0 Then
-                PanelCommand(cn, "insert into hdConfig([option], userid, " & column & ") values(?, ?, ?)", c.Name, UserID, value).ExecuteNonQuery()
+            Dim rdr As OleDbDataReader = db.GetParamReader("select id from hdConfig where [option] = ? and userid = ?", c.Name, UserID)
+            Dim stored As Boolean = rdr.Read()
+            rdr.Close()
+            If stored Then
+                db.ExecuteParams("update hdConfig set " & column & " = ? where [option] = ? and userid = ?", value, c.Name, UserID)
+            Else
+                db.ExecuteParams("insert into hdConfig([option], userid, " & column & ") values(?, ?, ?)", c.Name, UserID, value)
             End If
         Next
-        cn.Close()
+        db.CloseConnection()
     End Sub
 
     ''' <summary>
@@ -62,8 +44,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function LoadPanelChoices(ByVal box As Control) As Integer
         Dim found As Integer = 0
-        Dim cn As OleDbConnection = OpenPanelData()
-        Dim rdr As OleDbDataReader = PanelCommand(cn, "select [option], val_int, val_text from hdConfig where userid = ?", UserID).ExecuteReader()
+        Dim db As New SysDB
+        Dim rdr As OleDbDataReader = db.GetParamReader("select [option], val_int, val_text from hdConfig where userid = ?", UserID)
         While rdr.Read()
             ' The other options' rows (settings, chart ranges) name no control here.
             Dim ctrls() As Control = box.Controls.Find(rdr("option").ToString(), False)
@@ -79,7 +61,7 @@ Partial Public Class MainForm
             End If
         End While
         rdr.Close()
-        cn.Close()
+        db.CloseConnection()
         Return found
     End Function
 
@@ -100,15 +82,15 @@ Partial Public Class MainForm
             LastEyeExamIndex = -1
             cbEyeExamDate.Items.Clear()
             rtfEye.Clear()
-            Dim cn As OleDbConnection = OpenPanelData()
-            Dim rdr As OleDbDataReader = PanelCommand(cn, "select id, title, datestamp, notes from hdOptometry where userid = ? order by datestamp", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim rdr As OleDbDataReader = db.GetParamReader("select id, title, datestamp, notes from hdOptometry where userid = ? order by datestamp", UserID)
             While rdr.Read()
                 Dim s As New Symptom(Convert.ToInt32(rdr("id")), rdr("title").ToString(), Convert.ToDateTime(rdr("datestamp"), _ci), rdr("notes").ToString())
                 Dim i As Integer = cbEyeExamDate.Items.Add(s)
                 If s.ID = selid Then sel = i
             End While
             rdr.Close()
-            cn.Close()
+            db.CloseConnection()
             cbEyeExamDate.SelectedIndex = sel
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Eye Exams")
@@ -123,9 +105,9 @@ Partial Public Class MainForm
         Try
             If cbEyeExamDate.SelectedIndex <> -1 Then
                 Dim s As Symptom = cbEyeExamDate.SelectedItem
-                Dim cn As OleDbConnection = OpenPanelData()
-                PanelCommand(cn, "update hdOptometry set notes = ? where id = ? and userid = ?", rtfEye.Rtf, s.ID, UserID).ExecuteNonQuery()
-                cn.Close()
+                Dim db As New SysDB
+                db.ExecuteParams("update hdOptometry set notes = ? where id = ? and userid = ?", rtfEye.Rtf, s.ID, UserID)
+                db.CloseConnection()
             End If
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Eye Exam")
@@ -144,8 +126,8 @@ Partial Public Class MainForm
     Private Sub LoadDiet()
         Try
             lblAvgCalories.Text = "0"
-            Dim cn As OleDbConnection = OpenPanelData()
-            Dim rdr As OleDbDataReader = PanelCommand(cn, "select [option], val_int, val_text from hdConfig where userid = ? and [option] in ('calfromdate', 'caltodate', 'caltotal')", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim rdr As OleDbDataReader = db.GetParamReader("select [option], val_int, val_text from hdConfig where userid = ? and [option] in ('calfromdate', 'caltodate', 'caltotal')", UserID)
             While rdr.Read()
                 Select Case rdr("option").ToString()
                     Case "calfromdate"
@@ -157,7 +139,7 @@ Partial Public Class MainForm
                 End Select
             End While
             rdr.Close()
-            cn.Close()
+            db.CloseConnection()
             chkShowDateTime.Checked = settings.CalorieDateTime
             LoadCalorieChart()
         Catch ex As Exception
@@ -189,15 +171,15 @@ Partial Public Class MainForm
             LastResearchTopic = -1
             cbResearchTitle.Items.Clear()
             rtfResearch.Clear()
-            Dim cn As OleDbConnection = OpenPanelData()
-            Dim rdr As OleDbDataReader = PanelCommand(cn, "select id, title from hdResearch where userid = ? order by title", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim rdr As OleDbDataReader = db.GetParamReader("select id, title from hdResearch where userid = ? order by title", UserID)
             While rdr.Read()
                 Dim r As New ResearchItem(Convert.ToInt32(rdr("id")), rdr("title").ToString())
                 Dim i As Integer = cbResearchTitle.Items.Add(r)
                 If r.ID = selid Then sel = i
             End While
             rdr.Close()
-            cn.Close()
+            db.CloseConnection()
             cbResearchTitle.SelectedIndex = sel
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Research")
@@ -212,9 +194,9 @@ Partial Public Class MainForm
         Try
             If cbResearchTitle.SelectedIndex <> -1 Then
                 Dim r As ResearchItem = cbResearchTitle.SelectedItem
-                Dim cn As OleDbConnection = OpenPanelData()
-                PanelCommand(cn, "update hdResearch set notes = ? where id = ? and userid = ?", rtfResearch.Rtf, r.ID, UserID).ExecuteNonQuery()
-                cn.Close()
+                Dim db As New SysDB
+                db.ExecuteParams("update hdResearch set notes = ? where id = ? and userid = ?", rtfResearch.Rtf, r.ID, UserID)
+                db.CloseConnection()
             End If
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Research")
@@ -250,8 +232,8 @@ Partial Public Class MainForm
     Private Sub LoadAppts(ByVal datefrom As Date, ByVal dateto As Date)
         Try
             lvAppointments.Items.Clear()
-            Dim cn As OleDbConnection = OpenPanelData()
-            Dim rdr As OleDbDataReader = PanelCommand(cn, "select id, subject, datestamp from hdAppointments where userid = ? and datestamp >= ? and datestamp <= ? order by datestamp", UserID, datefrom, dateto).ExecuteReader()
+            Dim db As New SysDB
+            Dim rdr As OleDbDataReader = db.GetParamReader("select id, subject, datestamp from hdAppointments where userid = ? and datestamp >= ? and datestamp <= ? order by datestamp", UserID, datefrom, dateto)
             While rdr.Read()
                 Dim dt As Date = Convert.ToDateTime(rdr("datestamp"), _ci)
                 Dim lv As New ListViewItem("")
@@ -262,7 +244,7 @@ Partial Public Class MainForm
                 lvAppointments.Items.Add(lv)
             End While
             rdr.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Appointments")
             f.ShowDialog()
@@ -369,8 +351,8 @@ Partial Public Class MainForm
             If lvImmune.SelectedIndices.Count > 0 Then selid = CType(lvImmune.Items(lvImmune.SelectedIndices(0)).Tag, ImmuneRecord).ID
             lvImmune.Items.Clear()
             rtfImmune.Clear()
-            Dim cn As OleDbConnection = OpenPanelData()
-            Dim rdr As OleDbDataReader = PanelCommand(cn, "select id, vaccination, datestamp, notes from hdImmunizations where userid = ? order by datestamp", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim rdr As OleDbDataReader = db.GetParamReader("select id, vaccination, datestamp, notes from hdImmunizations where userid = ? order by datestamp", UserID)
             Dim sel As ListViewItem = Nothing
             While rdr.Read()
                 Dim j As New ImmuneRecord(Convert.ToInt32(rdr("id")), rdr("vaccination").ToString(), Convert.ToDateTime(rdr("datestamp"), _ci), rdr("notes").ToString())
@@ -381,7 +363,7 @@ Partial Public Class MainForm
                 If j.ID = selid Then sel = lv
             End While
             rdr.Close()
-            cn.Close()
+            db.CloseConnection()
             If Not sel Is Nothing Then sel.Selected = True
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Vaccinations")
@@ -403,9 +385,9 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub SaveImmunizations(ByVal j As ImmuneRecord)
         Try
-            Dim cn As OleDbConnection = OpenPanelData()
-            PanelCommand(cn, "update hdImmunizations set notes = ? where id = ? and userid = ?", rtfImmune.Rtf, j.ID, UserID).ExecuteNonQuery()
-            cn.Close()
+            Dim db As New SysDB
+            db.ExecuteParams("update hdImmunizations set notes = ? where id = ? and userid = ?", rtfImmune.Rtf, j.ID, UserID)
+            db.CloseConnection()
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Vaccination")
             f.ShowDialog()
