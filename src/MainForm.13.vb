@@ -403,7 +403,7 @@ Partial Public Class MainForm
                 f.mydate = r.DateStamp
                 If f.ShowDialog(Me) = DialogResult.OK Then
                     Dim sdb As New SysDB
-                    Dim k As String = "update hdSymptoms set title = '" & f.r.Title.Replace("'", "''") & "', datestamp = #" & f.r.DateStamp & "# where id = " & r.ID & " and userid = " & UserID
+                    Dim k As String = "update hdRecommendations set title = '" & f.r.Title.Replace("'", "''") & "', datestamp = #" & f.r.DateStamp & "# where id = " & r.ID & " and userid = " & UserID
                     sdb.Execute(k)
                     r.Title = f.r.Title
                     r.DateStamp = f.r.DateStamp

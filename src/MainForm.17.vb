@@ -350,11 +350,11 @@ Partial Public Class MainForm
                 Dim sql As String
                 Dim dr As OleDbDataReader
                 Dim first As Boolean = False
-                ' Only a user's first vaccination is stored with notes, taken from rtfRecommend.
+                ' Only a user's first vaccination is stored with notes, taken from rtfImmune.
                 ' Later inserts leave notes out, and a null there reads back through ToString as
                 ' an empty string.
                 If lvImmune.Items.Count = 0 Then
-                    sql = "insert into hdImmunizations(vaccination, datestamp, userid, notes) values('" & frm.i.Vaccination.Replace("'", "''") & "', #" & frm.i.DateStamp & "#, " & UserID & ", '" & rtfRecommend.Rtf.Replace("'", "''") & "')"
+                    sql = "insert into hdImmunizations(vaccination, datestamp, userid, notes) values('" & frm.i.Vaccination.Replace("'", "''") & "', #" & frm.i.DateStamp & "#, " & UserID & ", '" & rtfImmune.Rtf.Replace("'", "''") & "')"
                 Else
                     sql = "insert into hdImmunizations(vaccination, datestamp, userid) values('" & frm.i.Vaccination.Replace("'", "''") & "', #" & frm.i.DateStamp & "#, " & UserID & ")"
                 End If

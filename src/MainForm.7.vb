@@ -381,7 +381,7 @@ Partial Public Class MainForm
                             SaveRecommend()
                         Case "prescriptions"
                             SavePrescription()
-                        Case "supplements"
+                        Case "supplement"
                             SaveSupplement()
                         Case "eye"
                             SaveEyeExam()
@@ -391,7 +391,7 @@ Partial Public Class MainForm
                             SaveResearch()
                         Case "appt"
                             SaveAppts()
-                        Case "charts"
+                        Case "chart"
                         Case "print"
                             SavePrint()
                         Case "options"
@@ -425,7 +425,7 @@ Partial Public Class MainForm
                         LoadRecommend()
                     Case "prescriptions"
                         LoadPrescriptions()
-                    Case "supplements"
+                    Case "supplement"
                         LoadSupplements()
                     Case "eye"
                         LoadEyeExam()
@@ -435,7 +435,7 @@ Partial Public Class MainForm
                         LoadResearch()
                     Case "appt"
                         LoadAppts()
-                    Case "charts"
+                    Case "chart"
                         LoadChart()
                     Case "print"
                         LoadPrint()
