@@ -45,6 +45,10 @@ Partial Public Class MainForm
         ' This replaces the spell checker's whole list of text boxes, so only the boxes in this
         ' array are checked.
         Speller.TextComponents = ctrl
+        ' The edit menu serves the note boxes and the text boxes.
+        For Each box As Control In New Control() {rtfInsurance, rtfHistory, rtfResearch, rtfContacts, rtfRecommend, rtfDocNotes, rtfGalsaLia, rtfEye, rtfImmune, txtAddress, txtBackup, txtBloodType, txtCredentials, txtDirections, txtDocAddress, txtDocFName, txtDocLName, txtDocMName, txtDocName, txtDocPhone, txtDocPractice, txtDocWorkPhone, txtEContact1, txtEContact2, txtEContact3, txtEContact4, txtEPhone1, txtEPhone2, txtEPhone3, txtEPhone4, txtERel1, txtERel2, txtERel3, txtERel4, txtEmail, txtFax, txtFirstName, txtHairColor, txtHeight, txtLastName, txtMiddleName, txtPhone1, txtPhone2, txtPrescAmount, txtPrescName, txtPrescNo, txtRace, txtRestore, txtSideEffects, txtSuppDir, txtSuppDosage, txtSuppName, txtWeight}
+            box.ContextMenu = EditContext
+        Next
         'End of My Code
 
         'Check command line arguments
