@@ -23,6 +23,7 @@ Public Class StartTests
         Dim mf As GalsaLia.MainForm = StartMain()
         NewProfile(mf, "Ana")
         mf.WorkingFolder = dir
+        CallPrivate(mf, "ShowPanel", mf.pnlInsurance)
         Dim listed As Integer = -1
         Dim afterAcquire As String = ""
         Dim seen As List(Of Form) = Answering(
@@ -48,7 +49,7 @@ Public Class StartTests
         Assert.Equal(1, listed)
 
         Dim db As New GalsaLia.SysDB
-        Dim r As System.Data.OleDb.OleDbDataReader = db.GetReader("select descr, filename, type from hdScans")
+        Dim r = db.GetReader("select descr, filename, type from hdScans")
         Assert.True(r.Read())
         Assert.Equal("Insurance card", r("descr").ToString())
         Assert.Equal("insurance", r("type").ToString())
