@@ -230,37 +230,15 @@ Partial Public Class MainForm
 #Region " History, Symptom Diary, Eye Exams and Research "
 
     ''' <summary>
-    ''' A connection of its own to data.db, as SysDB opens one, for the parameterized commands of
-    ''' these handlers. The caller closes it.
-    ''' </summary>
-    Private Function OpenListConnection() As OleDbConnection
-        Dim cn As New OleDbConnection
-        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & WorkingFolder & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-        cn.Open()
-        Return cn
-    End Function
-
-    ''' <summary>
-    ''' A command on cn with one value for each ? in sql, in order.
-    ''' </summary>
-    Private Function ListCommand(ByVal cn As OleDbConnection, ByVal sql As String, ByVal ParamArray values() As Object) As OleDbCommand
-        Dim cmd As New OleDbCommand(sql, cn)
-        For Each v As Object In values
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        Return cmd
-    End Function
-
-    ''' <summary>
     ''' The notes stored in row id of table for this profile, or an empty string.
     ''' </summary>
     Private Function StoredNotes(ByVal table As String, ByVal id As Integer) As String
-        Dim cn As OleDbConnection = OpenListConnection()
-        Dim r As OleDbDataReader = ListCommand(cn, "select notes from " & table & " where id = ? and userid = ?", id, UserID).ExecuteReader
+        Dim db As New SysDB
+        Dim r As OleDbDataReader = db.GetParamReader("select notes from " & table & " where id = ? and userid = ?", id, UserID)
         StoredNotes = ""
         If r.Read Then StoredNotes = r("notes").ToString
         r.Close()
-        cn.Close()
+        db.CloseConnection()
     End Function
 
     ''' <summary>
@@ -294,10 +272,10 @@ Partial Public Class MainForm
             If lbConditions.SelectedIndex <> -1 Then
                 If MessageBox.Show("Are you sure you want to remove this item?", "GalsaLia!™", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                     Dim kc As KnownCondition = lbConditions.SelectedItem
-                    Dim cn As OleDbConnection = OpenListConnection()
-                    ListCommand(cn, "delete from hdConditions where id = ? and userid = ?", kc.ID, UserID).ExecuteNonQuery()
-                    ListCommand(cn, "delete from hdScans where refid = ? and userid = ? and type = 'conditions'", kc.ID, UserID).ExecuteNonQuery()
-                    cn.Close()
+                    Dim db As New SysDB
+                    db.ExecuteParams("delete from hdConditions where id = ? and userid = ?", kc.ID, UserID)
+                    db.ExecuteParams("delete from hdScans where refid = ? and userid = ? and type = 'conditions'", kc.ID, UserID)
+                    db.CloseConnection()
                     ' As for an allergy, the removed condition's notes are not saved back.
                     ConditionDeleting = True
                     lbConditions.Items.RemoveAt(lbConditions.SelectedIndex)
@@ -317,13 +295,14 @@ Partial Public Class MainForm
     Private Sub AddNotesEntry(ByVal table As String, ByVal combo As ComboBox, ByVal rtf As KeyotiRichTextBoxEx, ByVal s As Symptom)
         Dim notes As String = Nothing
         If combo.Items.Count = 0 Then notes = rtf.Rtf
-        Dim cn As OleDbConnection = OpenListConnection()
-        ListCommand(cn, "insert into " & table & "(title, datestamp, userid, notes) values(?, ?, ?, ?)", s.Title, s.DateStamp, UserID, notes).ExecuteNonQuery()
-        Dim r As OleDbDataReader = ListCommand(cn, "select id from " & table & " where userid = ? order by id desc", UserID).ExecuteReader
+        Dim db As New SysDB
+        db.ExecuteParams("insert into " & table & "(title, datestamp, userid, notes) values(?, ?, ?, ?)", s.Title, s.DateStamp, UserID, notes)
+        db.Reopen()
+        Dim r As OleDbDataReader = db.GetParamReader("select id from " & table & " where userid = ? order by id desc", UserID)
         r.Read()
         combo.SelectedIndex = combo.Items.Add(New Symptom(Convert.ToInt32(r("id")), s.Title, s.DateStamp, notes))
         r.Close()
-        cn.Close()
+        db.CloseConnection()
     End Sub
 
     ''' <summary>
@@ -335,10 +314,10 @@ Partial Public Class MainForm
         If combo.SelectedIndex <> -1 Then
             If MessageBox.Show("Are you sure you want to remove this item?", "GalsaLia!™", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 Dim i As Integer = combo.SelectedIndex
-                Dim cn As OleDbConnection = OpenListConnection()
-                ListCommand(cn, "delete from " & table & " where id = ? and userid = ?", combo.SelectedItem.ID, UserID).ExecuteNonQuery()
-                ListCommand(cn, "delete from hdScans where refid = ? and userid = ? and type = ?", combo.SelectedItem.ID, UserID, scantype).ExecuteNonQuery()
-                cn.Close()
+                Dim db As New SysDB
+                db.ExecuteParams("delete from " & table & " where id = ? and userid = ?", combo.SelectedItem.ID, UserID)
+                db.ExecuteParams("delete from hdScans where refid = ? and userid = ? and type = ?", combo.SelectedItem.ID, UserID, scantype)
+                db.CloseConnection()
                 lastindex = -1
                 combo.Items.RemoveAt(i)
                 If combo.Items.Count > 0 Then
@@ -356,9 +335,9 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub ChangeNotesEntry(ByVal table As String, ByVal combo As ComboBox, ByVal rtf As KeyotiRichTextBoxEx, ByRef lastindex As Integer)
         If lastindex >= 0 Then
-            Dim cn As OleDbConnection = OpenListConnection()
-            ListCommand(cn, "update " & table & " set notes = ? where id = ? and userid = ?", rtf.Rtf, combo.Items(lastindex).ID, UserID).ExecuteNonQuery()
-            cn.Close()
+            Dim db As New SysDB
+            db.ExecuteParams("update " & table & " set notes = ? where id = ? and userid = ?", rtf.Rtf, combo.Items(lastindex).ID, UserID)
+            db.CloseConnection()
         End If
         If combo.SelectedIndex <> -1 Then rtf.Rtf = StoredNotes(table, combo.SelectedItem.ID)
         lastindex = combo.SelectedIndex
@@ -455,13 +434,14 @@ Partial Public Class MainForm
             If f.ShowDialog(Me) = DialogResult.OK Then
                 Dim notes As String = Nothing
                 If cbResearchTitle.Items.Count = 0 Then notes = rtfResearch.Rtf
-                Dim cn As OleDbConnection = OpenListConnection()
-                ListCommand(cn, "insert into hdResearch(title, userid, notes) values(?, ?, ?)", f.Topic, UserID, notes).ExecuteNonQuery()
-                Dim r As OleDbDataReader = ListCommand(cn, "select id from hdResearch where userid = ? order by id desc", UserID).ExecuteReader
+                Dim db As New SysDB
+                db.ExecuteParams("insert into hdResearch(title, userid, notes) values(?, ?, ?)", f.Topic, UserID, notes)
+                db.Reopen()
+                Dim r As OleDbDataReader = db.GetParamReader("select id from hdResearch where userid = ? order by id desc", UserID)
                 r.Read()
                 cbResearchTitle.SelectedIndex = cbResearchTitle.Items.Add(New ResearchItem(Convert.ToInt32(r("id")), f.Topic))
                 r.Close()
-                cn.Close()
+                db.CloseConnection()
             End If
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "New Research Topic")
@@ -479,9 +459,9 @@ Partial Public Class MainForm
                 f.TopicNew = False
                 f.UserID = UserID
                 If f.ShowDialog(Me) = DialogResult.OK Then
-                    Dim cn As OleDbConnection = OpenListConnection()
-                    ListCommand(cn, "update hdResearch set title = ? where id = ? and userid = ?", f.Topic, topic.ID, UserID).ExecuteNonQuery()
-                    cn.Close()
+                    Dim db As New SysDB
+                    db.ExecuteParams("update hdResearch set title = ? where id = ? and userid = ?", f.Topic, topic.ID, UserID)
+                    db.CloseConnection()
                     topic.Title = f.Topic
                     ' Putting the item back in its slot makes the combo box show the new title.
                     cbResearchTitle.Items(cbResearchTitle.SelectedIndex) = topic
@@ -522,13 +502,14 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub btnNewPrescription_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewPrescription.Click
         Try
-            Dim cn As OleDbConnection = OpenListConnection()
-            ListCommand(cn, "insert into hdPrescriptions(drugname, unit, [current], userid) values(?, ?, ?, ?)", "[Prescription Name]", 1, False, UserID).ExecuteNonQuery()
-            Dim r As OleDbDataReader = ListCommand(cn, "select id from hdPrescriptions where userid = ? order by id desc", UserID).ExecuteReader
+            Dim db As New SysDB
+            db.ExecuteParams("insert into hdPrescriptions(drugname, unit, [current], userid) values(?, ?, ?, ?)", "[Prescription Name]", 1, False, UserID)
+            db.Reopen()
+            Dim r As OleDbDataReader = db.GetParamReader("select id from hdPrescriptions where userid = ? order by id desc", UserID)
             r.Read()
             lbPrescriptions.SelectedIndex = lbPrescriptions.Items.Add(New Prescription(Convert.ToInt32(r("id")), "[Prescription Name]", "", "", "", "", 1, "", False, ""))
             r.Close()
-            cn.Close()
+            db.CloseConnection()
             txtPrescName.Focus()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Add Prescription")
@@ -544,10 +525,10 @@ Partial Public Class MainForm
             If lbPrescriptions.SelectedIndex <> -1 Then
                 If MessageBox.Show("Are you sure you want to remove this prescription?", "GalsaLia!™", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                     Dim p As Prescription = lbPrescriptions.SelectedItem
-                    Dim cn As OleDbConnection = OpenListConnection()
-                    ListCommand(cn, "delete from hdPrescriptions where id = ? and userid = ?", p.ID, UserID).ExecuteNonQuery()
-                    ListCommand(cn, "delete from hdScans where refid = ? and userid = ? and type = 'prescriptions'", p.ID, UserID).ExecuteNonQuery()
-                    cn.Close()
+                    Dim db As New SysDB
+                    db.ExecuteParams("delete from hdPrescriptions where id = ? and userid = ?", p.ID, UserID)
+                    db.ExecuteParams("delete from hdScans where refid = ? and userid = ? and type = 'prescriptions'", p.ID, UserID)
+                    db.CloseConnection()
                     LastPrescIndex = -1
                     lbPrescriptions.Items.Remove(p)
                     ShowPresc(Nothing)
@@ -568,13 +549,14 @@ Partial Public Class MainForm
 
     Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
         Try
-            Dim cn As OleDbConnection = OpenListConnection()
-            ListCommand(cn, "insert into hdSupplements(vitamin, frequency, [current], userid) values(?, ?, ?, ?)", "[Supplement Name]", 1, False, UserID).ExecuteNonQuery()
-            Dim r As OleDbDataReader = ListCommand(cn, "select id from hdSupplements where userid = ? order by id desc", UserID).ExecuteReader
+            Dim db As New SysDB
+            db.ExecuteParams("insert into hdSupplements(vitamin, frequency, [current], userid) values(?, ?, ?, ?)", "[Supplement Name]", 1, False, UserID)
+            db.Reopen()
+            Dim r As OleDbDataReader = db.GetParamReader("select id from hdSupplements where userid = ? order by id desc", UserID)
             r.Read()
             lbSupplements.SelectedIndex = lbSupplements.Items.Add(New Supplement(Convert.ToInt32(r("id")), "[Supplement Name]", "", 1, "", False))
             r.Close()
-            cn.Close()
+            db.CloseConnection()
             txtSuppName.Focus()
         Catch ex As Exception
             Dim myerror As New ErrorForm(ex, "Add Supplement")
@@ -587,10 +569,10 @@ Partial Public Class MainForm
             If lbSupplements.SelectedIndex <> -1 Then
                 If MessageBox.Show("Are you sure you want to remove this supplement?", "GalsaLia!™", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                     Dim s As Supplement = lbSupplements.SelectedItem
-                    Dim cn As OleDbConnection = OpenListConnection()
-                    ListCommand(cn, "delete from hdSupplements where id = ? and userid = ?", s.ID, UserID).ExecuteNonQuery()
-                    ListCommand(cn, "delete from hdScans where refid = ? and userid = ? and type = 'supplements'", s.ID, UserID).ExecuteNonQuery()
-                    cn.Close()
+                    Dim db As New SysDB
+                    db.ExecuteParams("delete from hdSupplements where id = ? and userid = ?", s.ID, UserID)
+                    db.ExecuteParams("delete from hdScans where refid = ? and userid = ? and type = 'supplements'", s.ID, UserID)
+                    db.CloseConnection()
                     LastSuppIndex = -1
                     lbSupplements.Items.Remove(s)
                     ShowSupp(Nothing)
@@ -661,13 +643,13 @@ Partial Public Class MainForm
                 Dim Message As String = "Are you sure you want to remove this item?"
                 If lvFatigue.SelectedIndices.Count > 1 Then Message = "Are you sure you want to remove these items?"
                 If MessageBox.Show(Message, "GalsaLia!™", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
-                    Dim cn As OleDbConnection = OpenListConnection()
+                    Dim db As New SysDB
                     For Each lvItem As ListViewItem In lvFatigue.SelectedItems
                         Dim item As EstrogenClass = lvItem.Tag
-                        ListCommand(cn, "delete from hdFatigue where id = ? and userid = ?", item.ID, UserID).ExecuteNonQuery()
+                        db.ExecuteParams("delete from hdFatigue where id = ? and userid = ?", item.ID, UserID)
                         lvFatigue.Items.Remove(lvItem)
                     Next
-                    cn.Close()
+                    db.CloseConnection()
                 End If
             End If
         Catch ex As Exception
