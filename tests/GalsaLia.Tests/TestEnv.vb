@@ -28,7 +28,9 @@ Public Module TestEnv
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If f.Modal AndAlso Not seen.Contains(f) Then
                                        seen.Add(f)
-                                       answer(f)
+                                       ' Answered from the window's queue, not inside this tick, so
+                                       ' that the timer goes on ticking for a window the answer opens.
+                                       f.BeginInvoke(answer, f)
                                    End If
                                Next
                            End Sub
