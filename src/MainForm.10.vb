@@ -226,7 +226,7 @@ Partial Public Class MainForm
                 Dim size As SizeF
                 size = e.Graphics.MeasureString(headerString, titlef)
                 If temp <> "" And IO.File.Exists(WorkingFolder & "\" & temp) Then
-                    Dim origPicture As New Bitmap(WorkingFolder & "\" & temp)
+                    Dim origPicture As New Bitmap(WorkingFolder & "/" & temp)
                     ' This bitmap only supplies the photo's printed size, 150 high with
                     ' proportional width. A 300x200 photo prints 225x150.
                     Dim printPicture As New Bitmap(CInt(150 * (origPicture.Width / origPicture.Height)), 150)

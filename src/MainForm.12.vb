@@ -307,7 +307,7 @@ Partial Public Class MainForm
             If dr.Read Then photo = dr("photo").ToString
             dr.Close()
             If photo <> "" And File.Exists(WorkingFolder & "\" & photo) = True Then
-                Dim pic As New System.Drawing.Bitmap(WorkingFolder & "\" & photo)
+                Dim pic As New System.Drawing.Bitmap(WorkingFolder & "/" & photo)
                 ' newpic is only used for its size: the photo scaled to 150 high. For example, a
                 ' 300x200 photo is drawn 225x150 against the right margin.
                 Dim newpic As New Bitmap(CInt(pic.Width / pic.Height * 150), 150)

@@ -142,7 +142,7 @@ Partial Public Class MainForm
             If f1.ShowDialog(Me) = DialogResult.OK Then
                 ' The Scan form is expected to have written UID<UserID>.png into WorkingFolder
                 ' before returning OK.
-                Dim bm As New Bitmap(WorkingFolder & "\UID" & UserID & ".png")
+                Dim bm As New Bitmap(WorkingFolder & "/UID" & UserID & ".png")
                 ' Width keeps the source aspect ratio at a height of 136. A 640x480 image gives
                 ' 640/480*136 = 181.3, which CInt rounds to 181. At height 200, as below, it gives
                 ' 266.7, rounded to 267.
@@ -204,7 +204,7 @@ Partial Public Class MainForm
                 sdb.Execute(s)
                 sdb.CloseConnection()
 
-                Dim bm As New Bitmap(WorkingFolder & "\" & fn)
+                Dim bm As New Bitmap(WorkingFolder & "/" & fn)
                 Dim bm2 As New Bitmap(CInt(bm.Width / bm.Height * 136), 136)
 
                 Dim g As Graphics = Graphics.FromImage(bm2)

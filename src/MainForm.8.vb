@@ -175,7 +175,7 @@ Partial Public Class MainForm
                         img = r.Item("photo").ToString()
                         If img <> "" And File.Exists(WorkingFolder + "\" + img) Then
 
-                            Dim i As New System.Drawing.Bitmap(WorkingFolder + "\" + img)
+                            Dim i As New System.Drawing.Bitmap(WorkingFolder + "/" + img)
                             Dim thumb As System.Drawing.Bitmap
                             ' The width keeps the photo's aspect ratio at the box height. For a
                             ' 400x300 photo and a height of 200, the width is CInt(1.333 * 200) =

@@ -65,7 +65,7 @@ Public Class Scan
                             ' There is one photo per user in the root of WorkingFolder, and it is
                             ' overwritten each time. For example, UserID 42 gives "UID42.png".
                             photo = "UID" & UserID & ".png"
-                            PictureBox1.Image.Save(WorkingFolder & "\" & photo)
+                            PictureBox1.Image.Save(WorkingFolder & "/" & photo)
                             sql = "update hdPersonal set photo = '" & photo & "' where userid = " & UserID
                             db.Execute(sql)
                         Else
@@ -77,7 +77,7 @@ Public Class Scan
                                 If Not IO.Directory.Exists(WorkingFolder & "\images") Then
                                     IO.Directory.CreateDirectory(WorkingFolder & "\images")
                                 End If
-                                PictureBox1.Image.Save(WorkingFolder & "\images\" & pname)
+                                PictureBox1.Image.Save(WorkingFolder & "/images/" & pname)
                                 ' Single quotes in text values are doubled so they stay inside the
                                 ' SQL string literal. Dates are delimited with #.
                                 sql = "insert into hdScans(userid, refid, descr, filename, datestamp, type) values(" & UserID & ", " & RefID & ", '" & TextBox1.Text.Replace("'", "''") & "', '" & pname & "', #" & DateTime.Now & "#, '" & Type.Replace("'", "''") & "')"
@@ -169,7 +169,7 @@ Public Class Scan
             ' Scanned and image files are always stored as .png. Any other extension gets the
             ' attachment placeholder.
             If si.FileName.EndsWith(".png") Then
-                SizeBox(Image.FromFile(Me.WorkingFolder & "\images\" & si.FileName))
+                SizeBox(Image.FromFile(Me.WorkingFolder & "/images/" & si.FileName))
             Else
                 SizeBox(My.Resources.attach)
             End If
