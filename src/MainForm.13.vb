@@ -142,7 +142,7 @@ Partial Public Class MainForm
             If f1.ShowDialog(Me) = DialogResult.OK Then
                 ' The Scan form is expected to have written UID<UserID>.png into WorkingFolder
                 ' before returning OK.
-                Dim bm As New Bitmap(WorkingFolder & "\UID" & UserID & ".png")
+                Dim bm As New Bitmap(WorkingFolder & "/UID" & UserID & ".png")
                 ' Width keeps the source aspect ratio at a height of 136. A 640x480 image gives
                 ' 640/480*136 = 181.3, which CInt rounds to 181. At height 200, as below, it gives
                 ' 266.7, rounded to 267.
@@ -204,7 +204,7 @@ Partial Public Class MainForm
                 sdb.Execute(s)
                 sdb.CloseConnection()
 
-                Dim bm As New Bitmap(WorkingFolder & "\" & fn)
+                Dim bm As New Bitmap(WorkingFolder & "/" & fn)
                 Dim bm2 As New Bitmap(CInt(bm.Width / bm.Height * 136), 136)
 
                 Dim g As Graphics = Graphics.FromImage(bm2)
@@ -403,7 +403,7 @@ Partial Public Class MainForm
                 f.mydate = r.DateStamp
                 If f.ShowDialog(Me) = DialogResult.OK Then
                     Dim sdb As New SysDB
-                    Dim k As String = "update hdSymptoms set title = '" & f.r.Title.Replace("'", "''") & "', datestamp = #" & f.r.DateStamp & "# where id = " & r.ID & " and userid = " & UserID
+                    Dim k As String = "update hdRecommendations set title = '" & f.r.Title.Replace("'", "''") & "', datestamp = #" & f.r.DateStamp & "# where id = " & r.ID & " and userid = " & UserID
                     sdb.Execute(k)
                     r.Title = f.r.Title
                     r.DateStamp = f.r.DateStamp
