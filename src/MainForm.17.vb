@@ -282,6 +282,7 @@ Partial Public Class MainForm
                             ' the 'immune' scans attached to this vaccination are removed with it.
                             sql = "delete from hdScans where refid = " & j.ID & " and userid = " & UserID & " and type = 'immune'"
                             db.Execute(sql)
+                            LastImmuneIndex = -1
                             lvImmune.Items.Remove(lvItem)
                         Next
                         db.CloseConnection()
