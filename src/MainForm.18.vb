@@ -9,27 +9,6 @@ Imports System.IO
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Opens a connection to data.db, the file SysDB opens.
-    ''' </summary>
-    Private Function OpenProfileData() As OleDbConnection
-        Dim cn As New OleDbConnection
-        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-        cn.Open()
-        Return cn
-    End Function
-
-    ''' <summary>
-    ''' A command on cn that takes values, in order, as its ? parameters.
-    ''' </summary>
-    Private Function ProfileCommand(ByVal cn As OleDbConnection, ByVal sql As String, ByVal ParamArray values() As Object) As OleDbCommand
-        Dim cmd As New OleDbCommand(sql, cn)
-        For Each v As Object In values
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        Return cmd
-    End Function
-
 #Region " Profile List "
 
     ''' <summary>
@@ -43,24 +22,24 @@ Partial Public Class MainForm
             ' Kept before the list is cleared, since clearing the selection unloads the profile.
             Dim uid As Integer = UserID
             Dim sel As Integer = -1
-            Dim cn As OleDbConnection = OpenProfileData()
+            Dim db As New SysDB
             Dim r As OleDbDataReader
 
             If uid = -1 Then
-                r = ProfileCommand(cn, "select val_int from hdConfig where [option] = ?", "lastuser").ExecuteReader()
+                r = db.GetParamReader("select val_int from hdConfig where [option] = ?", "lastuser")
                 If r.Read AndAlso Not IsDBNull(r("val_int")) Then uid = Convert.ToInt32(r("val_int"))
                 r.Close()
             End If
 
             cbUserName.Items.Clear()
             cbUserName.Items.Add("<New Profile>")
-            r = ProfileCommand(cn, "select userid, username from hdUsers order by username").ExecuteReader()
+            r = db.GetParamReader("select userid, username from hdUsers order by username")
             While r.Read
                 Dim i As Integer = cbUserName.Items.Add(r("username").ToString())
                 If Convert.ToInt32(r("userid")) = uid Then sel = i
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
 
             If sel <> -1 Then cbUserName.SelectedIndex = sel
         Catch ex As Exception
@@ -75,8 +54,8 @@ Partial Public Class MainForm
 
     Private Sub LoadNameInfo()
         Try
-            Dim cn As OleDbConnection = OpenProfileData()
-            Dim r As OleDbDataReader = ProfileCommand(cn, "select * from hdPersonal where userid = ?", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim r As OleDbDataReader = db.GetParamReader("select * from hdPersonal where userid = ?", UserID)
             If r.Read Then
                 txtFirstName.Text = r("firstname").ToString()
                 txtMiddleName.Text = r("middlename").ToString()
@@ -117,7 +96,7 @@ Partial Public Class MainForm
                 End If
             End If
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Personal Information")
             f.ShowDialog()
@@ -126,12 +105,12 @@ Partial Public Class MainForm
 
     Private Sub SaveNameInfo()
         Try
-            Dim cn As OleDbConnection = OpenProfileData()
-            ProfileCommand(cn, "update hdPersonal set firstname = ?, middlename = ?, lastname = ?, address = ?, phone1 = ?, phone2 = ?, fax = ?, email = ?, birthdate = ?, gender = ?, bloodtype = ?, organdonor = ?, smoker = ?, drinker = ?, race = ?, height = ?, weight = ?, haircolor = ? where userid = ?", _
+            Dim db As New SysDB
+            db.ExecuteParams("update hdPersonal set firstname = ?, middlename = ?, lastname = ?, address = ?, phone1 = ?, phone2 = ?, fax = ?, email = ?, birthdate = ?, gender = ?, bloodtype = ?, organdonor = ?, smoker = ?, drinker = ?, race = ?, height = ?, weight = ?, haircolor = ? where userid = ?", _
                 txtFirstName.Text, txtMiddleName.Text, txtLastName.Text, txtAddress.Text, txtPhone1.Text, txtPhone2.Text, txtFax.Text, txtEmail.Text, _
                 dtBirthDate.Value, cbGender.Text, txtBloodType.Text, chkDonor.Checked, cbSmoker.SelectedIndex = 1, cbDrinker.SelectedIndex = 1, _
-                txtRace.Text, txtHeight.Text, txtWeight.Text, txtHairColor.Text, UserID).ExecuteNonQuery()
-            cn.Close()
+                txtRace.Text, txtHeight.Text, txtWeight.Text, txtHairColor.Text, UserID)
+            db.CloseConnection()
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Personal Information")
             f.ShowDialog()
@@ -140,15 +119,15 @@ Partial Public Class MainForm
 
     Private Sub LoadInsurance()
         Try
-            Dim cn As OleDbConnection = OpenProfileData()
-            Dim r As OleDbDataReader = ProfileCommand(cn, "select notes from hdInsurance where userid = ?", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim r As OleDbDataReader = db.GetParamReader("select notes from hdInsurance where userid = ?", UserID)
             If r.Read Then
                 rtfInsurance.Rtf = r("notes").ToString()
             Else
                 rtfInsurance.Clear()
             End If
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Insurance")
             f.ShowDialog()
@@ -162,11 +141,11 @@ Partial Public Class MainForm
         Try
             ' With no profile loaded there is nothing to save, and no row must be added.
             If UserID <> -1 Then
-                Dim cn As OleDbConnection = OpenProfileData()
-                If ProfileCommand(cn, "update hdInsurance set notes = ? where userid = ?", rtfInsurance.Rtf, UserID).ExecuteNonQuery() = 0 Then
-                    ProfileCommand(cn, "insert into hdInsurance(userid, notes) values(?, ?)", UserID, rtfInsurance.Rtf).ExecuteNonQuery()
+                Dim db As New SysDB
+                If db.ExecuteParams("update hdInsurance set notes = ? where userid = ?", rtfInsurance.Rtf, UserID) = 0 Then
+                    db.ExecuteParams("insert into hdInsurance(userid, notes) values(?, ?)", UserID, rtfInsurance.Rtf)
                 End If
-                cn.Close()
+                db.CloseConnection()
             End If
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Insurance")
@@ -180,8 +159,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub LoadContacts()
         Try
-            Dim cn As OleDbConnection = OpenProfileData()
-            Dim r As OleDbDataReader = ProfileCommand(cn, "select econtact1, ephone1, erelation1, econtact2, ephone2, erelation2, econtact3, ephone3, erelation3, econtact4, ephone4, erelation4, enotes from hdPersonal where userid = ?", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim r As OleDbDataReader = db.GetParamReader("select econtact1, ephone1, erelation1, econtact2, ephone2, erelation2, econtact3, ephone3, erelation3, econtact4, ephone4, erelation4, enotes from hdPersonal where userid = ?", UserID)
             If r.Read Then
                 txtEContact1.Text = r("econtact1").ToString()
                 txtEPhone1.Text = r("ephone1").ToString()
@@ -198,7 +177,7 @@ Partial Public Class MainForm
                 rtfContacts.Rtf = r("enotes").ToString()
             End If
             r.Close()
-            cn.Close()
+            db.CloseConnection()
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Contacts")
             f.ShowDialog()
@@ -207,11 +186,11 @@ Partial Public Class MainForm
 
     Private Sub SaveContacts()
         Try
-            Dim cn As OleDbConnection = OpenProfileData()
-            ProfileCommand(cn, "update hdPersonal set econtact1 = ?, ephone1 = ?, erelation1 = ?, econtact2 = ?, ephone2 = ?, erelation2 = ?, econtact3 = ?, ephone3 = ?, erelation3 = ?, econtact4 = ?, ephone4 = ?, erelation4 = ?, enotes = ? where userid = ?", _
+            Dim db As New SysDB
+            db.ExecuteParams("update hdPersonal set econtact1 = ?, ephone1 = ?, erelation1 = ?, econtact2 = ?, ephone2 = ?, erelation2 = ?, econtact3 = ?, ephone3 = ?, erelation3 = ?, econtact4 = ?, ephone4 = ?, erelation4 = ?, enotes = ? where userid = ?", _
                 txtEContact1.Text, txtEPhone1.Text, txtERel1.Text, txtEContact2.Text, txtEPhone2.Text, txtERel2.Text, _
-                txtEContact3.Text, txtEPhone3.Text, txtERel3.Text, txtEContact4.Text, txtEPhone4.Text, txtERel4.Text, rtfContacts.Rtf, UserID).ExecuteNonQuery()
-            cn.Close()
+                txtEContact3.Text, txtEPhone3.Text, txtERel3.Text, txtEContact4.Text, txtEPhone4.Text, txtERel4.Text, rtfContacts.Rtf, UserID)
+            db.CloseConnection()
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Contacts")
             f.ShowDialog()
@@ -231,13 +210,13 @@ Partial Public Class MainForm
             ' Cleared first, so nothing shown before is saved over a doctor of the new list.
             LastDoctorIndex = -1
             lbDoctorList.Items.Clear()
-            Dim cn As OleDbConnection = OpenProfileData()
-            Dim r As OleDbDataReader = ProfileCommand(cn, "select * from hdDoctor where userid = ? order by id", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim r As OleDbDataReader = db.GetParamReader("select * from hdDoctor where userid = ? order by id", UserID)
             While r.Read
                 lbDoctorList.Items.Add(New DoctorInfo(Convert.ToInt32(r("id")), r("firstname").ToString(), r("middle").ToString(), r("lastname").ToString(), r("title").ToString(), r("creds").ToString(), r("doctype").ToString(), r("practice").ToString(), r("phone").ToString(), r("address").ToString(), r("notes").ToString()))
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
 
             If lbDoctorList.Items.Count = 0 Then
                 DisableDoctor()
@@ -271,10 +250,10 @@ Partial Public Class MainForm
                 d.Phone = txtDocWorkPhone.Text
                 d.Address = txtDocAddress.Text
                 d.Notes = rtfDocNotes.Rtf
-                Dim cn As OleDbConnection = OpenProfileData()
-                ProfileCommand(cn, "update hdDoctor set title = ?, firstname = ?, middle = ?, lastname = ?, creds = ?, doctype = ?, practice = ?, phone = ?, address = ?, notes = ? where id = ? and userid = ?", _
-                    d.Title, d.FirstName, d.MiddleInitial, d.LastName, d.Credentials, d.PracticeType, d.Practice, d.Phone, d.Address, d.Notes, d.ID, UserID).ExecuteNonQuery()
-                cn.Close()
+                Dim db As New SysDB
+                db.ExecuteParams("update hdDoctor set title = ?, firstname = ?, middle = ?, lastname = ?, creds = ?, doctype = ?, practice = ?, phone = ?, address = ?, notes = ? where id = ? and userid = ?", _
+                    d.Title, d.FirstName, d.MiddleInitial, d.LastName, d.Credentials, d.PracticeType, d.Practice, d.Phone, d.Address, d.Notes, d.ID, UserID)
+                db.CloseConnection()
                 ' Putting the doctor back into its slot makes the list show the saved name. The
                 ' flag makes the list's selection handler skip the change this may raise.
                 changingtext = True
@@ -353,8 +332,8 @@ Partial Public Class MainForm
             lbConditions.Items.Clear()
             lbAllergies.Items.Clear()
             rtfHistory.Clear()
-            Dim cn As OleDbConnection = OpenProfileData()
-            Dim r As OleDbDataReader = ProfileCommand(cn, "select id, condition, type, notes from hdConditions where userid = ? order by condition", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim r As OleDbDataReader = db.GetParamReader("select id, condition, type, notes from hdConditions where userid = ? order by condition", UserID)
             While r.Read
                 Dim k As New KnownCondition(Convert.ToInt32(r("id")), r("condition").ToString(), r("type").ToString(), r("notes").ToString())
                 If k.Type = "A" Then
@@ -364,7 +343,7 @@ Partial Public Class MainForm
                 End If
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
 
             If lbConditions.Items.Count > 0 Then
                 lbConditions.SelectedIndex = 0
@@ -397,13 +376,13 @@ Partial Public Class MainForm
             LastSymptomIndex = -1
             cbSymptoms.Items.Clear()
             rtfGalsaLia.Clear()
-            Dim cn As OleDbConnection = OpenProfileData()
-            Dim r As OleDbDataReader = ProfileCommand(cn, "select id, title, datestamp, notes from hdSymptoms where userid = ? order by datestamp", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim r As OleDbDataReader = db.GetParamReader("select id, title, datestamp, notes from hdSymptoms where userid = ? order by datestamp", UserID)
             While r.Read
                 cbSymptoms.Items.Add(New Symptom(Convert.ToInt32(r("id")), r("title").ToString(), Convert.ToDateTime(r("datestamp"), _ci), r("notes").ToString()))
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
             If cbSymptoms.Items.Count > 0 Then cbSymptoms.SelectedIndex = 0
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load GalsaLia!")
@@ -419,9 +398,9 @@ Partial Public Class MainForm
             If cbSymptoms.SelectedIndex <> -1 Then
                 Dim s As Symptom = cbSymptoms.SelectedItem
                 s.Notes = rtfGalsaLia.Rtf
-                Dim cn As OleDbConnection = OpenProfileData()
-                ProfileCommand(cn, "update hdSymptoms set notes = ? where id = ? and userid = ?", s.Notes, s.ID, UserID).ExecuteNonQuery()
-                cn.Close()
+                Dim db As New SysDB
+                db.ExecuteParams("update hdSymptoms set notes = ? where id = ? and userid = ?", s.Notes, s.ID, UserID)
+                db.CloseConnection()
             End If
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save GalsaLia!")
@@ -438,13 +417,13 @@ Partial Public Class MainForm
             LastRecommendIndex = -1
             cbRecommendDate.Items.Clear()
             rtfRecommend.Clear()
-            Dim cn As OleDbConnection = OpenProfileData()
-            Dim r As OleDbDataReader = ProfileCommand(cn, "select id, title, datestamp, notes from hdRecommendations where userid = ? order by datestamp", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim r As OleDbDataReader = db.GetParamReader("select id, title, datestamp, notes from hdRecommendations where userid = ? order by datestamp", UserID)
             While r.Read
                 cbRecommendDate.Items.Add(New Recommendation(Convert.ToInt32(r("id")), r("title").ToString(), Convert.ToDateTime(r("datestamp"), _ci), r("notes").ToString()))
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
             If cbRecommendDate.Items.Count > 0 Then cbRecommendDate.SelectedIndex = 0
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Load Recommendations")
@@ -462,9 +441,9 @@ Partial Public Class MainForm
     Private Sub SaveRecommend(ByVal r As Recommendation)
         Try
             r.Notes = rtfRecommend.Rtf
-            Dim cn As OleDbConnection = OpenProfileData()
-            ProfileCommand(cn, "update hdRecommendations set notes = ? where id = ? and userid = ?", r.Notes, r.ID, UserID).ExecuteNonQuery()
-            cn.Close()
+            Dim db As New SysDB
+            db.ExecuteParams("update hdRecommendations set notes = ? where id = ? and userid = ?", r.Notes, r.ID, UserID)
+            db.CloseConnection()
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Recommendation")
             f.ShowDialog()
@@ -483,13 +462,13 @@ Partial Public Class MainForm
         Try
             LastPrescIndex = -1
             lbPrescriptions.Items.Clear()
-            Dim cn As OleDbConnection = OpenProfileData()
-            Dim r As OleDbDataReader = ProfileCommand(cn, "select * from hdPrescriptions where userid = ? order by drugname", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim r As OleDbDataReader = db.GetParamReader("select * from hdPrescriptions where userid = ? order by drugname", UserID)
             While r.Read
                 lbPrescriptions.Items.Add(New Prescription(Convert.ToInt32(r("id")), r("drugname").ToString(), r("drname").ToString(), r("drugstore").ToString(), r("prescno").ToString(), r("amount").ToString(), CInt(Val(r("unit").ToString())), r("directions").ToString(), Not IsDBNull(r("current")) AndAlso Convert.ToBoolean(r("current")), r("sideeffects").ToString()))
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
             If lbPrescriptions.Items.Count > 0 Then lbPrescriptions.SelectedIndex = 0
             ' Shown here unless the list's selection handler has shown it already.
             If LastPrescIndex = -1 Then ShowPresc(lbPrescriptions.SelectedItem)
@@ -515,10 +494,10 @@ Partial Public Class MainForm
                 p.Directions = txtDirections.Text
                 p.SideEffects = txtSideEffects.Text
                 p.Current = chkCurrent.Checked
-                Dim cn As OleDbConnection = OpenProfileData()
-                ProfileCommand(cn, "update hdPrescriptions set drugname = ?, drname = ?, drugstore = ?, prescno = ?, amount = ?, unit = ?, directions = ?, sideeffects = ?, [current] = ? where id = ? and userid = ?", _
-                    p.PrescriptionName, p.DoctorName, p.DoctorPhone, p.PrescriptionNumber, p.Amount, p.Unit, p.Directions, p.SideEffects, p.Current, p.ID, UserID).ExecuteNonQuery()
-                cn.Close()
+                Dim db As New SysDB
+                db.ExecuteParams("update hdPrescriptions set drugname = ?, drname = ?, drugstore = ?, prescno = ?, amount = ?, unit = ?, directions = ?, sideeffects = ?, [current] = ? where id = ? and userid = ?", _
+                    p.PrescriptionName, p.DoctorName, p.DoctorPhone, p.PrescriptionNumber, p.Amount, p.Unit, p.Directions, p.SideEffects, p.Current, p.ID, UserID)
+                db.CloseConnection()
             End If
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Prescription")
@@ -556,13 +535,13 @@ Partial Public Class MainForm
         Try
             LastSuppIndex = -1
             lbSupplements.Items.Clear()
-            Dim cn As OleDbConnection = OpenProfileData()
-            Dim r As OleDbDataReader = ProfileCommand(cn, "select * from hdSupplements where userid = ? order by vitamin", UserID).ExecuteReader()
+            Dim db As New SysDB
+            Dim r As OleDbDataReader = db.GetParamReader("select * from hdSupplements where userid = ? order by vitamin", UserID)
             While r.Read
                 lbSupplements.Items.Add(New Supplement(Convert.ToInt32(r("id")), r("vitamin").ToString(), r("dosage").ToString(), CInt(Val(r("frequency").ToString())), r("directions").ToString(), Not IsDBNull(r("current")) AndAlso Convert.ToBoolean(r("current"))))
             End While
             r.Close()
-            cn.Close()
+            db.CloseConnection()
             If lbSupplements.Items.Count > 0 Then lbSupplements.SelectedIndex = 0
             ' Shown here unless the list's selection handler has shown it already.
             If LastSuppIndex = -1 Then ShowSupp(lbSupplements.SelectedItem)
@@ -584,10 +563,10 @@ Partial Public Class MainForm
                 s.Frequency = CInt(udSuppFreq.Value)
                 s.Directions = txtSuppDir.Text
                 s.Current = chkSuppCurrent.Checked
-                Dim cn As OleDbConnection = OpenProfileData()
-                ProfileCommand(cn, "update hdSupplements set vitamin = ?, dosage = ?, frequency = ?, directions = ?, [current] = ? where id = ? and userid = ?", _
-                    s.SupplementName, s.Dosage, s.Frequency, s.Directions, s.Current, s.ID, UserID).ExecuteNonQuery()
-                cn.Close()
+                Dim db As New SysDB
+                db.ExecuteParams("update hdSupplements set vitamin = ?, dosage = ?, frequency = ?, directions = ?, [current] = ? where id = ? and userid = ?", _
+                    s.SupplementName, s.Dosage, s.Frequency, s.Directions, s.Current, s.ID, UserID)
+                db.CloseConnection()
             End If
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Supplement")

@@ -103,20 +103,23 @@ Public Class SysDB
 
     ''' <summary>
     ''' For new SQL: as Execute, with each ? in sql taking the next of values as a parameter.
+    ''' Returns the number of rows affected, or -1 when an error was shown.
     ''' </summary>
-    Public Sub ExecuteParams(ByVal sql As String, ByVal ParamArray values() As Object)
+    Public Function ExecuteParams(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
         Try
             Dim cnd As New OleDbConnection
             cnd.ConnectionString = cn.ConnectionString
             cnd.Open()
-            ParamCommand(sql, cnd, values).ExecuteNonQuery()
+            Dim n As Integer = ParamCommand(sql, cnd, values).ExecuteNonQuery()
             cnd.Close()
             cnd.Dispose()
+            Return n
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, sql)
             ef.ShowDialog()
+            Return -1
         End Try
-    End Sub
+    End Function
 
     Private Function ParamCommand(ByVal sql As String, ByVal conn As OleDbConnection, ByVal values() As Object) As OleDbCommand
         Dim cmd As New OleDbCommand(sql, conn)
