@@ -34,7 +34,8 @@ Public Class ResourceTests
         Dim mf As GalsaLia.MainForm = StartMain()
         Assert.True(mf.ImageList1.Images.Count >= 23)
         Dim behind As Integer = CType(GetField(mf, "containercolor"), Color).ToArgb()
-        Using bmp As New Bitmap(mf.PictureBox1.Width, mf.PictureBox1.Height), g As Graphics = Graphics.FromImage(bmp)
+        ' The icons are drawn at fixed points, down to y 664, whatever size the font scales the box to.
+        Using bmp As New Bitmap(mf.PictureBox1.Width, Math.Max(mf.PictureBox1.Height, 680)), g As Graphics = Graphics.FromImage(bmp)
             CallPrivate(mf, "PictureBox1_Paint", mf.PictureBox1, New PaintEventArgs(g, mf.PictureBox1.ClientRectangle))
             For Each y As Integer In {44, 68, 92, 116, 140, 164, 188, 260, 284, 308, 332, 356, 380, 404, 476, 500, 524, 548, 624, 648}
                 Assert.NotEqual(behind, bmp.GetPixel(28, y + 8).ToArgb())
