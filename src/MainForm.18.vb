@@ -81,7 +81,7 @@ Partial Public Class MainForm
                 ' The photo is drawn 136 high at its own proportions, as a newly chosen one is.
                 Dim img As String = r("photo").ToString()
                 If img <> "" And File.Exists(WorkingFolder & "\" & img) Then
-                    Dim bm As New Bitmap(WorkingFolder & "\" & img)
+                    Dim bm As New Bitmap(WorkingFolder & "/" & img)
                     Dim bm2 As New Bitmap(CInt(bm.Width / bm.Height * 136), 136)
                     Dim g As Graphics = Graphics.FromImage(bm2)
                     g.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
