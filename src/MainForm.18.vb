@@ -398,9 +398,7 @@ Partial Public Class MainForm
             If cbSymptoms.SelectedIndex <> -1 Then
                 Dim s As Symptom = cbSymptoms.SelectedItem
                 s.Notes = rtfGalsaLia.Rtf
-                Dim db As New SysDB
-                db.ExecuteParams("update hdSymptoms set notes = ? where id = ? and userid = ?", s.Notes, s.ID, UserID)
-                db.CloseConnection()
+                StoreNotes("hdSymptoms", s.ID, s.Notes)
             End If
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save GalsaLia!")
@@ -441,9 +439,7 @@ Partial Public Class MainForm
     Private Sub SaveRecommend(ByVal r As Recommendation)
         Try
             r.Notes = rtfRecommend.Rtf
-            Dim db As New SysDB
-            db.ExecuteParams("update hdRecommendations set notes = ? where id = ? and userid = ?", r.Notes, r.ID, UserID)
-            db.CloseConnection()
+            StoreNotes("hdRecommendations", r.ID, r.Notes)
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Recommendation")
             f.ShowDialog()

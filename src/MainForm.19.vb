@@ -105,9 +105,7 @@ Partial Public Class MainForm
         Try
             If cbEyeExamDate.SelectedIndex <> -1 Then
                 Dim s As Symptom = cbEyeExamDate.SelectedItem
-                Dim db As New SysDB
-                db.ExecuteParams("update hdOptometry set notes = ? where id = ? and userid = ?", rtfEye.Rtf, s.ID, UserID)
-                db.CloseConnection()
+                StoreNotes("hdOptometry", s.ID, rtfEye.Rtf)
             End If
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Eye Exam")
@@ -194,9 +192,7 @@ Partial Public Class MainForm
         Try
             If cbResearchTitle.SelectedIndex <> -1 Then
                 Dim r As ResearchItem = cbResearchTitle.SelectedItem
-                Dim db As New SysDB
-                db.ExecuteParams("update hdResearch set notes = ? where id = ? and userid = ?", rtfResearch.Rtf, r.ID, UserID)
-                db.CloseConnection()
+                StoreNotes("hdResearch", r.ID, rtfResearch.Rtf)
             End If
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Research")
@@ -385,9 +381,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub SaveImmunizations(ByVal j As ImmuneRecord)
         Try
-            Dim db As New SysDB
-            db.ExecuteParams("update hdImmunizations set notes = ? where id = ? and userid = ?", rtfImmune.Rtf, j.ID, UserID)
-            db.CloseConnection()
+            StoreNotes("hdImmunizations", j.ID, rtfImmune.Rtf)
         Catch ex As Exception
             Dim f As New ErrorForm(ex, "Save Vaccination")
             f.ShowDialog()

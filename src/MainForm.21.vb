@@ -242,6 +242,15 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
+    ''' Stores notes as the notes of row id of table for this profile.
+    ''' </summary>
+    Private Sub StoreNotes(ByVal table As String, ByVal id As Integer, ByVal notes As String)
+        Dim db As New SysDB
+        db.ExecuteParams("update " & table & " set notes = ? where id = ? and userid = ?", notes, id, UserID)
+        db.CloseConnection()
+    End Sub
+
+    ''' <summary>
     ''' AddCondition stores the new condition (type V) or allergy (type A). It is then listed and
     ''' selected, and the list's handler shows its notes.
     ''' </summary>
@@ -334,11 +343,7 @@ Partial Public Class MainForm
     ''' then the entry selected in combo is shown and lastindex follows the selection.
     ''' </summary>
     Private Sub ChangeNotesEntry(ByVal table As String, ByVal combo As ComboBox, ByVal rtf As KeyotiRichTextBoxEx, ByRef lastindex As Integer)
-        If lastindex >= 0 Then
-            Dim db As New SysDB
-            db.ExecuteParams("update " & table & " set notes = ? where id = ? and userid = ?", rtf.Rtf, combo.Items(lastindex).ID, UserID)
-            db.CloseConnection()
-        End If
+        If lastindex >= 0 Then StoreNotes(table, combo.Items(lastindex).ID, rtf.Rtf)
         If combo.SelectedIndex <> -1 Then rtf.Rtf = StoredNotes(table, combo.SelectedItem.ID)
         lastindex = combo.SelectedIndex
     End Sub
