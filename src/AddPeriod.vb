@@ -21,8 +21,8 @@ Public Class AddPeriod
     ''' </summary>
     Private lastdetailindex As Integer = -1
     ''' <summary>
-    ''' Set just before a list item is replaced, so the SelectedIndexChanged handler skips saving on
-    ''' that change. The handler clears it again every time.
+    ''' Set while a list item is replaced, so a SelectedIndexChanged raised by that change skips
+    ''' saving. It is cleared right after, and by the handler every time.
     ''' </summary>
     Private changing As Boolean = False
 
@@ -185,6 +185,7 @@ Public Class AddPeriod
                 changing = True
                 ' The item is reassigned so the list redraws its text with the saved values.
                 lbDetail.Items.Item(lbDetail.SelectedIndex) = pd
+                changing = False
             End If
             db.CloseConnection()
             UpdateMain()
@@ -269,7 +270,7 @@ Public Class AddPeriod
         If Not pd Is Nothing Then
             DateTimePicker3.Value = pd.CurrentDate
             ComboBox1.Text = pd.Flow
-            udChanges.Text = CStr(pd.Changes)
+            udChanges.Value = pd.Changes
             rtfNotes.Rtf = pd.Notes
         End If
     End Sub

@@ -411,6 +411,12 @@ Public Class KeyotiRichTextBoxEx
         Marshal.StructureToPtr(cf, wpar, False)
 
         Dim res = SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, wpar)
+        ' Where the message is not answered (Mono answers 0), bold, italic and underline are set
+        ' through SelectionFont: their CFM_/CFE_ bits match FontStyle's.
+        Dim styleBits As Integer = mask And (CFM_BOLD Or CFM_ITALIC Or CFM_UNDERLINE)
+        If res = 0 AndAlso styleBits <> 0 AndAlso SelectionFont IsNot Nothing Then
+            SelectionFont = New Font(SelectionFont, CType((SelectionFont.Style And Not styleBits) Or (effect And styleBits), FontStyle))
+        End If
         If res = 0 Then
             Return True
         Else

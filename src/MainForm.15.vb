@@ -87,7 +87,7 @@ Partial Public Class MainForm
             ' Reminders are found through their appointments' ids, so this has to run before
             ' hdAppointments is emptied below. After that the subquery would match nothing and the
             ' reminders would stay behind.
-            query = "delete from hdReminders where id in (select id from hdAppointments where userid = " & uid & ")"
+            query = "delete from hdReminders where apptid in (select id from hdAppointments where userid = " & uid & ")"
             sq.Execute(query)
         End If
         reader.Close()

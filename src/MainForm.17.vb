@@ -324,7 +324,6 @@ Partial Public Class MainForm
                     lvRow.Tag = j
                     lvRow.Text = j.Vaccination
                     lvRow.SubItems(1).Text = j.DateStamp.ToShortDateString
-                    lvImmune.Items.Item(lvImmune.SelectedIndices(0)) = lvRow
                 End If
                 ' Runs even when the dialog was cancelled.
                 LoadImmunizations()

@@ -54,14 +54,24 @@ Partial Public Class MainForm
     ''' The contact mail addresses on the Help and Free Book panels open a new message.
     ''' </summary>
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked, LinkLabel7.LinkClicked
-        Process.Start("mailto:" & CType(sender, LinkLabel).Text)
+        Try
+            Process.Start("mailto:" & CType(sender, LinkLabel).Text)
+        Catch ex As Exception
+            Dim f As New ErrorForm(ex, "Open Mail Link")
+            f.ShowDialog()
+        End Try
     End Sub
 
     ''' <summary>
     ''' The web addresses beside them open in the browser.
     ''' </summary>
     Private Sub LinkLabel2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked, LinkLabel6.LinkClicked
-        Process.Start(CType(sender, LinkLabel).Text)
+        Try
+            Process.Start(CType(sender, LinkLabel).Text)
+        Catch ex As Exception
+            Dim f As New ErrorForm(ex, "Open Web Link")
+            f.ShowDialog()
+        End Try
     End Sub
 
 #End Region

@@ -587,6 +587,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ChangeRecommend()
+        If cbRecommendDate.SelectedIndex < 0 Then Return
         Try
             Dim r As Recommendation
             r = cbRecommendDate.SelectedItem

@@ -173,13 +173,14 @@ Partial Public Class MainForm
         If box Is txtPrescName Then
             Dim prn As Prescription = lbPrescriptions.SelectedItem
             If Not prn Is Nothing Then
-                ' changingtext is set before the selected object is changed, to mark that the
-                ' change comes from editing this text box.
+                ' changingtext is set while the selected object is changed and put back, to mark
+                ' that the change comes from editing this text box.
                 changingtext = True
                 prn.PrescriptionName = box.Text
                 ' Assigning the item back makes the list box redraw its text from the changed
                 ' object.
                 lbPrescriptions.Items(lbPrescriptions.SelectedIndex) = prn ' Shows updated text in list box
+                changingtext = False
             End If
         End If
         If box Is txtSuppName Then
@@ -188,6 +189,7 @@ Partial Public Class MainForm
                 changingtext = True
                 sup.SupplementName = box.Text
                 lbSupplements.Items(lbSupplements.SelectedIndex) = sup ' Shows updated text in list box
+                changingtext = False
             End If
         End If
         If box Is txtDocFName Or box Is txtDocMName Or box Is txtDocLName Or box Is txtCredentials Then
@@ -207,6 +209,7 @@ Partial Public Class MainForm
                     Case "txtCredentials"
                         doc.Credentials = box.Text
                 End Select
+                changingtext = False
             End If
         End If
     End Sub

@@ -188,7 +188,9 @@ Public Class RichTextBoxEx
     ''' <summary>
     ''' Lays out one page of text on the printer's device context, from charFrom to charTo (-1 means
     ''' to the end). Returns the index of the first character that did not fit, so the caller passes
-    ''' it as charFrom for the next page.
+    ''' it as charFrom for the next page. Where EM_FORMATRANGE makes no progress (Mono answers
+    ''' SendMessage with 0), the range's plain text is laid out line under line in the control's
+    ''' Font with System.Drawing instead, within the same margins.
     ''' </summary>
     Public Function FormatRange(ByVal measureOnly As Boolean, ByVal e As PrintPageEventArgs, ByVal charFrom As Integer, ByVal charTo As Integer, ByVal toppos As Integer) As Integer
 
@@ -258,6 +260,30 @@ Public Class RichTextBoxEx
 
         ' Release the device context
         e.Graphics.ReleaseHdc(hdc)
+
+        If res <= charFrom Then
+            Dim plain As String = Text
+            Dim last As Integer = If(charTo < 0 OrElse charTo > plain.Length, plain.Length, charTo)
+            Dim lineHeight As Single = Font.GetHeight(e.Graphics)
+            Dim y As Single = CSng(rc.top / 14.4) ' the top worked out above, back from twips
+            res = charFrom
+            Using brush As New SolidBrush(ForeColor)
+                Do While res < last AndAlso y + lineHeight <= e.MarginBounds.Bottom
+                    ' A line ends at a line break, or at the last space (else character) that fits
+                    ' between the margins.
+                    Dim lineEnd As Integer = plain.IndexOf(ControlChars.Lf, res, last - res)
+                    If lineEnd < 0 Then lineEnd = last
+                    Do While lineEnd > res + 1 AndAlso e.Graphics.MeasureString(plain.Substring(res, lineEnd - res), Font).Width > e.MarginBounds.Width
+                        Dim space As Integer = plain.LastIndexOf(" "c, lineEnd - 1, lineEnd - res - 1)
+                        lineEnd = If(space > res, space, lineEnd - 1)
+                    Loop
+                    If Not measureOnly Then e.Graphics.DrawString(plain.Substring(res, lineEnd - res), Font, brush, e.MarginBounds.Left, y)
+                    res = lineEnd
+                    If res < last AndAlso (plain(res) = ControlChars.Lf OrElse plain(res) = " "c) Then res += 1
+                    y += lineHeight
+                Loop
+            End Using
+        End If
 
         Return res
     End Function

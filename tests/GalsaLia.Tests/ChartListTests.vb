@@ -125,6 +125,48 @@ Public Class ChartListTests
         mf.Close()
     End Sub
 
+    ' Two entries added in a row keep their own flow and pads, and Details… shows and keeps them.
+    <Fact>
+    Public Sub PeriodEntriesKeepTheirFlowAndPads()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        ShowChart(mf, "Menstrual Cycle Chart")
+        Answering(Sub(f)
+                      Dim p As GalsaLia.AddPeriod = f
+                      For Each entry In {Tuple.Create("Heavy", 4), Tuple.Create("Light", 2)}
+                          p.Button3.PerformClick()
+                          p.ComboBox1.Text = entry.Item1
+                          p.udChanges.Value = entry.Item2
+                      Next
+                      p.Button1.PerformClick()
+                  End Sub, Sub() mf.btnAddPeriod.PerformClick())
+        Dim stored = Function()
+                         Dim rows As New List(Of String)
+                         Dim db As New GalsaLia.SysDB
+                         Dim r = db.GetReader("select flow, changes from hdMenstrualCycle order by id")
+                         While r.Read()
+                             rows.Add(r("flow").ToString() & "|" & r("changes").ToString())
+                         End While
+                         r.Close()
+                         db.CloseConnection()
+                         Return rows.ToArray()
+                     End Function
+        Assert.Equal({"Heavy|4", "Light|2"}, stored())
+
+        mf.lvPeriod.Items(0).Selected = True
+        Dim shown As Decimal = -1
+        Answering(Sub(f)
+                      Dim p As GalsaLia.AddPeriod = f
+                      p.lbDetail.SelectedIndex = 0
+                      shown = p.udChanges.Value
+                      p.Button1.PerformClick()
+                  End Sub, Sub() mf.btnEditPeriod.PerformClick())
+        Assert.Equal(4D, shown)
+        Assert.Equal({"Heavy|4", "Light|2"}, stored())
+        mf.Close()
+    End Sub
+
     ' The blood-pressure data print takes the readings in the range the print button stores
     ' (dtPainData1 up to, not including, dtPainData2), newest first.
     <Fact>

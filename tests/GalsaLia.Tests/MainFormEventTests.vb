@@ -1,5 +1,5 @@
-' The main window's handlers of issue 9: the links, the note toolbars, the edit menu, each list's
-' New/Remove/select, and the three mended slips.
+' The main window's handlers: the links, the note toolbars, the edit menu, each list's
+' New/Remove/select, and the slips mended in them.
 Public Class MainFormEventTests
 
     ''' <summary>The main window on fresh data, with the new profile "Ana" loaded.</summary>
@@ -86,9 +86,9 @@ Public Class MainFormEventTests
     End Sub
 
     ''' <summary>
-    ''' The rich edit answers bold and highlight under Win32 only (SendMessage does nothing under
-    ''' Mono), so the alignment shows the toolbar reaching its box; the highlight menu must find the
-    ''' box of the panel its link opened.
+    ''' Each toolbar aligns and bolds the text of its own box (bold through SelectionFont where
+    ''' SendMessage is not answered, as under Mono); the highlight menu must find the box of the
+    ''' panel its link opened.
     ''' </summary>
     <Fact>
     Public Sub EachToolbarFormatsItsOwnNoteBox()
@@ -101,6 +101,9 @@ Public Class MainFormEventTests
             Dim center As ToolBarButton = bars(i).Buttons.Cast(Of ToolBarButton)().First(Function(b) "center".Equals(b.Tag))
             CallPrivate(bars(i), "OnButtonClick", New ToolBarButtonClickEventArgs(center))
             Assert.Equal(HorizontalAlignment.Center, boxes(i).SelectionAlignment)
+            Dim bold As ToolBarButton = bars(i).Buttons.Cast(Of ToolBarButton)().First(Function(b) "bold".Equals(b.Tag))
+            CallPrivate(bars(i), "OnButtonClick", New ToolBarButtonClickEventArgs(bold))
+            Assert.True(boxes(i).SelectionFont.Bold, bars(i).Name)
         Next
         Click(mf.LinkImmune)
         mf.HLYellow.PerformClick()
@@ -185,6 +188,27 @@ Public Class MainFormEventTests
         Answer(Sub() mf.Button9.PerformClick())
         Assert.Empty(Stored("select vitamin as v from hdSupplements"))
         Assert.Equal("", mf.txtSuppName.Text)
+        Answer(Sub() mf.Close())
+    End Sub
+
+    ''' <summary>
+    ''' A name typed into a new prescription or supplement and left (Leave puts the item back into
+    ''' its list) stays with that entry when New makes the next one.
+    ''' </summary>
+    <Fact>
+    Public Sub EachNewEntryKeepsTheNameTypedIntoIt()
+        Dim mf As GalsaLia.MainForm = Started()
+        For Each p In {New With {.link = mf.LinkPrescriptions, .add = mf.btnNewPrescription, .box = mf.txtPrescName, .sql = "select drugname as v from hdPrescriptions order by id"},
+                       New With {.link = mf.LinkSupp, .add = mf.Button7, .box = mf.txtSuppName, .sql = "select vitamin as v from hdSupplements order by id"}}
+            Click(p.link)
+            For Each name As String In {"Aspirin", "Zinc"}
+                Answer(Sub() p.add.PerformClick())
+                p.box.Text = name
+                CallPrivate(p.box, "OnLeave", EventArgs.Empty)
+            Next
+            Click(mf.LinkName)
+            Assert.Equal({"Aspirin", "Zinc"}, Stored(p.sql))
+        Next
         Answer(Sub() mf.Close())
     End Sub
 
@@ -298,6 +322,46 @@ Public Class MainFormEventTests
         mf.rtfImmune.Text = "given at school"
         Answer(Sub() mf.btnAddImmunization.PerformClick(), Sub(f) Titled(f, "Tetanus"))
         Assert.Contains("given at school", Stored("select notes as v from hdImmunizations")(0))
+        Answer(Sub() mf.Close())
+    End Sub
+
+    ''' <summary>
+    ''' Removing the shown recommendation shows the other's notes, and renaming a vaccination the
+    ''' new name, with no error window (Answer fails on one).
+    ''' </summary>
+    <Fact>
+    Public Sub RecommendationRemovesAndVaccinationRenamesCleanly()
+        Dim mf As GalsaLia.MainForm = Started()
+        Click(mf.LinkRecommend)
+        Answer(Sub() mf.btnNewRecommend.PerformClick(), Sub(f) Titled(f, "Check-up"))
+        mf.rtfRecommend.Text = "rest a week"
+        Answer(Sub() mf.btnNewRecommend.PerformClick(), Sub(f) Titled(f, "Follow-up"))
+        Answer(Sub() mf.btnRemoveRecommend.PerformClick())
+        Assert.Equal({"Check-up"}, Stored("select title as v from hdRecommendations"))
+        Assert.Equal("rest a week", mf.rtfRecommend.Text.Trim())
+
+        Click(mf.LinkImmune)
+        Answer(Sub() mf.btnAddImmunization.PerformClick(), Sub(f) Titled(f, "Tetanus"))
+        mf.lvImmune.Items(0).Selected = True
+        Answer(Sub() mf.btnEditImmunization.PerformClick(), Sub(f) Titled(f, "Tetanus booster"))
+        Assert.Equal("Tetanus booster", mf.lvImmune.Items(0).Text)
+        Answer(Sub() mf.Close())
+    End Sub
+
+    ''' <summary>With no URL handler on the PATH, a web or mail link shows the error window and the program goes on.</summary>
+    <Fact>
+    Public Sub LinkWithNoUrlHandlerLeavesTheProgramRunning()
+        Dim mf As GalsaLia.MainForm = Started()
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName)
+        Try
+            For Each link As LinkLabel In {mf.LinkLabel1, mf.LinkLabel2}
+                Dim seen As List(Of Form) = Dismissing(Sub() CallPrivate(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))
+                Assert.Equal({"ErrorForm"}, seen.Select(Function(f) f.GetType().Name).ToArray())
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+        End Try
         Answer(Sub() mf.Close())
     End Sub
 

@@ -66,6 +66,35 @@ Public Class ProfilePanelTests
     End Sub
 
     <Fact>
+    Public Sub DeletingAProfileTakesItsOwnRemindersOnly()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        Dim ana As Integer = GetField(mf, "UserID")
+        NewProfile(mf, "Bo")
+        Dim bo As Integer = GetField(mf, "UserID")
+        ' Bo's appointment comes first, so its id equals the id of Ana's first reminder.
+        Dim db As New GalsaLia.SysDB
+        For Each userid As Integer In {bo, ana, ana}
+            db.ExecuteParams("insert into hdAppointments(userid, subject) values(?, ?)", userid, "Checkup")
+        Next
+        For Each apptid As Integer In {2, 3, 1}
+            db.ExecuteParams("insert into hdReminders(apptid, remindmins, original) values(?, ?, ?)", apptid, 15, 15)
+        Next
+
+        Assert.Equal(2, Answering(Sub(f) f.DialogResult = DialogResult.Yes, Sub() CallPrivate(mf, "BeginDeleteProfile")).Count)
+        Dim left As New List(Of Integer)
+        Dim r = db.GetReader("select apptid from hdReminders order by apptid")
+        While r.Read()
+            left.Add(Convert.ToInt32(r("apptid")))
+        End While
+        r.Close()
+        db.CloseConnection()
+        Assert.Equal({2, 3}, left.ToArray())
+        Quietly(Sub() mf.Close())
+    End Sub
+
+    <Fact>
     Public Sub NamePanelKeepsPersonalDetails()
         Keeps(Function(m) m.pnlName,
               Sub(m)

@@ -1,0 +1,57 @@
+' The report printed from the Print panel, whose notes go through the rich edit's FormatRange.
+Public Class PrintTests
+
+    ''' <summary>True when some pixel of the rows from top to bottom is dark: text was drawn there.</summary>
+    Private Shared Function Inked(ByVal page As Bitmap, ByVal top As Integer, ByVal bottom As Integer) As Boolean
+        For y As Integer = top To bottom
+            For x As Integer = 100 To 749
+                If page.GetPixel(x, y).GetBrightness() < 0.5 Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Every section ticked: the program's own page handlers, driven on bitmaps, end within a few
+    ''' pages, and the insurance notes are drawn below the section's heading.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportEndsAndCarriesTheNotes()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        ' The personal and contact sections print what these panels saved.
+        CallPrivate(mf, "ShowPanel", mf.pnlName)
+        CallPrivate(mf, "ShowPanel", mf.pnlContacts)
+        CallPrivate(mf, "ShowPanel", mf.pnlInsurance)
+        mf.rtfInsurance.Text = "Member 4471 of the Blue Plan"
+        CallPrivate(mf, "ShowPanel", mf.pnlPrint)
+
+        Dim pages As Integer = 0
+        Dim notesInked As Boolean = False
+        Dim seen As List(Of Form) = Dismissing(
+            Sub()
+                CallPrivate(mf, "PrintDoc_BeginPrint", mf.PrintDoc, New System.Drawing.Printing.PrintEventArgs())
+                Dim more As Boolean = True
+                Do While more AndAlso pages < 40
+                    Using b As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(b)
+                        g.Clear(Color.White)
+                        Dim sections As ArrayList = GetField(mf, "prnarraylist")
+                        Dim pos As Integer = GetField(mf, "printpos")
+                        Dim insurance As Boolean = Not GetField(mf, "printcover") AndAlso pos < sections.Count AndAlso CInt(sections(pos)) = 1
+                        Dim args As New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing)
+                        CallPrivate(mf, "PrintDoc_PrintPage", mf.PrintDoc, args)
+                        ' The heading takes 68 units from the top margin; the notes start below it.
+                        If insurance Then notesInked = notesInked OrElse Inked(b, 168, 230)
+                        more = args.HasMorePages
+                        pages += 1
+                    End Using
+                Loop
+            End Sub)
+        Assert.Empty(seen.Select(Function(f) f.GetType().Name))
+        Assert.InRange(pages, 2, 20)
+        Assert.True(notesInked)
+        Dismissing(Sub() mf.Close())
+    End Sub
+
+End Class
