@@ -223,8 +223,8 @@ Partial Public Class MainForm
                 btnRemoveDoctor.Enabled = False
             Else
                 lbDoctorList.SelectedIndex = 0
-                ' The list's selection handler shows the doctor, unless a pending changingtext
-                ' made it skip this change.
+                ' The list's selection handler shows the doctor; where it did not run (the
+                ' selection was already 0), the doctor is shown here.
                 If LastDoctorIndex = -1 Then SaveDoctorItem()
             End If
         Catch ex As Exception
