@@ -141,18 +141,7 @@ Public Class ChartListTests
                       Next
                       p.Button1.PerformClick()
                   End Sub, Sub() mf.btnAddPeriod.PerformClick())
-        Dim stored = Function()
-                         Dim rows As New List(Of String)
-                         Dim db As New GalsaLia.SysDB
-                         Dim r = db.GetReader("select flow, changes from hdMenstrualCycle order by id")
-                         While r.Read()
-                             rows.Add(r("flow").ToString() & "|" & r("changes").ToString())
-                         End While
-                         r.Close()
-                         db.CloseConnection()
-                         Return rows.ToArray()
-                     End Function
-        Assert.Equal({"Heavy|4", "Light|2"}, stored())
+        Assert.Equal({"Heavy|4", "Light|2"}, Stored("select flow || '|' || changes as v from hdMenstrualCycle order by id"))
 
         mf.lvPeriod.Items(0).Selected = True
         Dim shown As Decimal = -1
@@ -163,7 +152,7 @@ Public Class ChartListTests
                       p.Button1.PerformClick()
                   End Sub, Sub() mf.btnEditPeriod.PerformClick())
         Assert.Equal(4D, shown)
-        Assert.Equal({"Heavy|4", "Light|2"}, stored())
+        Assert.Equal({"Heavy|4", "Light|2"}, Stored("select flow || '|' || changes as v from hdMenstrualCycle order by id"))
         mf.Close()
     End Sub
 

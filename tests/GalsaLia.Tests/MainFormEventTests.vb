@@ -41,19 +41,6 @@ Public Class MainFormEventTests
         Answer(Sub() CallPrivate(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))
     End Sub
 
-    ''' <summary>The values of one column (named v) of the rows sql selects.</summary>
-    Private Shared Function Stored(ByVal sql As String) As String()
-        Dim db As New GalsaLia.SysDB
-        Dim r As Object = db.GetReader(sql)
-        Dim rows As New List(Of String)
-        While r.Read()
-            rows.Add(r("v").ToString())
-        End While
-        r.Close()
-        db.CloseConnection()
-        Return rows.ToArray()
-    End Function
-
     Private Shared Function Items(ByVal list As Object) As String()
         Return CType(list.Items, IEnumerable).Cast(Of Object)().Select(Function(i) i.ToString()).ToArray()
     End Function

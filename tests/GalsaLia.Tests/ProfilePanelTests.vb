@@ -83,14 +83,7 @@ Public Class ProfilePanelTests
         Next
 
         Assert.Equal(2, Answering(Sub(f) f.DialogResult = DialogResult.Yes, Sub() CallPrivate(mf, "BeginDeleteProfile")).Count)
-        Dim left As New List(Of Integer)
-        Dim r = db.GetReader("select apptid from hdReminders order by apptid")
-        While r.Read()
-            left.Add(Convert.ToInt32(r("apptid")))
-        End While
-        r.Close()
-        db.CloseConnection()
-        Assert.Equal({2, 3}, left.ToArray())
+        Assert.Equal({"2", "3"}, Stored("select apptid as v from hdReminders order by apptid"))
         Quietly(Sub() mf.Close())
     End Sub
 

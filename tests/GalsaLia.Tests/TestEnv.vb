@@ -94,6 +94,19 @@ Public Module TestEnv
         Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
     End Function
 
+    ''' <summary>The values of one column (named v) of the rows sql selects.</summary>
+    Public Function Stored(ByVal sql As String) As String()
+        Dim db As New GalsaLia.SysDB
+        Dim r As Object = db.GetReader(sql)
+        Dim rows As New List(Of String)
+        While r.Read()
+            rows.Add(r("v").ToString())
+        End While
+        r.Close()
+        db.CloseConnection()
+        Return rows.ToArray()
+    End Function
+
     ''' <summary>Lets the window's queued events run.</summary>
     Public Sub Pump()
         For i As Integer = 1 To 5
