@@ -307,7 +307,7 @@ Public Class AddAppointment
                 Me.TextBox1.Text.Replace("'", "''") & _
                 "', doctorid = " & doc.ID & _
                 ", datestamp = " & _
-                "#" & Me.dtApptTime.Value & "# " & _
+                "#" & Me.dtApptTime.Value.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "# " & _
                 "where userid = " & m_UserID & _
                 " and id = " & m_ApptID
             dbAppt.Execute(strSQL)
@@ -612,30 +612,36 @@ Public Class AddAppointment
             ' The image is scaled to 48 high with its aspect ratio kept. A 64x32 image is drawn at
             ' 96x48.
             e.Graphics.DrawImage(iResources, e.MarginBounds.Left, yPos, CInt((iResources.Width / iResources.Height) * 48), 48)
-            e.Graphics.DrawString("Appointment Discussion Topics", printFont, Brushes.Black, e.MarginBounds.Left + iResources.Width + 10, yPos + (48 - headerSize.Height) / 2)
+            e.Graphics.DrawString("Appointment Discussion Topics", printFont, Brushes.Black, e.MarginBounds.Left + CInt((iResources.Width / iResources.Height) * 48) + 10, yPos + (48 - headerSize.Height) / 2)
+            printFont.Dispose()
+            iResources.Dispose()
             ' 48 for the image plus 20 of spacing before the body text.
             yPos += 68
 
             Me.rtfPrinter.Clear()
-            Me.rtfPrinter.Font = textFont
+            If Me.rtfPrinter.Font.Equals(textFont) Then
+                textFont.Dispose()
+            Else
+                Me.rtfPrinter.Font = textFont
+            End If
             Dim first As Boolean = True
             For Each item As DiscussionPoint In Me.chkDiscussionPoints.Items
                 ' The subject, doctor and time header is written only when there is at least one
                 ' point. With an empty list, TextLength stays 0 and one page is printed with just
                 ' the title.
                 If first Then
-                    Me.rtfPrinter.Rtf = "{\rtf1\ansi\fs24\b " & Me.TextBox1.Text & "\par " & Me.ComboBox1.Text & " \par " & Me.dtApptTime.Text & " \par \par \par }"
+                    Me.rtfPrinter.Rtf = "{\rtf1\ansi\fs24\b " & RtfEscape(Me.TextBox1.Text) & "\par " & RtfEscape(Me.ComboBox1.Text) & " \par " & RtfEscape(Me.dtApptTime.Text) & " \par \par \par }"
                     first = False
                 End If
                 Me.rtfPrinter.Select(Me.rtfPrinter.TextLength, 0)
                 ' Each point is appended at the end as its own RTF group. In RTF, \fs counts
-                ' half-points, so \fs24 is 12 pt and a PrinterFontSize of 20 gives 10 pt.
+                ' half-points, so \fs24 is 12 pt and PrinterFontSize is doubled to match the body font.
                 Me.rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fprq2\fcharset2 Wingdings;}" & _
                             "{\f1\fswiss\fcharset0 " & settings.PrinterFont & ";}}" & _
                             "{\f0\fs24 q} {\f1\fs" & _
-                            settings.PrinterFontSize & "\b0 " & _
-                            item.PointText & "\b0 \par \par " & _
-                            item.PointNotes & "}\par }"
+                            CInt(settings.PrinterFontSize * 2) & "\b0 " & _
+                            RtfEscape(item.PointText) & "\b0 \par \par " & _
+                            RtfEscape(item.PointNotes) & "}\par }"
             Next
             Me.rtfPrinter.Select(Me.rtfPrinter.TextLength, 0)
 
@@ -644,6 +650,11 @@ Public Class AddAppointment
         Catch x As Exception
             Dim e1 As ErrorForm = New ErrorForm(x, "Print Appointment Discussion Topics")
             e1.ShowDialog()
+            PrintApptData = Me.rtfPrinter.TextLength
         End Try
+    End Function
+
+    Private Function RtfEscape(ByVal s As String) As String
+        Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
     End Function
 End Class
