@@ -41,9 +41,9 @@ Public Class AddBGlucose
                 ' The level is written with invariant culture so a comma-decimal locale cannot
                 ' break the SQL number. Updating requires bg to be set, since its ID selects the
                 ' row.
-                sql = "update hdBloodGlucose set glucoselevel = " & level.ToString(Globalization.CultureInfo.InvariantCulture) & ", datestamp = '" & DateTimePicker1.Value & "' where userid = " & UserID & " and id = " & bg.ID
+                sql = "update hdBloodGlucose set glucoselevel = " & level.ToString(Globalization.CultureInfo.InvariantCulture) & ", datestamp = '" & DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "' where userid = " & UserID & " and id = " & bg.ID
             Else
-                sql = "insert into hdBloodGlucose(glucoselevel, datestamp, userid) values(" & level.ToString(Globalization.CultureInfo.InvariantCulture) & ", '" & DateTimePicker1.Value & "', " & UserID & ")"
+                sql = "insert into hdBloodGlucose(glucoselevel, datestamp, userid) values(" & level.ToString(Globalization.CultureInfo.InvariantCulture) & ", '" & DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', " & UserID & ")"
             End If
             db.Execute(sql)
             db.CloseConnection()
@@ -65,13 +65,11 @@ Public Class AddBGlucose
         Dim menu As ContextMenu = CType(sender, ContextMenu)
         ' The menu is attached only to TextBox1, so SourceControl is always that TextBox.
         Dim tb As TextBox = CType(menu.SourceControl, TextBox)
-        If tb.CanUndo = True Then miUndo.Enabled = True
-        If Clipboard.ContainsText = True Then miPaste.Enabled = True
-        If tb.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miUndo.Enabled = tb.CanUndo
+        miPaste.Enabled = Clipboard.ContainsText
+        miCut.Enabled = tb.SelectionLength > 0
+        miCopy.Enabled = tb.SelectionLength > 0
+        miDelete.Enabled = tb.SelectionLength > 0
         miSelectAll.Enabled = True
     End Sub
 
