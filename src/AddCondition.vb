@@ -83,13 +83,11 @@ Public Class AddCondition
         Dim c As ContextMenu = CType(sender, ContextMenu)
         Dim t As TextBox = CType(c.SourceControl, TextBox)
 
-        If t.CanUndo Then miUndo.Enabled = True
-        If Clipboard.ContainsText Then miPaste.Enabled = True
-        If t.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miUndo.Enabled = t.CanUndo
+        miPaste.Enabled = Clipboard.ContainsText
+        miCut.Enabled = t.SelectionLength > 0
+        miCopy.Enabled = t.SelectionLength > 0
+        miDelete.Enabled = t.SelectionLength > 0
         miSelectAll.Enabled = True
     End Sub
 
