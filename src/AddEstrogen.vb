@@ -15,7 +15,8 @@ Public Class AddEstrogen
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         ' If the box is empty, DialogResult is left unset, so the dialog stays open.
-        If TextBox1.Text <> "" Then
+        Dim level As Integer
+        If TextBox1.Text <> "" AndAlso Integer.TryParse(TextBox1.Text, level) Then
 
             Dim sdb As New SysDB
             Dim command As String
@@ -42,7 +43,7 @@ Public Class AddEstrogen
 
         ' Setting Handled drops every other character, so typed input is digits only, up to four
         ' by MaxLength.
-        If Not (Char.IsDigit(e.KeyChar)) And (Not e.KeyChar = Convert.ToChar(Keys.Delete)) And Not (e.KeyChar = Convert.ToChar(Keys.Back)) Then
+        If Not (Char.IsDigit(e.KeyChar)) And (Not e.KeyChar = ChrW(127)) And Not (e.KeyChar = Convert.ToChar(Keys.Back)) Then
             e.Handled = True
         End If
     End Sub
@@ -66,13 +67,19 @@ Public Class AddEstrogen
     End Sub
 
     ''' <summary>
-    ''' The designer starts these items disabled, and this handler only turns them on.
+    ''' The designer starts these items disabled, and this handler sets each one when the menu opens.
     ''' </summary>
     Private Sub EditContext_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditContext.Popup
         Dim cm As ContextMenu = CType(sender, ContextMenu)
         ' SourceControl is the control the menu opened over, so the cast holds only while the menu
         ' is attached to TextBoxes alone.
         Dim rtb As TextBox = CType(cm.SourceControl, TextBox)
+
+        miUndo.Enabled = False
+        miPaste.Enabled = False
+        miCut.Enabled = False
+        miCopy.Enabled = False
+        miDelete.Enabled = False
 
         If rtb.CanUndo = True Then
             miUndo.Enabled = True
