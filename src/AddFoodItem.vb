@@ -48,13 +48,13 @@ Public Class AddFoodItem
                 SQL = "update hdCalories set " & _
                     "fooditem = '" & ComboBox1.Text.Replace("'", "''") & "', " & _
                     "calories = " & Calories.ToString(CultureInfo.InvariantCulture) & ", " & _
-                    "datestamp = #" & CalDate & "#" & _
+                    "datestamp = #" & CalDate.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "#" & _
                     " where userid = " & UserID & " and " & _
                     "id = " & c.ID
             Else
                 SQL = "insert into hdCalories(fooditem, calories, datestamp, userid) " & _
                     "values('" & ComboBox1.Text.Replace("'", "''") & "', " & _
-                    Calories.ToString(CultureInfo.InvariantCulture) & ", #" & CalDate & "#, " & UserID & ")"
+                    Calories.ToString(CultureInfo.InvariantCulture) & ", #" & CalDate.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "#, " & UserID & ")"
             End If
             S.Execute(SQL)
             S.CloseConnection()
@@ -162,20 +162,14 @@ Public Class AddFoodItem
 
     Private Sub EditContext_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditContext.Popup
         Dim c As ContextMenu = DirectCast(sender, ContextMenu)
-        Dim t As TextBox = DirectCast(c.SourceControl, TextBox)
+        Dim t As TextBox = TryCast(c.SourceControl, TextBox)
 
-        If t.CanUndo Then
-            miUndo.Enabled = True
-        End If
-        If Clipboard.ContainsText Then
-            miPaste.Enabled = True
-        End If
-        If t.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
-        miSelectAll.Enabled = True
+        miUndo.Enabled = t IsNot Nothing AndAlso t.CanUndo
+        miPaste.Enabled = t IsNot Nothing AndAlso Clipboard.ContainsText
+        miCut.Enabled = t IsNot Nothing AndAlso t.SelectionLength > 0
+        miCopy.Enabled = miCut.Enabled
+        miDelete.Enabled = miCut.Enabled
+        miSelectAll.Enabled = t IsNot Nothing
     End Sub
 
     Private Sub miSelectAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miSelectAll.Click
@@ -267,7 +261,7 @@ Public Class AddFoodItem
 
         TextBox1.Text = ""
         If SearchIndex >= 0 Then
-            Food = DirectCast(ComboBox1.SelectedItem, CCalories)
+            Food = DirectCast(ComboBox1.Items(SearchIndex), CCalories)
             'Using the ID, key off of the NDB No and get some more info.
 
             Dim A As New SysDB
