@@ -26,10 +26,10 @@ Public Class AddHeight
                 Dim sql As String
                 If Updating Then
                     ' Updating needs h to be set, since its ID picks the row.
-                    sql = "update hdHeight set height = " & inches & ", datestamp = '" & DateTimePicker1.Value & _
+                    sql = "update hdHeight set height = " & inches.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", datestamp = '" & DateTimePicker1.Value & _
                             "' where userid = " & UserID & " and id = " & h.ID
                 Else
-                    sql = "insert into hdHeight(height, datestamp, userid) values(" & inches & ", '" & DateTimePicker1.Value & _
+                    sql = "insert into hdHeight(height, datestamp, userid) values(" & inches.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & DateTimePicker1.Value & _
                               "', " & UserID & ")"
                 End If
                 s.Execute(sql)
@@ -149,19 +149,13 @@ Public Class AddHeight
         Dim tb As TextBox = cm.SourceControl
 
         ' Enable the Undo menu item:
-        If tb.CanUndo Then
-            miUndo.Enabled = True
-        End If
+        miUndo.Enabled = tb.CanUndo
 
-        If Clipboard.ContainsText Then
-            miPaste.Enabled = True
-        End If
+        miPaste.Enabled = Clipboard.ContainsText
 
-        If tb.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miCut.Enabled = tb.SelectionLength > 0
+        miCopy.Enabled = tb.SelectionLength > 0
+        miDelete.Enabled = tb.SelectionLength > 0
 
         miSelectAll.Enabled = True
     End Sub
