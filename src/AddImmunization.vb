@@ -74,12 +74,23 @@ Public Class AddImmunization
 
     ''' <summary>
     ''' Items start disabled and are enabled here only when their action applies to the source text
-    ''' box.
+    ''' box or combo box.
     ''' </summary>
     Private Sub EditContext_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditContext.Popup
 
         Dim cm As ContextMenu = CType(sender, ContextMenu)
         Dim tb As TextBox = TryCast(cm.SourceControl, TextBox)
+        Dim cb As ComboBox = TryCast(cm.SourceControl, ComboBox)
+
+        If cb IsNot Nothing Then
+            miUndo.Enabled = False
+            miPaste.Enabled = Clipboard.ContainsText
+            miCut.Enabled = cb.SelectionLength > 0
+            miCopy.Enabled = cb.SelectionLength > 0
+            miDelete.Enabled = cb.SelectionLength > 0
+            miSelectAll.Enabled = True
+            Exit Sub
+        End If
 
         If tb Is Nothing Then
             Exit Sub
@@ -107,6 +118,12 @@ Public Class AddImmunization
         Dim m As MenuItem = CType(sender, MenuItem)
         Dim cm As ContextMenu = CType(m.Parent, ContextMenu)
 
+        Dim cb As ComboBox = TryCast(cm.SourceControl, ComboBox)
+        If cb IsNot Nothing Then
+            cb.SelectAll()
+            Exit Sub
+        End If
+
         Dim tb As TextBox = CType(cm.SourceControl, TextBox)
 
         tb.SelectAll()
@@ -127,6 +144,12 @@ Public Class AddImmunization
 
         Dim m As MenuItem = CType(sender, MenuItem)
         Dim cm As ContextMenu = CType(m.Parent, ContextMenu)
+        Dim cb As ComboBox = TryCast(cm.SourceControl, ComboBox)
+        If cb IsNot Nothing Then
+            Clipboard.SetText(cb.SelectedText)
+            cb.SelectedText = ""
+            Exit Sub
+        End If
         Dim tb As TextBox = CType(cm.SourceControl, TextBox)
 
         tb.Cut()
@@ -137,6 +160,11 @@ Public Class AddImmunization
 
         Dim m As MenuItem = CType(sender, MenuItem)
         Dim cm As ContextMenu = CType(m.Parent, ContextMenu)
+        Dim cb As ComboBox = TryCast(cm.SourceControl, ComboBox)
+        If cb IsNot Nothing Then
+            Clipboard.SetText(cb.SelectedText)
+            Exit Sub
+        End If
         Dim tb As TextBox = CType(cm.SourceControl, TextBox)
 
         tb.Copy()
@@ -147,6 +175,11 @@ Public Class AddImmunization
 
         Dim m As MenuItem = CType(sender, MenuItem)
         Dim cm As ContextMenu = CType(m.Parent, ContextMenu)
+        Dim cb As ComboBox = TryCast(cm.SourceControl, ComboBox)
+        If cb IsNot Nothing Then
+            cb.SelectedText = Clipboard.GetText
+            Exit Sub
+        End If
         Dim tb As TextBox = CType(cm.SourceControl, TextBox)
 
         tb.Paste()
@@ -157,6 +190,11 @@ Public Class AddImmunization
 
         Dim m As MenuItem = CType(sender, MenuItem)
         Dim cm As ContextMenu = CType(m.Parent, ContextMenu)
+        Dim cb As ComboBox = TryCast(cm.SourceControl, ComboBox)
+        If cb IsNot Nothing Then
+            cb.SelectedText = ""
+            Exit Sub
+        End If
         Dim tb As TextBox = CType(cm.SourceControl, TextBox)
 
         ' Removes the selection without touching the clipboard.
