@@ -41,19 +41,13 @@ Public Class AddNewRecommend
         ' This cast holds because the menu is attached only to txtTitle.
         Dim text As TextBox = CType(c.SourceControl, TextBox)
 
-        If text.CanUndo = True Then
-            miUndo.Enabled = True
-        End If
+        miUndo.Enabled = text.CanUndo
 
-        If Clipboard.ContainsText = True Then
-            miPaste.Enabled = True
-        End If
+        miPaste.Enabled = Clipboard.ContainsText
 
-        If text.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miCut.Enabled = text.SelectionLength > 0
+        miCopy.Enabled = text.SelectionLength > 0
+        miDelete.Enabled = text.SelectionLength > 0
 
         miSelectAll.Enabled = True
 
