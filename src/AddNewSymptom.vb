@@ -34,19 +34,17 @@ Public Class AddNewSymptom
     End Sub
 
     ''' <summary>
-    ''' Items start disabled in the designer; this only enables those that apply.
+    ''' Items start disabled in the designer; this enables those that apply and disables the rest.
     ''' </summary>
     Private Sub EditContext_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditContext.Popup
         Dim c As ContextMenu = CType(sender, ContextMenu)
         ' The menu is attached only to txtTitle, so SourceControl is always a TextBox.
         Dim txt As TextBox = CType(c.SourceControl, TextBox)
-        If txt.CanUndo Then miUndo.Enabled = True
-        If Clipboard.ContainsText Then miPaste.Enabled = True
-        If txt.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miUndo.Enabled = txt.CanUndo
+        miPaste.Enabled = Clipboard.ContainsText
+        miCut.Enabled = txt.SelectionLength > 0
+        miCopy.Enabled = txt.SelectionLength > 0
+        miDelete.Enabled = txt.SelectionLength > 0
         miSelectAll.Enabled = True
     End Sub
 
