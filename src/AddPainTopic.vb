@@ -48,6 +48,7 @@ Public Class AddPainTopic
                     Reader = SysDB.GetReader(SQL)
                     If Reader.Read Then
                         Reader.Close()
+                        SysDB.CloseConnection()
                         MessageBox.Show("That topic already exists. Please use another topic.", "Topic", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                         Exit Sub
                     Else
@@ -67,6 +68,7 @@ Public Class AddPainTopic
                         ' id 7 and is accepted, while finding id 3 is rejected.
                         If Not Me.TopicID = Convert.ToInt32(Reader("id")) Then
                             Reader.Close()
+                            SysDB.CloseConnection()
                             MessageBox.Show("That topic already exists. Please use another topic.", "Topic", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                             Exit Sub
                         Else
