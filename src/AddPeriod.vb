@@ -49,6 +49,8 @@ Public Class AddPeriod
                                                      Convert.ToInt32(r.Item("changes")), _
                                                      r.Item("notes").ToString()))
             End While
+            r.Close()
+            db.CloseConnection()
         End If
     End Sub
 
@@ -169,10 +171,10 @@ Public Class AddPeriod
 
                 ' Single quotes in flow and notes are doubled so they do not end the SQL string
                 ' literal.
-                sql = "update hdMenstrualCycle set datestamp = #" & pd.CurrentDate & "#, changes = " & pd.Changes & ", flow = '" & Replace(pd.Flow, "'", "''") & "', notes = '" & pd.Notes.Replace("'", "''") & "' where id = " & pd.ID & " and userid = " & UserID
+                sql = "update hdMenstrualCycle set datestamp = #" & SqlDate(pd.CurrentDate) & "#, changes = " & pd.Changes & ", flow = '" & Replace(pd.Flow, "'", "''") & "', notes = '" & pd.Notes.Replace("'", "''") & "' where id = " & pd.ID & " and userid = " & UserID
                 db.Execute(sql)
             Else
-                sql = "insert into hdMenstrualCycle (cycleid, userid, datestamp, flow, changes, notes) values(" & CycleID & ", " & UserID & ", #" & pd.CurrentDate & "#, '" & Replace(pd.Flow, "'", "''") & "', " & pd.Changes & ", '" & pd.Notes.Replace("'", "''") & "')"
+                sql = "insert into hdMenstrualCycle (cycleid, userid, datestamp, flow, changes, notes) values(" & CycleID & ", " & UserID & ", #" & SqlDate(pd.CurrentDate) & "#, '" & Replace(pd.Flow, "'", "''") & "', " & pd.Changes & ", '" & pd.Notes.Replace("'", "''") & "')"
                 db.Execute(sql)
                 db.Reopen()
                 ' As with the cycle row, the highest id for this user is read back as the new
@@ -214,9 +216,14 @@ Public Class AddPeriod
             ld = Convert.ToDateTime(r.Item("datestamp"), _ci)
         End While
         r.Close()
-        sql = "update hdMenstrual set startdate = #" & sd.ToString() & "#, lastday = #" & ld.ToString() & "# where id = " & CycleID & " and userid = " & UserID
+        sql = "update hdMenstrual set startdate = #" & SqlDate(sd) & "#, lastday = #" & SqlDate(ld) & "# where id = " & CycleID & " and userid = " & UserID
         db.Execute(sql)
+        db.CloseConnection()
     End Sub
+
+    Private Shared Function SqlDate(ByVal d As Date) As String
+        Return d.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+    End Function
 
     Private Sub SaveDetailItem()
         ' Reselecting the same index does nothing, so the editors keep unsaved edits.
@@ -370,8 +377,9 @@ Public Class AddPeriod
                 FontPicker.Font = tmpRTF.SelectionFont
                 FontPicker.ShowColor = True
                 FontPicker.ShowEffects = True
-                FontPicker.ShowDialog(Me)
-                tmpRTF.SelectionFont = FontPicker.Font
+                If FontPicker.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                    tmpRTF.SelectionFont = FontPicker.Font
+                End If
 
             Case "cut"
                 tmpRTF.Cut()
@@ -447,7 +455,9 @@ Public Class AddPeriod
         ' The rectangles use fixed offsets instead of e.Bounds. The y values 1, 18, 35, 52 and 69
         ' step one item down each time, so they must change if item heights or the menu order
         ' change.
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 0)), New RectangleF(1, 1, 68, 14))
+        Using b As New SolidBrush(Color.FromArgb(255, 255, 0))
+            e.Graphics.FillRectangle(b, New RectangleF(1, 1, 68, 14))
+        End Using
         e.Graphics.DrawRectangle(Pens.Black, New Rectangle(1, 1, 68, 14))
     End Sub
 
@@ -458,7 +468,9 @@ Public Class AddPeriod
     End Sub
 
     Private Sub HLGreen_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles HLGreen.DrawItem
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(204, 255, 153)), New RectangleF(1, 18, 68, 14))
+        Using b As New SolidBrush(Color.FromArgb(204, 255, 153))
+            e.Graphics.FillRectangle(b, New RectangleF(1, 18, 68, 14))
+        End Using
         e.Graphics.DrawRectangle(Pens.Black, New Rectangle(1, 18, 68, 14))
     End Sub
 
@@ -469,7 +481,9 @@ Public Class AddPeriod
     End Sub
 
     Private Sub HLPink_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles HLPink.DrawItem
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 189, 227)), New RectangleF(1, 35, 68, 14))
+        Using b As New SolidBrush(Color.FromArgb(255, 189, 227))
+            e.Graphics.FillRectangle(b, New RectangleF(1, 35, 68, 14))
+        End Using
         e.Graphics.DrawRectangle(Pens.Black, New Rectangle(1, 35, 68, 14))
     End Sub
 
@@ -480,7 +494,9 @@ Public Class AddPeriod
     End Sub
 
     Private Sub HLBlue_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles HLBlue.DrawItem
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(203, 255, 255)), New RectangleF(1, 52, 68, 14))
+        Using b As New SolidBrush(Color.FromArgb(203, 255, 255))
+            e.Graphics.FillRectangle(b, New RectangleF(1, 52, 68, 14))
+        End Using
         e.Graphics.DrawRectangle(Pens.Black, New Rectangle(1, 52, 68, 14))
     End Sub
 
