@@ -76,13 +76,11 @@ Public Class AddSleep
         Dim txt As TextBox = CType(cm.SourceControl, TextBox)
 
         'Set the default status based on the current text
-        If txt.CanUndo = True Then miUndo.Enabled = True
-        If Clipboard.ContainsText() = True Then miPaste.Enabled = True
-        If txt.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miUndo.Enabled = txt.CanUndo
+        miPaste.Enabled = Clipboard.ContainsText()
+        miCut.Enabled = txt.SelectionLength > 0
+        miCopy.Enabled = txt.SelectionLength > 0
+        miDelete.Enabled = txt.SelectionLength > 0
         miSelectAll.Enabled = True
 
     End Sub
