@@ -30,10 +30,10 @@ Public Class AddSodiumItem
                 ' This branch reads sd.ID, so Updating needs sd to be set. Quotes in the food name
                 ' are doubled to stay inside the SQL string, and the userid condition limits the
                 ' change to this user's row.
-                sSQL = "update hdSodium set fooditem = '" & ComboBox1.Text.Replace("'", "''") & "', sodium = " & udSodium.Value & ", datestamp = #" & timestamp & "# where userid = " & UserID & " and id = " & sd.ID
+                sSQL = "update hdSodium set fooditem = '" & ComboBox1.Text.Replace("'", "''") & "', sodium = " & udSodium.Value & ", datestamp = #" & timestamp.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "# where userid = " & UserID & " and id = " & sd.ID
                 db.Execute(sSQL)
             Else
-                sSQL = "insert into hdSodium(fooditem, sodium, datestamp, userid) values('" & ComboBox1.Text.Replace("'", "''") & "', " & udSodium.Value & ", #" & timestamp & "#, " & UserID & ")"
+                sSQL = "insert into hdSodium(fooditem, sodium, datestamp, userid) values('" & ComboBox1.Text.Replace("'", "''") & "', " & udSodium.Value & ", #" & timestamp.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#, " & UserID & ")"
                 db.Execute(sSQL)
             End If
             db.CloseConnection()
