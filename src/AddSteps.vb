@@ -15,16 +15,17 @@ Public Class AddSteps
             ' Formatting with the invariant culture keeps the value as "1234.5", never "1234,5",
             ' so a comma cannot split the values in the SQL text.
             Dim stepsText As String = stepsValue.ToString(Globalization.CultureInfo.InvariantCulture)
+            Dim dateText As String = Me.DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
 
             ' When Updating is True, s must be set, because its ID picks the row to change.
             If Me.Updating = True Then
                 sql = "update hdSteps set steps = " & stepsText & _
-                      ", datestamp = '" & Me.DateTimePicker1.Value & _
+                      ", datestamp = '" & dateText & _
                  "' where userid = " & Me.UserID & _
                  " and id = " & Me.s.ID
             Else
                 sql = "insert into hdSteps(steps, datestamp, userid) values(" & _
-                      stepsText & ", '" & Me.DateTimePicker1.Value & "', " & _
+                      stepsText & ", '" & dateText & "', " & _
                       Me.UserID & ")"
             End If
 
@@ -93,6 +94,12 @@ Public Class AddSteps
         'In order to access the control to which the ContextMenu is assigned we
         'can access the SourceControl property.
         Dim tb As TextBox = CType(cm.SourceControl, TextBox)
+
+        Me.miUndo.Enabled = False
+        Me.miPaste.Enabled = False
+        Me.miCut.Enabled = False
+        Me.miCopy.Enabled = False
+        Me.miDelete.Enabled = False
 
         'If the textbox can undo the we enable the miUndo menuitem.
         If (tb.CanUndo) Then
