@@ -59,7 +59,7 @@ Public Class AddWeight
     Private Sub AddWeight_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A reading passed in w means an edit, so its weight and date fill the fields.
         If Not w Is Nothing Then
-            TextBox1.Text = w.Weight
+            TextBox1.Text = w.Weight.ToString(CultureInfo.InvariantCulture)
             DateTimePicker1.Value = w.CurrentDate
         End If
 
@@ -88,15 +88,13 @@ Public Class AddWeight
         ' use this menu.
         tb = CType(cm.SourceControl, TextBox)
 
-        If tb.CanUndo = True Then miUndo.Enabled = True
+        miUndo.Enabled = tb.CanUndo
 
-        If Clipboard.ContainsText = True Then miPaste.Enabled = True
+        miPaste.Enabled = Clipboard.ContainsText
 
-        If tb.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miCut.Enabled = tb.SelectionLength > 0
+        miCopy.Enabled = tb.SelectionLength > 0
+        miDelete.Enabled = tb.SelectionLength > 0
 
         miSelectAll.Enabled = True
     End Sub
