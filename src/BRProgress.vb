@@ -44,7 +44,7 @@ Public Class BRProgress
                     'Make sure we were given a name
                     If r.Item("photo").ToString() <> "" Then
                         'Let's see if the file exists
-                        If IO.File.Exists(r.Item("photo").ToString()) Then
+                        If IO.File.Exists(WorkingFolder & "\" & r.Item("photo").ToString()) Then
                             'If the file exists, then let's add it to the list of items to backup
                             ary.Add(r.Item("photo").ToString())
                         Else
@@ -65,7 +65,7 @@ Public Class BRProgress
                     'Make sure we were given a name
                     If r.Item("filename").ToString() <> "" Then
                         'Let's see if the file exists
-                        If IO.File.Exists("images\" & r.Item("filename").ToString()) Then
+                        If IO.File.Exists(WorkingFolder & "\images\" & r.Item("filename").ToString()) Then
                             'If the file exists, then let's add it to the list of items to backup
                             ary.Add("images\" & r.Item("filename").ToString())
                         Else
@@ -99,10 +99,10 @@ Public Class BRProgress
 
                     ProgressBar1.PerformStep()
 
-                    If Me.cancelled Then BeDone(True)
+                    If Me.cancelled Then BeDone(True) : Exit Sub
                 Next
 
-                If cancelled Then BeDone(True) 'what if the user canceled out during the last file copy?
+                If cancelled Then BeDone(True) : Exit Sub 'what if the user canceled out during the last file copy?
 
 
                 'Last part of the backup is to copy the actual database file
@@ -151,7 +151,7 @@ Public Class BRProgress
                     'so that we have a reference as to which pictures to copy over.
 
                     File.Copy(BRFolder & "\data.db", WorkingFolder & "\data.db", True)
-                    If cancelled Then BeDone(True)
+                    If cancelled Then BeDone(True) : Exit Sub
 
                     'Reference data file
                     Dim SysDB As New SysDB() 'Open up a system database 
@@ -205,7 +205,7 @@ Public Class BRProgress
                         IO.File.Copy(BRFolder & "\" & img, WorkingFolder & "\" & img, True)
 
                         ProgressBar1.PerformStep()
-                        If Me.cancelled Then BeDone(True)
+                        If Me.cancelled Then BeDone(True) : Exit Sub
                     Next
 
                     BeDone(False) 'we are finished!
