@@ -44,6 +44,7 @@ Public Class BloodGlucose
     End Sub
 
     Private Sub BloodGlucose_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim dr As OleDb.OleDbDataReader = Nothing
         Try
             ' While this is True, the date handlers skip their queries and the panel skips
             ' painting, because dt is not filled until near the end of Load.
@@ -52,7 +53,6 @@ Public Class BloodGlucose
             m_EndDate = DateTime.Now
 
             Dim sql As String
-            Dim dr As OleDb.OleDbDataReader
 
             sql = "select val_int from hdConfig where option = 'targethigh' and userid = " & UserID
             dr = db.GetReader(sql)
@@ -83,22 +83,22 @@ Public Class BloodGlucose
             dtpStart.Value = m_StartDate
             dtpEnd.Value = m_EndDate
 
-            ' udLower is set first and checked against the designer's udUpper of 130. A stored
-            ' lower value of 130 or more is pulled down to udUpper minus 1 before udUpper gets its
-            ' stored value.
-            udLower.Value = m_TargetE
+            ' udUpper is set first, so the stored lower value is checked against the stored upper
+            ' value rather than the designer's udUpper of 130.
             udUpper.Value = m_TargetS
+            udLower.Value = m_TargetE
             chkBarGraph.Checked = DrawBar
 
             ' The end bound is exclusive and one day past dtpEnd, so readings from the whole end
             ' day are included. For example, an end of 03/05 gives datestamp < 03/06.
             sql = "select * from hdBloodGlucose where userid = " & UserID & " and datestamp >= #" & _
-                m_StartDate.ToShortDateString & "# and datestamp < #" & m_EndDate.AddDays(1).ToShortDateString & "# order by id"
+                m_StartDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & m_EndDate.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# order by datestamp"
             dt = db.GetDataTable(sql)
 
             loading = False
 
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             Dim oForm As New ErrorForm(ex, "Load Blood Glucose Chart")
             oForm.ShowDialog()
         End Try
@@ -106,7 +106,7 @@ Public Class BloodGlucose
     Private Sub RefreshDataTable()
         Dim sql As String
         sql = "select * from hdBloodGlucose where userid = " & UserID & " and datestamp >= #" & _
-                m_StartDate.ToShortDateString & "# and datestamp < #" & m_EndDate.AddDays(1).ToShortDateString & "# order by datestamp"
+                m_StartDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & m_EndDate.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# order by datestamp"
         dt = db.GetDataTable(sql)
     End Sub
     Private Sub DrawGraph(ByVal g As Graphics)
@@ -140,6 +140,7 @@ Public Class BloodGlucose
 
                 r = New Rectangle(((m_print - width) / 2 + 40), 200, width - 50, height - 40)
                 g.DrawString(text, font2, Brushes.Black, (m_print - size.Width) / 2, 100)
+                font2.Dispose()
             Else
                 r = New Rectangle(30, 20, width - 40, height - 50)
 
@@ -171,7 +172,9 @@ Public Class BloodGlucose
             ' The band runs from targethigh down to targetlow on the same 0 to 300 scale. With 90
             ' to 130 and r 300 pixels tall, it starts 130 pixels above the bottom and is 40 pixels
             ' high.
-            g.FillRectangle(New SolidBrush(targetbrush), recTarget)
+            Dim targetFill As New SolidBrush(targetbrush)
+            g.FillRectangle(targetFill, recTarget)
+            targetFill.Dispose()
             ' draw main rect
             g.DrawRectangle(Pens.LightGray, r)
 
@@ -289,7 +292,7 @@ Public Class BloodGlucose
                     ' draw label
                     If ShowTime Then
                         Dim labelY As Decimal = p1.Y - 18
-                        If n + 1 < count AndAlso Convert.ToInt32(dt.Rows(xx).Item("glucoselevel")) < Convert.ToInt32(dt.Rows(xx).Item("glucoselevel")) Then
+                        If n + 1 < count AndAlso Convert.ToInt32(dt.Rows(n).Item("glucoselevel")) < Convert.ToInt32(dt.Rows(xx).Item("glucoselevel")) Then
                             labelY = p1.Y + 4
                         End If
 
@@ -298,7 +301,7 @@ Public Class BloodGlucose
 
                     Dim date_string2 As SizeF = g.MeasureString(FormatDateTime(dt.Rows(xx).Item("datestamp").ToString, DateFormat.ShortDate), font)
                     Dim labelY2 As Decimal = p2.Y - 18
-                    If n + 2 < count AndAlso Convert.ToInt32(dt.Rows(xx).Item("glucoselevel")) < Convert.ToInt32(dt.Rows(xx).Item("glucoselevel")) Then
+                    If n + 2 < count AndAlso Convert.ToInt32(dt.Rows(xx).Item("glucoselevel")) < Convert.ToInt32(dt.Rows(xx + 1).Item("glucoselevel")) Then
                         labelY2 = p2.Y + 4
                     End If
                     Dim labelX2 As Decimal = p2.X - 4
@@ -313,6 +316,10 @@ Public Class BloodGlucose
                 Next n
 
             End If
+
+            font.Dispose()
+            seriesPen.Dispose()
+            seriesBrush.Dispose()
 
         Catch ex As Exception
             Dim oForm As New ErrorForm(ex, "Draw Blood Glucose Chart")
