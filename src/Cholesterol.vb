@@ -53,6 +53,7 @@ Public Class Cholesterol
             RefreshDataTable()
             loading = False
         Catch ex As Exception
+            loading = False
             Dim frmErr As New ErrorForm(ex, "Load Cholesterol Chart")
             frmErr.ShowDialog()
         End Try
@@ -63,8 +64,8 @@ Public Class Cholesterol
         ' The end date plus one day with "<" includes readings from any time on the end date
         ' itself.
         sql = "select * from hdCholesterol where userid = " & UserID & " and datestamp >= #" & _
-            m_StartDate.ToShortDateString & "# and datestamp < #" & _
-            m_EndDate.AddDays(1).ToShortDateString & _
+            m_StartDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & _
+            m_EndDate.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & _
             "# order by datestamp"
         dt = db.GetDataTable(sql)
     End Sub
@@ -93,6 +94,7 @@ Public Class Cholesterol
                 sizeY = sizeX * 3 / 4
                 graphRec = New Rectangle((w - sizeX) / 2 + 40, 200, sizeX - 50, sizeY - 40)
                 g.DrawString(label, labelFont, Brushes.Black, (w - emsize.Width) / 2, 100)
+                labelFont.Dispose()
             Else
                 graphRec = New Rectangle(30, 20, sizeX - 40, sizeY - 50)
             End If
@@ -143,8 +145,12 @@ Public Class Cholesterol
             ' 100.
             Dim greenRec As New RectangleF(graphRec.Left, graphRec.Bottom - 140 / valA * graphRec.Height, graphRec.Width, 40 / valA * graphRec.Height)
             Dim yellowRec As New RectangleF(graphRec.Left, graphRec.Bottom - 100 / valA * graphRec.Height, graphRec.Width, 60 / valA * graphRec.Height)
-            g.FillRectangle(New SolidBrush(brYellow), yellowRec)
-            g.FillRectangle(New SolidBrush(brGreen), greenRec)
+            Using yellowBrush As New SolidBrush(brYellow)
+                g.FillRectangle(yellowBrush, yellowRec)
+            End Using
+            Using greenBrush As New SolidBrush(brGreen)
+                g.FillRectangle(greenBrush, greenRec)
+            End Using
             ' The border is drawn after the fills so it stays on top of the shading.
             g.DrawRectangle(Pens.LightGray, graphRec)
 
@@ -292,7 +298,7 @@ Public Class Cholesterol
                         offsetDate = point1.Y - 18
                         'if there are at least predecessors after us
                         If (i + 1) < sampleCount Then
-                            If Convert.ToInt32(dt.Rows(startLoc).Item("ldl")) < Convert.ToInt32(dt.Rows(startLoc).Item("ldl")) Then _
+                            If Convert.ToInt32(dt.Rows(i).Item("ldl")) < Convert.ToInt32(dt.Rows(startLoc).Item("ldl")) Then _
                             offsetDate = point1.Y + 4
                         End If
 
@@ -306,7 +312,7 @@ Public Class Cholesterol
                     offsetDate = point2.Y - 18
                     'if there are at least predecessors after us
                     If (i + 2) < sampleCount Then
-                        If Convert.ToInt32(dt.Rows(startLoc).Item("ldl")) < Convert.ToInt32(dt.Rows(startLoc).Item("ldl")) Then _
+                        If Convert.ToInt32(dt.Rows(startLoc).Item("ldl")) < Convert.ToInt32(dt.Rows(startLoc + 1).Item("ldl")) Then _
                            offsetDate = point2.Y + 4
                     End If
 
@@ -366,6 +372,12 @@ Public Class Cholesterol
                 Next
 
             End If
+            gFont.Dispose()
+            brMaxRed.Dispose()
+            brMaxBlue.Dispose()
+            maxPen.Dispose()
+            minPen.Dispose()
+            boundPen.Dispose()
         Catch ex As Exception
             ' Any failure while drawing shows this form and leaves the chart partly drawn.
             Dim frmErr As New ErrorForm(ex, "Draw Cholesterol Chart")
@@ -375,7 +387,7 @@ Public Class Cholesterol
 
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
         ' Drawing uses the panel's visible clip size, so the chart scales with the panel.
-        If Not loading Then DrawGraph(e.Graphics)
+        If Not loading AndAlso dt IsNot Nothing Then DrawGraph(e.Graphics)
     End Sub
 
     Private Sub Cholesterol_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
