@@ -144,8 +144,8 @@ Public Class DietChart
         ' cvdate of month/day/year strips the time of day so entries sum per calendar day. The end
         ' bound is the next day with "<", so the whole end day is included. Days with no entries
         ' have no row.
-        Dim SQL As String = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as datestamp from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToShortDateString & _
-                    "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToShortDateString & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp)))"
+        Dim SQL As String = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as datestamp from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & _
+                    "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp)))"
         dt = db.GetDataTable(SQL)
     End Sub
 
@@ -297,7 +297,7 @@ Public Class DietChart
                         tly = curpt.Y - 18
                         ' move the label for overlapping - down
                         If i + 1 < cnt Then
-                            If Convert.ToInt32(dt.Rows(k)("tcalories")) < Convert.ToInt32(dt.Rows(k)("tcalories")) Then tly = curpt.Y + 4
+                            If Convert.ToInt32(dt.Rows(i)("tcalories")) < Convert.ToInt32(dt.Rows(k)("tcalories")) Then tly = curpt.Y + 4
                         End If
                         g.DrawString(FormatDateTime(dt.Rows(i)("datestamp").ToString, DateFormat.ShortDate), labelfont, Brushes.Black, curpt.X - 4, tly)
                     End If
@@ -306,7 +306,7 @@ Public Class DietChart
                     tly = nextpt.Y - 18
                     ' move the label for overlapping - down
                     If i + 2 < cnt Then
-                        If Convert.ToInt32(dt.Rows(k)("tcalories")) < Convert.ToInt32(dt.Rows(k)("tcalories")) Then tly = nextpt.Y + 4
+                        If Convert.ToInt32(dt.Rows(k)("tcalories")) < Convert.ToInt32(dt.Rows(k + 1)("tcalories")) Then tly = nextpt.Y + 4
                     End If
                     twidth = nextpt.X - 4
                     ' Pulls the last label left so it stays inside the chart box.
@@ -365,6 +365,12 @@ Public Class DietChart
             Dim ee As New ErrorForm(ex, "Draw Diet Chart")
             ee.ShowDialog()
 
+        Finally
+            If labelfont IsNot Nothing Then labelfont.Dispose()
+            If tfont IsNot Nothing Then tfont.Dispose()
+            If graphpen IsNot Nothing Then graphpen.Dispose()
+            If labelbrush IsNot Nothing Then labelbrush.Dispose()
+            If goalp IsNot Nothing Then goalp.Dispose()
         End Try
     End Sub
 
