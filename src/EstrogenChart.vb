@@ -55,8 +55,8 @@ Public Class EstrogenChart
     End Sub
 
     Private Sub Estrogen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim rdr As OleDbDataReader = Nothing
         Try
-            Dim rdr As OleDbDataReader
             Dim sql As String
 
             ' While loading is True, Paint and the up-down handlers do nothing. Setting the
@@ -75,8 +75,8 @@ Public Class EstrogenChart
                 rdr = db.GetReader(sql)
                 If rdr.Read Then
                     ' The query sorts ascending, so this is the lowest stored level; the axis
-                    ' starts 5 below it, e.g. a low of 42 gives 37.
-                    m_LowerRange = Convert.ToInt32(rdr.Item("level")) - 5
+                    ' starts 5 below it but not below 0, e.g. a low of 42 gives 37.
+                    m_LowerRange = Math.Max(0, Convert.ToInt32(rdr.Item("level")) - 5)
                 Else
                     m_LowerRange = 100
                 End If
@@ -146,6 +146,8 @@ Public Class EstrogenChart
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Load Estrogen Chart Info")
             ef.ShowDialog()
+        Finally
+            If rdr IsNot Nothing AndAlso Not rdr.IsClosed Then rdr.Close()
         End Try
     End Sub
 
@@ -243,6 +245,7 @@ Public Class EstrogenChart
                 rectGraph = New Rectangle((oldXdist - xdist) / 2 + SectionWidth, 200, xdist - 10 - SectionWidth, ydist - 40)
 
                 g.DrawString(strTitle, fntTitle, Brushes.Black, (oldXdist - meterSize.Width) / 2, 100)
+                fntTitle.Dispose()
             Else
                 rectGraph = New Rectangle(SectionWidth, 20, xdist - 10 - SectionWidth, ydist - 50)
             End If
@@ -403,7 +406,11 @@ Public Class EstrogenChart
                 Dim myPen As New Pen(Color.DarkOrange)
                 Dim goallevel As Decimal = (m_GoalEstrogen - m_LowerRange) / estrogendelta * rectGraph.Height
                 g.DrawLine(Pens.DarkOrange, CSng(rectGraph.Left + 1), CSng(rectGraph.Bottom - goallevel), CSng(rectGraph.Right - 1), CSng(rectGraph.Bottom - goallevel))
+                myPen.Dispose()
             End If
+            f1.Dispose()
+            penDraw.Dispose()
+            brushFill.Dispose()
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Draw Estrogen Chart")
             ef.ShowDialog()
