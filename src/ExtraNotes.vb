@@ -264,7 +264,9 @@ Public Class ExtraNotes
     ' Draw positions are fixed in menu coordinates rather than taken from e.Bounds. They step by
     ' 17 per item in menu order (1, 18, 35, 52, 69), so reordering the items or changing
     ' ItemHeight means moving them.
-    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 0)), New RectangleF(1, 1, 68, 14))
+    Using br As New SolidBrush(Color.FromArgb(255, 255, 0))
+      e.Graphics.FillRectangle(br, New RectangleF(1, 1, 68, 14))
+    End Using
     e.Graphics.DrawRectangle(Pens.Black, New Rectangle(1, 1, 68, 14))
   End Sub
 
@@ -274,8 +276,10 @@ Public Class ExtraNotes
   End Sub
 
   Private Sub HLGreen_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles HLGreen.DrawItem
-    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(204, 255, 153)), _
+    Using br As New SolidBrush(Color.FromArgb(204, 255, 153))
+      e.Graphics.FillRectangle(br, _
                                   New RectangleF(1, 18, 68, 14))
+    End Using
     e.Graphics.DrawRectangle(Pens.Black, _
     New Rectangle(1, 18, 68, 14))
   End Sub
@@ -286,8 +290,10 @@ Public Class ExtraNotes
   End Sub
 
   Private Sub HLPink_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles HLPink.DrawItem
-    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 189, 227)), _
+    Using br As New SolidBrush(Color.FromArgb(255, 189, 227))
+      e.Graphics.FillRectangle(br, _
                                   New RectangleF(1, 35, 68, 14))
+    End Using
     e.Graphics.DrawRectangle(Pens.Black, _
     New Rectangle(1, 35, 68, 14))
   End Sub
@@ -298,8 +304,10 @@ Public Class ExtraNotes
   End Sub
 
   Private Sub HLBlue_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles HLBlue.DrawItem
-    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(203, 255, 255)), _
+    Using br As New SolidBrush(Color.FromArgb(203, 255, 255))
+      e.Graphics.FillRectangle(br, _
                                   New RectangleF(1, 52, 68, 14))
+    End Using
     e.Graphics.DrawRectangle(Pens.Black, _
     New Rectangle(1, 52, 68, 14))
   End Sub
