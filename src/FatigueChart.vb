@@ -85,8 +85,8 @@ Public Class FatigueChart
         Dim strSQL As String
         ' Ending before the day after dtpEnd includes readings taken at any time on the end day.
         strSQL = "select * from hdFatigue where userid = " & UserID & " and datestamp >= #" & _
-            dtpStart.Value.ToShortDateString & "# and datestamp < #" & _
-            (dtpEnd.Value.AddDays(1).ToShortDateString) & "# order by datestamp"
+            dtpStart.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & _
+            (dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture)) & "# order by datestamp"
         dt = db.GetDataTable(strSQL)
     End Sub
 
@@ -287,7 +287,7 @@ Public Class FatigueChart
                 Next
 
                 ' Dates are drawn after every line so lines do not cover them.
-                For n = 0 To daterow
+                For n = 0 To numrows - 1
                     r = n
                     If numrows = 1 Then r = n
                     d1 = Convert.ToInt32(dt.Rows(n)("fatiguelevel")) - minvalue
@@ -326,8 +326,8 @@ Public Class FatigueChart
                     datestr = g.MeasureString(Convert.ToDateTime(dt.Rows(r)("datestamp"), _ci).ToString("M/d/yyyy h:mm tt"), font)
                     ' Each label sits 18 px above its point.
                     y = pointEnd.Y - 18
-                    If (n + 2) < numrows Then
-                        If (Convert.ToInt32(dt.Rows(r)("fatiguelevel")) < Convert.ToInt32(dt.Rows(r)("fatiguelevel"))) Then
+                    If (r + 1) < numrows Then
+                        If (Convert.ToInt32(dt.Rows(r)("fatiguelevel")) < Convert.ToInt32(dt.Rows(r + 1)("fatiguelevel"))) Then
                             y = pointEnd.Y + 4
                         End If
                     End If
@@ -341,6 +341,10 @@ Public Class FatigueChart
                     firstrow = False
                 Next
             End If
+            font.Dispose()
+            penLine.Dispose()
+            brushBar.Dispose()
+            If titlefont IsNot Nothing Then titlefont.Dispose()
         Catch ex As Exception
             Dim err As New ErrorForm(ex, "Draw Fatigue Level Chart")
             err.ShowDialog()
