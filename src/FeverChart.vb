@@ -51,7 +51,7 @@ Public Class FeverChart
 
     Private Sub FeverChart_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim rd As OleDb.OleDbDataReader, qy As String
+        Dim rd As OleDb.OleDbDataReader = Nothing, qy As String
 
         Try
             ' While this is set, painting and the spinner handler do nothing, because dt and the
@@ -91,6 +91,8 @@ Public Class FeverChart
             Dim msgError As New ErrorForm(ex, "Load Fever Chart Info")
             msgError.ShowDialog()
 
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
         End Try
 
     End Sub
@@ -98,10 +100,10 @@ Public Class FeverChart
     Private Sub RefreshDataTable()
         Dim qy As String
         ' Using "before the day after the end date" keeps every reading from the whole end day; an
-        ' end date of 03/10 queries datestamp < #03/11#.
+        ' end date of March 10 queries datestamp before March 11.
         qy = "select * from hdFever where userid = " & UserID & " and datestamp >= #" & _
-            dtpStart.Value.ToShortDateString & "# and datestamp < #" & _
-            dtpEnd.Value.AddDays(1).ToShortDateString & "# order by datestamp"
+            dtpStart.Value.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & _
+            dtpEnd.Value.AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "# order by datestamp"
 
         ' Both graphs draw rows in this datestamp order, left to right.
         dt = db.GetDataTable(qy)
@@ -124,9 +126,9 @@ Public Class FeverChart
         Dim LowerRange As Integer
         Dim range As Integer
         Dim horzUnits As Decimal
-        Dim font As Font
-        Dim pen As Pen
-        Dim fill As SolidBrush
+        Dim font As Font = Nothing
+        Dim pen As Pen = Nothing
+        Dim fill As SolidBrush = Nothing
         Dim showDates As Boolean
         Dim pt1 As PointF, pt2 As PointF
         Dim fever As Decimal
@@ -162,6 +164,7 @@ Public Class FeverChart
 
                 r = New Rectangle(CInt((pagewidth - w) / 2 + 50), 200, w - 60, h - 40)
                 g.DrawString(title, ft, Brushes.Black, (pagewidth - tmpsize.Width) / 2, 100)
+                ft.Dispose()
             Else
                 ' The 50 pixel left margin leaves room for the degree labels drawn at r.Left - 48.
                 r = New Rectangle(50, 20, w - 60, h - 50)
@@ -318,7 +321,7 @@ Public Class FeverChart
                         answery = CDec(pt1.Y - 18)
 
                         If j + 1 < row Then
-                            If Convert.ToInt32(dt.Rows(ctr).Item("fever")) < Convert.ToInt32(dt.Rows(ctr).Item("fever")) Then answery = CDec(pt1.Y + 4)
+                                If Convert.ToInt32(dt.Rows(j).Item("fever")) < Convert.ToInt32(dt.Rows(ctr).Item("fever")) Then answery = CDec(pt1.Y + 4)
                         End If
 
                         g.DrawString(FormatDateTime(CDate(dt.Rows(j).Item("datestamp").ToString), DateFormat.ShortDate), _
@@ -333,7 +336,7 @@ Public Class FeverChart
                     answery = CDec(pt2.Y - 18)
 
                     If j + 2 < row Then
-                        If Convert.ToInt32(dt.Rows(ctr).Item("fever")) < Convert.ToInt32(dt.Rows(ctr).Item("fever")) Then answery = CDec(pt2.Y + 4)
+                        If Convert.ToInt32(dt.Rows(ctr).Item("fever")) < Convert.ToInt32(dt.Rows(ctr + 1).Item("fever")) Then answery = CDec(pt2.Y + 4)
                     End If
 
                     answery2 = CDec(pt2.X - 4)
@@ -360,12 +363,17 @@ Public Class FeverChart
                 g.DrawLine(Pens.DarkOrange, _
                     CSng(r.Left + 1), CSng(r.Bottom - goaly), _
                     CSng(r.Right - 1), CSng(r.Bottom - goaly))
+                goalPen.Dispose()
 
             End If
 
         Catch ex As Exception
             Dim msgError As New ErrorForm(ex, "Draw Fever Chart")
             msgError.ShowDialog()
+        Finally
+            If font IsNot Nothing Then font.Dispose()
+            If pen IsNot Nothing Then pen.Dispose()
+            If fill IsNot Nothing Then fill.Dispose()
         End Try
 
     End Sub
