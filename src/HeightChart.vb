@@ -74,8 +74,8 @@ Public Class HeightChart
     Private Sub RefreshDataTable()
         ' The end date is pushed one day forward and compared with "<" so readings stamped at any
         ' time on the end day are included; an end of 03/15 becomes datestamp < 03/16.
-        Dim sql As String = "select * from hdHeight where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToShortDateString & _
-        "# and datestamp < #" & Me.dtpEnd.Value.AddDays(1).ToShortDateString & "# order by datestamp"
+        Dim sql As String = "select * from hdHeight where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & _
+        "# and datestamp < #" & Me.dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# order by datestamp"
         dt = db.GetDataTable(sql)
     End Sub
 
@@ -108,6 +108,7 @@ Public Class HeightChart
 
                 r = New Rectangle((pagewidth - graphWidth) / 2 + 50, 200, graphWidth - 60, graphHeight - 40)
                 g.DrawString(Text, GraphTitleFont, Brushes.Black, (pagewidth - sf.Width) / 2, 100)
+                GraphTitleFont.Dispose()
             Else
                 ' The 50 px left margin holds the axis labels drawn at r.Left - 48.
                 r = New Rectangle(50, 20, graphWidth - 60, graphHeight - 50)
@@ -284,7 +285,7 @@ Public Class HeightChart
                     Dim locationx As Decimal = pt2.X - 4
                     ' Keeps the date label from running past the right edge of the plot.
                     If Convert.ToSingle(locationx) + sfsize.Width > r.Right Then
-                        locationx = r.Right - sfsize.Width + 4
+                        locationx = r.Right - sfsize.Width
                     End If
 
                     al.Add(New ChartDates(New HeightClass(0, Convert.ToDecimal(dt.Rows(ii).Item("height")), Convert.ToDateTime(dt.Rows(ii).Item("datestamp"), _ci)), New PointF(Convert.ToSingle(locationx), Convert.ToSingle(locationy2))))
@@ -299,6 +300,9 @@ Public Class HeightChart
                 Next
 
             End If
+            f.Dispose()
+            p.Dispose()
+            brsh.Dispose()
         Catch ex As Exception
             Dim efrm As New ErrorForm(ex, "Draw Height Chart")
             efrm.ShowDialog()
