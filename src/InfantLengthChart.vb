@@ -108,16 +108,22 @@ Public Class InfantLengthChart
     End Sub
 
     ''' <summary>
-    ''' Draws into the graphics' visible clip bounds, so the chart scales to the panel on screen or
-    ''' to the page when printing.
+    ''' Scales the chart to the panel's client area on screen, or to the graphics' visible clip
+    ''' bounds (the page) when printing.
     ''' </summary>
     Private Sub DrawGraph(ByVal g As Graphics, ByVal forprint As Boolean)
+        Dim font As Font = Nothing
+        Dim pen As Pen = Nothing
+        Dim brush As SolidBrush = Nothing
         Try
             Dim offset As Integer = 20
             Dim vcb As RectangleF = g.VisibleClipBounds
+            If Not forprint Then
+                vcb = New RectangleF(0, 0, Panel1.ClientSize.Width, Panel1.ClientSize.Height)
+            End If
             Dim width As Integer = CInt(vcb.Width)
             Dim height As Integer = CInt(vcb.Height)
-            Dim font As New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
+            font = New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
 
             Dim rectGraph As Rectangle
             If forprint Then
@@ -132,6 +138,7 @@ Public Class InfantLengthChart
                 height = CInt(width * 3 / 4)
                 rectGraph = New Rectangle(CInt((pgw - width) / 2 + 50), 200, width - 60, height - 50)
                 g.DrawString(gtitle, fontgtitle, Brushes.Black, (pgw - szgtitle.Width) / 2, 100)
+                fontgtitle.Dispose()
             Else
                 ' The 50 pixel left margin leaves room for the value labels drawn 48 pixels left
                 ' of the plot area.
@@ -147,8 +154,8 @@ Public Class InfantLengthChart
             ' the error form is shown instead of the chart.
             Dim increment As Decimal = CDec(range / horzsections)
 
-            Dim pen As New Pen(Color.CornflowerBlue, 4)
-            Dim brush As New SolidBrush(Color.CornflowerBlue)
+            pen = New Pen(Color.CornflowerBlue, 4)
+            brush = New SolidBrush(Color.CornflowerBlue)
             Dim firsttime As Boolean = True
             Dim listDates As New ArrayList
             Dim agelower As Integer = 0
@@ -318,7 +325,7 @@ Public Class InfantLengthChart
                     End If
 
                     'Draw data for current element
-                    Dim l As InfantLength = New InfantLength(0, Convert.ToDateTime(dt.Rows(i)("datestamp"), _ci), Convert.ToDecimal(dt.Rows(i)("age")), Convert.ToDecimal(dt.Rows(i)("length")))
+                    Dim l As InfantLength = New InfantLength(0, Convert.ToDateTime(dt.Rows(j)("datestamp"), _ci), Convert.ToDecimal(dt.Rows(j)("age")), Convert.ToDecimal(dt.Rows(j)("length")))
                     Dim size As SizeF = g.MeasureString(l.Length & """", font)
 
                     Dim printed As Decimal = pointd2.Y - 18
@@ -346,6 +353,10 @@ Public Class InfantLengthChart
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Draw Length Chart")
             ef.ShowDialog()
+        Finally
+            If font IsNot Nothing Then font.Dispose()
+            If pen IsNot Nothing Then pen.Dispose()
+            If brush IsNot Nothing Then brush.Dispose()
         End Try
     End Sub
 
