@@ -53,7 +53,7 @@ Public Class InfantWeightChart
 			q = "update hdConfig set val_int = " & draw & " where option = 'barinfantweight' and userid = " & Me.UserID
 
 			db.Execute(q)
-			Me.dt.Clear()
+			If Me.dt IsNot Nothing Then Me.dt.Clear()
 			Me.db.CloseConnection()
 		Catch ex As Exception
 			Dim er As New ErrorForm(ex, "Save Infant Weight Chart Info")
@@ -77,9 +77,12 @@ Public Class InfantWeightChart
 			dr = db.GetReader(q)
 			' An hdConfig row for this user is expected. If there is none, reading val_int throws
 			' and the error form is shown instead.
-			dr.Read()
-			Me.DrawBar = Convert.ToBoolean(dr("val_int"))
-			dr.Close()
+			Try
+				dr.Read()
+				Me.DrawBar = Convert.ToBoolean(dr("val_int"))
+			Finally
+				dr.Close()
+			End Try
 			RefreshDataTable()
 
 			loading = False
@@ -129,6 +132,7 @@ Public Class InfantWeightChart
 				h = w * 3 / 4
 				r = New Rectangle((d - w) / 2 + 50, 200, w - 60, h - 50)
 				g.DrawString(strtitle, fntTitle, Brushes.Black, (d - fsTitle.Width) / 2, 100)
+				fntTitle.Dispose()
 			Else
 				' The 50 px left margin holds the "lbs." labels drawn at r.Left - 48. The 60 px
 				' taken from the height holds the month numbers and the axis caption.
@@ -261,8 +265,8 @@ Public Class InfantWeightChart
 						doit = False
 					End If
 
-					Dim w2 As New InfantWeight(0, Convert.ToDateTime(dt.Rows(l)("datestamp"), _ci), _
-						CDec(dt.Rows(l)("age")), CDec(dt.Rows(l)("weight")))
+					Dim w2 As New InfantWeight(0, Convert.ToDateTime(dt.Rows(k)("datestamp"), _ci), _
+						CDec(dt.Rows(k)("age")), CDec(dt.Rows(k)("weight")))
 					Dim ws As SizeF = g.MeasureString(w2.Weight & " lbs.", fntCaption)
 
 					ht = p1.Y - 18
@@ -290,6 +294,9 @@ Public Class InfantWeightChart
 				Next
 			End If
 
+			fntCaption.Dispose()
+			pn.Dispose()
+			br.Dispose()
 		Catch ex As Exception
 			Dim er As New ErrorForm(ex, "Draw Weight Chart")
 			er.ShowDialog()
@@ -365,6 +372,7 @@ Public Class InfantWeightChart
 			sze = e.Graphics.MeasureString(strFormat, newFont)
 			.Graphics.DrawString(strFormat, newFont, Brushes.Black, (.PageBounds.Width - sze.Width) / 2, .MarginBounds.Bottom + 10)
 		End With
+		newFont.Dispose()
 
 		' The footer is drawn first, then the chart, which sizes itself from the page's visible
 		' clip bounds.
