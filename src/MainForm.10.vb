@@ -38,6 +38,8 @@ Partial Public Class MainForm
                     y += 68
                 End If
                 rd.Close()
+                titlef.Dispose()
+                regf.Dispose()
 
 
                 rtfPrinter.Clear()
@@ -123,6 +125,7 @@ Partial Public Class MainForm
                     pdt = dt
                     first = False
                 Loop
+                rd.Close()
                 total = 0
                 For Each digit In dates
                     total += digit
@@ -238,6 +241,7 @@ Partial Public Class MainForm
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, rect.Left, rect.Top + printPicture.Height, rect.Right - printPicture.Width - 20, rect.Top + printPicture.Height)
                     origPicture.Dispose()
                     y = rect.Top + printPicture.Height + 10
+                    printPicture.Dispose()
                 Else
 
                     e.Graphics.DrawImage(img, e.MarginBounds.Left, y, CSng((img.Width / img.Height) * 48), 48)
@@ -250,10 +254,12 @@ Partial Public Class MainForm
                 rd = db.GetReader(st)
                 ' Read's result is not checked. With no hdPersonal row the first field access
                 ' throws, and the catch shows the error form.
+                Try
                 rd.Read()
-                ' DateDiff by year counts calendar-year boundaries, and 1 is subtracted. A birth
-                ' date in the current year gives -1, which the next line floors to 0.
-                age = DateDiff(DateInterval.Year, Convert.ToDateTime(rd("birthdate"), _ci), Date.Now) - 1
+                ' DateDiff by year counts calendar-year boundaries, and 1 is subtracted when this
+                ' year's birthday is still ahead.
+                age = DateDiff(DateInterval.Year, Convert.ToDateTime(rd("birthdate"), _ci), Date.Now)
+                If Convert.ToDateTime(rd("birthdate"), _ci).AddYears(age) > Date.Now Then age -= 1
                 If age < 0 Then age = 0
                 ' rtfPrinter is used here as a scratch converter to turn the enotes RTF into plain
                 ' text. It is cleared again before the form text is built.
@@ -300,7 +306,9 @@ Partial Public Class MainForm
                     "\par\par" & _
                     "}"
 
+                Finally
                 rd.Close()
+                End Try
                 rtfPrinter.SelectionStart = 0
                 rtfPrinter.SelectionLength = rtfPrinter.TextLength
                 rtfPrinter.SelectionBackColor = Color.White
@@ -342,7 +350,7 @@ Partial Public Class MainForm
                 ' cvdate of month/day/year drops the time part, so entries are summed per calendar
                 ' day. Comparing against the day after the end date with < takes in the whole end
                 ' day.
-                sql = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as datestamp from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpCalPrintStart.Value.ToShortDateString & "# and datestamp < #" & dtpCalPrintEnd.Value.AddDays(1).ToShortDateString & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp)))"
+                sql = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as datestamp from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpCalPrintStart.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & dtpCalPrintEnd.Value.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp)))"
                 rd = db.GetReader(sql)
                 Do While rd.Read
                     rtfPrinter.Select(rtfPrinter.TextLength, 0)
@@ -357,7 +365,7 @@ Partial Public Class MainForm
                 Dim isfirst As Boolean = False
                 Dim isday As Boolean = True
                 Dim dt As String = ""
-                sql = "select * from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpCalPrintStart.Value.ToShortDateString & "# and datestamp < #" & dtpCalPrintEnd.Value.AddDays(1).ToShortDateString & "# order by datestamp"
+                sql = "select * from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpCalPrintStart.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & dtpCalPrintEnd.Value.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# order by datestamp"
                 rd = db.GetReader(sql)
                 Do While rd.Read
                     ' isday is true only for the first row. It replaces the box's content with the
