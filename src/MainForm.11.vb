@@ -39,7 +39,7 @@ Partial Public Class MainForm
                 e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 48), 48)
                 ' The title is centred vertically against the 48-unit icon. Text 20 units tall
                 ' starts 14 below y.
-                e.Graphics.DrawString("Medical Research", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (48.0F - hSize.Height) / 2)
+                e.Graphics.DrawString("Medical Research", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 48) + 10, y + (48.0F - hSize.Height) / 2)
 
                 ' The space is the 48-unit icon plus a 20-unit gap before the next block.
                 y += 68
@@ -52,12 +52,14 @@ Partial Public Class MainForm
                     f = My.Resources.picts
                     hSize = e.Graphics.MeasureString("Scans Available", notesFont)
                     e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (32.0F - hSize.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 32) + 10, y + (32.0F - hSize.Height) / 2)
                     ' The space is the 32-unit scans icon plus a 36-unit gap.
                     y += 68
                 End If
 
                 rdr.Close()
+                headerFont.Dispose()
+                notesFont.Dispose()
 
                 'Now load the research notes into the richTextBox
                 rtfPrinter.Clear()
@@ -124,7 +126,7 @@ Partial Public Class MainForm
                 'Draw the header
                 Dim hSize As SizeF = e.Graphics.MeasureString("Eye Examinations", headerFont)
                 e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 48), 48)
-                e.Graphics.DrawString("Eye Examinations", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (48.0F - hSize.Height) / 2)
+                e.Graphics.DrawString("Eye Examinations", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 48) + 10, y + (48.0F - hSize.Height) / 2)
 
                 y += 68
 
@@ -135,11 +137,13 @@ Partial Public Class MainForm
                     f = My.Resources.picts
                     hSize = e.Graphics.MeasureString("Scans Available", notesFont)
                     e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (32 - hSize.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 32) + 10, y + (32 - hSize.Height) / 2)
                     y += 68
                 End If
 
                 rdr.Close()
+                headerFont.Dispose()
+                notesFont.Dispose()
 
                 'Now load the eye exams into the richTextBox
                 Dim temp As New RichTextBoxEx
@@ -169,6 +173,7 @@ Partial Public Class MainForm
                 Loop
 
                 rdr.Close()
+                temp.Dispose()
 
                 rtfPrinter.SelectionStart = 0
                 rtfPrinter.SelectionLength = rtfPrinter.TextLength
@@ -210,7 +215,7 @@ Partial Public Class MainForm
                 'Draw the header
                 Dim hSize As SizeF = e.Graphics.MeasureString("Supplements", headerFont)
                 e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 48), 48)
-                e.Graphics.DrawString("Supplements", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (48.0F - hSize.Height) / 2)
+                e.Graphics.DrawString("Supplements", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 48) + 10, y + (48.0F - hSize.Height) / 2)
 
                 y += 68
 
@@ -221,11 +226,13 @@ Partial Public Class MainForm
                     f = My.Resources.picts
                     hSize = e.Graphics.MeasureString("Scans Available", notesFont)
                     e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (32 - hSize.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 32) + 10, y + (32 - hSize.Height) / 2)
                     y += 68
                 End If
 
                 rdr.Close()
+                headerFont.Dispose()
+                notesFont.Dispose()
 
                 'Now load the supplements into the richTextBox
                 rtfPrinter.Clear()
@@ -243,11 +250,11 @@ Partial Public Class MainForm
                     End If
                     ' Each detail line is indented half an inch (720 twips) on both sides. The
                     ' trailing \par\par leaves a blank line before the next supplement.
-                    notes = "{\li720\ri720 Currently Using: " & current & "\par Dosage: " & rdr("dosage").ToString & "\par Frequency: " & _
-                     rdr("frequency").ToString & "\par Directions: " & rdr("directions").ToString & "\par\par}"
+                    notes = "{\li720\ri720 Currently Using: " & current & "\par Dosage: " & RtfText(rdr("dosage").ToString) & "\par Frequency: " & _
+                     RtfText(rdr("frequency").ToString) & "\par Directions: " & RtfText(rdr("directions").ToString) & "\par\par}"
                     rtfPrinter.Select(rtfPrinter.TextLength, 0)
                     ' \fs24 is in half-points, so the supplement name prints in 12 pt bold.
-                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}}\par {\fs24\b " & rdr("vitamin").ToString & " \par }" & notes & "}"
+                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}}\par {\fs24\b " & RtfText(rdr("vitamin").ToString) & " \par }" & notes & "}"
                 Loop
 
                 rdr.Close()
@@ -294,7 +301,7 @@ Partial Public Class MainForm
                 'Draw the header
                 Dim hSize As SizeF = e.Graphics.MeasureString("Prescriptions", headerFont)
                 e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 48), 48)
-                e.Graphics.DrawString("Prescriptions", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (48.0F - hSize.Height) / 2)
+                e.Graphics.DrawString("Prescriptions", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 48) + 10, y + (48.0F - hSize.Height) / 2)
 
                 y += 68
 
@@ -305,11 +312,13 @@ Partial Public Class MainForm
                     f = My.Resources.picts
                     hSize = e.Graphics.MeasureString("Scans Available", notesFont)
                     e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (32 - hSize.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 32) + 10, y + (32 - hSize.Height) / 2)
                     y += 68
                 End If
 
                 rdr.Close()
+                headerFont.Dispose()
+                notesFont.Dispose()
 
                 'Now load the prescriptions into the richTextBox
                 rtfPrinter.Clear()
@@ -326,9 +335,9 @@ Partial Public Class MainForm
                     ' Line breaks stored in drugstore become RTF paragraph breaks, because a raw
                     ' CRLF is only whitespace in RTF. The address is indented a further inch (1440
                     ' twips) on each side.
-                    notes = "{\li720\ri720 Currently Using: " & current & "\par Doctor's Name: " & rdr("drname").ToString & "\par Prescription filled at: \par {\li1440\ri1440" & vbCrLf & rdr("drugstore").ToString.Replace(vbCrLf, "\par ") & vbCrLf & "\par }Prescription No.: " & rdr("prescno").ToString & "\par Dosage: " & rdr("amount").ToString & "\par Frequency: " & rdr("unit").ToString & "\par Directions: " & rdr("directions").ToString & "\par Side Effects: " & rdr("sideeffects").ToString & "\par\par}"
+                    notes = "{\li720\ri720 Currently Using: " & current & "\par Doctor's Name: " & RtfText(rdr("drname").ToString) & "\par Prescription filled at: \par {\li1440\ri1440" & vbCrLf & RtfText(rdr("drugstore").ToString).Replace(vbCrLf, "\par ") & vbCrLf & "\par }Prescription No.: " & RtfText(rdr("prescno").ToString) & "\par Dosage: " & RtfText(rdr("amount").ToString) & "\par Frequency: " & RtfText(rdr("unit").ToString) & "\par Directions: " & RtfText(rdr("directions").ToString) & "\par Side Effects: " & RtfText(rdr("sideeffects").ToString) & "\par\par}"
                     rtfPrinter.Select(rtfPrinter.TextLength, 0)
-                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}}\par {\fs24\b " & rdr("drugname").ToString & " \par }" & notes & "}"
+                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}}\par {\fs24\b " & RtfText(rdr("drugname").ToString) & " \par }" & notes & "}"
                 Loop
 
                 rdr.Close()
@@ -374,7 +383,7 @@ Partial Public Class MainForm
                 'Draw the header
                 Dim hSize As SizeF = e.Graphics.MeasureString("Doctor Recommendations", headerFont)
                 e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 48), 48)
-                e.Graphics.DrawString("Doctor Recommendations", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (48.0F - hSize.Height) / 2)
+                e.Graphics.DrawString("Doctor Recommendations", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 48) + 10, y + (48.0F - hSize.Height) / 2)
 
                 y += 68
 
@@ -385,11 +394,13 @@ Partial Public Class MainForm
                     f = My.Resources.picts
                     hSize = e.Graphics.MeasureString("Scans Available", notesFont)
                     e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (32 - hSize.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 32) + 10, y + (32 - hSize.Height) / 2)
                     y += 68
                 End If
 
                 rdr.Close()
+                headerFont.Dispose()
+                notesFont.Dispose()
 
                 'Now load the recommendations into the richTextBox
                 Dim temp As New RichTextBoxEx
@@ -412,6 +423,7 @@ Partial Public Class MainForm
                 Loop
 
                 rdr.Close()
+                temp.Dispose()
 
                 rtfPrinter.SelectionStart = 0
                 rtfPrinter.SelectionLength = rtfPrinter.TextLength
@@ -453,7 +465,7 @@ Partial Public Class MainForm
                 'Draw the header
                 Dim hSize As SizeF = e.Graphics.MeasureString("GalsaLia!™", headerFont)
                 e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 48), 48)
-                e.Graphics.DrawString("GalsaLia!™", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (48.0F - hSize.Height) / 2)
+                e.Graphics.DrawString("GalsaLia!™", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 48) + 10, y + (48.0F - hSize.Height) / 2)
 
                 y += 68
 
@@ -464,11 +476,13 @@ Partial Public Class MainForm
                     f = My.Resources.picts
                     hSize = e.Graphics.MeasureString("Scans Available", notesFont)
                     e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (32 - hSize.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 32) + 10, y + (32 - hSize.Height) / 2)
                     y += 68
                 End If
 
                 rdr.Close()
+                headerFont.Dispose()
+                notesFont.Dispose()
 
                 'Now load the symptoms into the richTextBox
                 Dim temp As New RichTextBoxEx
@@ -491,6 +505,7 @@ Partial Public Class MainForm
                 Loop
 
                 rdr.Close()
+                temp.Dispose()
 
                 rtfPrinter.SelectionStart = 0
                 rtfPrinter.SelectionLength = rtfPrinter.TextLength
@@ -531,7 +546,7 @@ Partial Public Class MainForm
                 Dim hSize As SizeF = e.Graphics.MeasureString("Medical History", headerFont)
 
                 e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 48), 48)
-                e.Graphics.DrawString("Medical History", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (48.0F - hSize.Height) / 2)
+                e.Graphics.DrawString("Medical History", headerFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 48) + 10, y + (48.0F - hSize.Height) / 2)
 
                 y += 68
 
@@ -543,11 +558,13 @@ Partial Public Class MainForm
                     f = My.Resources.picts
                     hSize = e.Graphics.MeasureString("Scans Available", notesFont)
                     e.Graphics.DrawImage(f, e.MarginBounds.Left, y, CSng(f.Width / f.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + f.Width + 10, y + (32 - hSize.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", notesFont, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng(f.Width / f.Height * 32) + 10, y + (32 - hSize.Height) / 2)
                     y += 68
                 End If
 
                 rdr.Close()
+                headerFont.Dispose()
+                notesFont.Dispose()
 
                 Dim rtfConditions As New RichTextBoxEx
                 'Now load the medical history into the richTextBox
@@ -593,6 +610,7 @@ Partial Public Class MainForm
                     End If
                 Loop
                 rdr.Close()
+                rtfConditions.Dispose()
 
                 rtfPrinter.SelectionStart = 0
                 rtfPrinter.SelectionLength = rtfPrinter.TextLength
@@ -609,6 +627,13 @@ Partial Public Class MainForm
             ' After the error dialog, the offset it was given is returned unchanged.
             Return start
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Returns plain text with the RTF special characters (backslash and braces) escaped.
+    ''' </summary>
+    Private Function RtfText(ByVal value As String) As String
+        Return value.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
     End Function
 
 End Class
