@@ -41,7 +41,7 @@ Partial Public Class MainForm
                 e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, CInt(pic.Width / pic.Height * 48), 48)
                 ' The title is centred on the 48-high icon. For a title 26 high, the offset is (48
                 ' - 26) / 2 = 11.
-                e.Graphics.DrawString("Emergency Contacts", titleFont, Brushes.Black, e.MarginBounds.Left + pic.Width + 10, yPos + (48 - nameSize.Height) / 2)
+                e.Graphics.DrawString("Emergency Contacts", titleFont, Brushes.Black, e.MarginBounds.Left + pic.Width / pic.Height * 48 + 10, yPos + (48 - nameSize.Height) / 2)
                 ' This advances by 68: the 48-high icon plus a 20 gap.
                 yPos = yPos + 68
 
@@ -67,25 +67,25 @@ Partial Public Class MainForm
                 If dr.Read Then
                     ' There are four fixed contact slots. A slot is printed only when its name is
                     ' not empty, so blank slots leave no gap.
-                    If dr("econtact1") <> "" Then
+                    If dr("econtact1").ToString <> "" Then
                         pics = pics & "Name:  " & dr("econtact1").ToString & vbCrLf
                         pics = pics & "Phone:  " & dr("ephone1").ToString & vbCrLf
                         pics = pics & "Relation:  " & dr("erelation1").ToString & vbCrLf & vbCrLf
                     End If
 
-                    If dr("econtact2") <> "" Then
+                    If dr("econtact2").ToString <> "" Then
                         pics = pics & "Name:  " & dr("econtact2").ToString & vbCrLf
                         pics = pics & "Phone:  " & dr("ephone2").ToString & vbCrLf
                         pics = pics & "Relation:  " & dr("erelation2").ToString & vbCrLf & vbCrLf
                     End If
 
-                    If dr("econtact3") <> "" Then
+                    If dr("econtact3").ToString <> "" Then
                         pics = pics & "Name:  " & dr("econtact3").ToString & vbCrLf
                         pics = pics & "Phone:  " & dr("ephone3").ToString & vbCrLf
                         pics = pics & "Relation:  " & dr("erelation3").ToString & vbCrLf & vbCrLf
                     End If
 
-                    If dr("econtact4") <> "" Then
+                    If dr("econtact4").ToString <> "" Then
                         pics = pics & "Name:  " & dr("econtact4").ToString & vbCrLf
                         pics = pics & "Phone:  " & dr("ephone4").ToString & vbCrLf
                         pics = pics & "Relation:  " & dr("erelation4").ToString & vbCrLf & vbCrLf
@@ -142,7 +142,7 @@ Partial Public Class MainForm
                 ' Print May Providers Header...
                 nameSize = e.Graphics.MeasureString("Physicians", titleFont)
                 e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, CInt(pic.Width / pic.Height * 48), 48)
-                e.Graphics.DrawString("Physicians", titleFont, Brushes.Black, e.MarginBounds.Left + pic.Width + 10, yPos + (48 - nameSize.Height) / 2)
+                e.Graphics.DrawString("Physicians", titleFont, Brushes.Black, e.MarginBounds.Left + pic.Width / pic.Height * 48 + 10, yPos + (48 - nameSize.Height) / 2)
                 yPos = yPos + 68
 
                 text = "select * from hdScans where userid = " & UserID & " and type = 'doctor'"
@@ -234,7 +234,7 @@ Partial Public Class MainForm
                 ' Print May Providers Header...
                 nameSize = e.Graphics.MeasureString("Insurance", titleFont)
                 e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, CInt(pic.Width / pic.Height * 48), 48)
-                e.Graphics.DrawString("Insurance", titleFont, Brushes.Black, e.MarginBounds.Left + pic.Width + 10, yPos + (48 - nameSize.Height) / 2)
+                e.Graphics.DrawString("Insurance", titleFont, Brushes.Black, e.MarginBounds.Left + pic.Width / pic.Height * 48 + 10, yPos + (48 - nameSize.Height) / 2)
                 yPos = yPos + 68
 
                 text = "select * from hdScans where userid = " & UserID & " and type = 'insurance'"
@@ -323,9 +323,10 @@ Partial Public Class MainForm
                 pic.Dispose()
 
                 yPos = rect.Top + newpic.Height + 10
+                newpic.Dispose()
             Else
                 e.Graphics.DrawString(name, titleFont, Brushes.Black, rect.Left, rect.Top)
-                e.Graphics.DrawLine(Pens.Black, rect.Left, rect.Top + nameSize.Height, rect.Width, rect.Top + nameSize.Height)
+                e.Graphics.DrawLine(Pens.Black, rect.Left, rect.Top + nameSize.Height, rect.Right, rect.Top + nameSize.Height)
                 yPos = rect.Top + nameSize.Height + 20
             End If
 
@@ -389,7 +390,7 @@ Partial Public Class MainForm
 
                 Dim nameSize1 As SizeF = e.Graphics.MeasureString("Name & Personal Information", nameFont)
                 e.Graphics.DrawImage(acti, rect.Left, yPos, CInt(acti.Width / acti.Height * 48), 48)
-                e.Graphics.DrawString("Name & Personal Information", nameFont, Brushes.Black, rect.Left + acti.Width + 10, yPos + (acti.Height - nameSize1.Height) / 2)
+                e.Graphics.DrawString("Name & Personal Information", nameFont, Brushes.Black, rect.Left + acti.Width / acti.Height * 48 + 10, yPos + (acti.Height - nameSize1.Height) / 2)
                 yPos = yPos + acti.Height + 10
 
                 nameSize1 = e.Graphics.MeasureString(info, textFont)
@@ -404,6 +405,7 @@ Partial Public Class MainForm
             dr.Close()
 
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             Dim err As New ErrorForm(ex, "Print Personal")
             err.ShowDialog()
         End Try
