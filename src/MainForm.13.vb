@@ -118,6 +118,7 @@ Partial Public Class MainForm
                 ' WorkingFolder.
                 Dim s As String = "update hdPersonal set photo = '' where userid = " & UserID
                 sdb.Execute(s)
+                sdb.CloseConnection()
                 LoadDefaultImage(pbPhoto, 136, 96)
             End If
         Catch ex As Exception
@@ -170,11 +171,15 @@ Partial Public Class MainForm
                 ' source lets a later scan or selection overwrite it. bm2 and bm3 stay alive
                 ' because the picture boxes show them.
                 bm.Dispose()
+                g.Dispose()
+                g2.Dispose()
 
                 ' Removal is enabled now that a photo exists.
                 btnNoPhoto.Enabled = True
             End If
         Catch ex As Exception
+            Dim f As New ErrorForm(ex, "Scan Photo")
+            f.ShowDialog()
         End Try
 
     End Sub
@@ -222,6 +227,8 @@ Partial Public Class MainForm
                 pbSignin.Width = bm3.Width
                 pbSignin.Left = (GroupBox3.Width - pbSignin.Width) / 2
                 bm.Dispose()
+                g.Dispose()
+                g2.Dispose()
 
                 btnNoPhoto.Enabled = True
             End If
@@ -266,7 +273,6 @@ Partial Public Class MainForm
 #Region "Multi-Threaded Font Population"
 
     Private Sub LoadFonts(ByVal control As ComboBox, ByVal defaultfont As String)
-        control.Items.Clear()
 
         ' Control.Invoke runs the fill on the thread that owns the form. A ComboBox may only be
         ' touched from that thread when LoadFonts is called from a worker.
@@ -275,6 +281,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub PopulateFontCombo(ByVal control As ComboBox, ByVal defaultfont As String)
+        control.Items.Clear()
         Dim collection As New Drawing.Text.InstalledFontCollection
         For Each family As System.Drawing.FontFamily In collection.Families()
             control.Items.Add(family.Name)
@@ -304,17 +311,20 @@ Partial Public Class MainForm
                 ' Each name is drawn in its own face at 10 points. A family that cannot build a
                 ' regular-style font makes the constructor throw. That item is then left undrawn,
                 ' and the other items are unaffected.
-                Dim f As Font = New Font(fontname, 10)
+                Using f As Font = New Font(fontname, 10)
 
-                ' A non-zero result of the And is treated as True, so only the focused item is
-                ' highlighted.
-                If (e.State And DrawItemState.Focus) Then
-                    e.Graphics.FillRectangle(SystemBrushes.Highlight, e.Bounds)
-                    e.Graphics.DrawString(fontname, f, SystemBrushes.HighlightText, e.Bounds.Left, e.Bounds.Top)
-                Else
-                    e.Graphics.FillRectangle(New SolidBrush(cb.BackColor), e.Bounds)
-                    e.Graphics.DrawString(fontname, f, Brushes.Black, e.Bounds.Left, e.Bounds.Top)
-                End If
+                    ' A non-zero result of the And is treated as True, so only the focused item is
+                    ' highlighted.
+                    If (e.State And DrawItemState.Focus) Then
+                        e.Graphics.FillRectangle(SystemBrushes.Highlight, e.Bounds)
+                        e.Graphics.DrawString(fontname, f, SystemBrushes.HighlightText, e.Bounds.Left, e.Bounds.Top)
+                    Else
+                        Using br As New SolidBrush(cb.BackColor)
+                            e.Graphics.FillRectangle(br, e.Bounds)
+                        End Using
+                        e.Graphics.DrawString(fontname, f, Brushes.Black, e.Bounds.Left, e.Bounds.Top)
+                    End If
+                End Using
             End If
         Catch ex As Exception
 
@@ -329,12 +339,13 @@ Partial Public Class MainForm
                 Dim fontname As String = cb.Items(e.Index).ToString
 
 
-                Dim f As Font = New Font(fontname, 10)
+                Using f As Font = New Font(fontname, 10)
 
-                ' The row is the font's own line height plus a 2-pixel gap, so a 15-pixel font
-                ' gives a 17-pixel row.
-                e.ItemHeight = f.Height + 2
-                e.ItemWidth = cb.DropDownWidth
+                    ' The row is the font's own line height plus a 2-pixel gap, so a 15-pixel font
+                    ' gives a 17-pixel row.
+                    e.ItemHeight = f.Height + 2
+                    e.ItemWidth = cb.DropDownWidth
+                End Using
             Catch ex As Exception
 
             End Try
@@ -351,10 +362,11 @@ Partial Public Class MainForm
                 f.mydate = s.DateStamp
                 If f.ShowDialog(Me) = DialogResult.OK Then
                     Dim sdb As New SysDB
-                    ' The date is written as a Jet #...# literal built from DateStamp's default
-                    ' string form.
-                    Dim k As String = "update hdOptometry set title = '" & f.s.Title.Replace("'", "''") & "', datestamp = #" & f.s.DateStamp & "# where id = " & s.ID & " and userid = " & UserID
+                    ' The date is written as a Jet #...# literal built from DateStamp in
+                    ' month-first invariant form.
+                    Dim k As String = "update hdOptometry set title = '" & f.s.Title.Replace("'", "''") & "', datestamp = #" & CDate(f.s.DateStamp).ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "# where id = " & s.ID & " and userid = " & UserID
                     sdb.Execute(k)
+                    sdb.CloseConnection()
                     s.Title = f.s.Title
                     s.DateStamp = f.s.DateStamp
                     ' Changing a list item's properties does not redraw a ComboBox. Putting the
@@ -381,6 +393,7 @@ Partial Public Class MainForm
                     Dim sdb As New SysDB
                     Dim k As String = "update hdSymptoms set title = '" & f.s.Title.Replace("'", "''") & "', datestamp = #" & f.s.DateStamp & "# where id = " & s.ID & " and userid = " & UserID
                     sdb.Execute(k)
+                    sdb.CloseConnection()
                     s.Title = f.s.Title
                     s.DateStamp = f.s.DateStamp
                     cbSymptoms.Items(cbSymptoms.SelectedIndex) = s
