@@ -271,9 +271,9 @@ Partial Public Class MainForm
                 steps = Convert.ToInt32(r("total"))
             End If
             r.Close()
-            ' Counts are grouped by the full datestamp and then summed. The result is the number
-            ' of step rows in the range, and that is the divisor used below.
-            sql = "select sum(total) as total from (select count(datestamp) as total from hdSteps where userid = " & UserID & " group by datestamp having datestamp >= #" & dtAvgStepsStart.Value.ToShortDateString & "# and datestamp < #" & dtAvgStepsEnd.Value.AddDays(1).ToShortDateString & "#)"
+            ' Rows are grouped by the date part of datestamp and the groups are counted. The result
+            ' is the number of days in the range with steps, and that is the divisor used below.
+            sql = "select count(*) as total from (select cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as stepday from hdSteps where userid = " & UserID & " and datestamp >= #" & dtAvgStepsStart.Value.ToShortDateString & "# and datestamp < #" & dtAvgStepsEnd.Value.AddDays(1).ToShortDateString & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))))"
             r = c.GetReader(sql)
             r.Read()
             If Not r("total").ToString = "" Then
@@ -411,6 +411,7 @@ Partial Public Class MainForm
 
                     sql = "delete from hdAppointments where doctorid = " & d.ID.ToString & " and userid = " & UserID
                     s.Execute(sql)
+                    s.CloseConnection()
 
                     lbDoctorList.Items.RemoveAt(lbDoctorList.SelectedIndex)
                     lbDoctorList.SelectedIndex = -1
@@ -537,6 +538,7 @@ Partial Public Class MainForm
                         End If
                     End If
                 End If
+                s.CloseConnection()
             End If
 
         Catch ex As Exception
