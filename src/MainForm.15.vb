@@ -55,6 +55,7 @@ Partial Public Class MainForm
     Private Sub DeleteUser(ByVal uid As Integer)
 
         Dim sq As New SysDB, reader As OleDbDataReader, query As String
+        Try
         ' Files go first because their names come from hdScans and hdPersonal. Once those rows are
         ' deleted further down, the files can no longer be located.
         query = "select filename from hdScans where userid = " & uid
@@ -157,7 +158,10 @@ Partial Public Class MainForm
         query = "delete from hdWeight where userid = " & uid
         sq.Execute(query)
 
-        sq.CloseConnection()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            sq.CloseConnection()
+        End Try
 
     End Sub
 
@@ -248,6 +252,7 @@ Partial Public Class MainForm
                     Next
 
                     sq.CloseConnection()
+                    LoadCholesterolChart()
 
                 End If
 
@@ -659,6 +664,7 @@ Partial Public Class MainForm
             e.HasMorePages = True
         End If
 
+        rpt.Dispose()
         sq.CloseConnection()
 
     End Function
