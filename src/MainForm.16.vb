@@ -10,8 +10,8 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Builds the selected day's calorie diary into rtfPrinter and prints the part from character
-    ''' start onward below the header. Returns the offset where the next page should resume, or 0
-    ''' after an error has been shown.
+    ''' start onward below the header. Returns the offset where the next page should resume, or the
+    ''' end of the text after an error has been shown, so the job stops.
     ''' </summary>
     Private Function PrintDailyDiet(ByRef db As SysDB, ByVal start As Integer, ByVal e As System.Drawing.Printing.PrintPageEventArgs) As Integer
         Dim newstart As Integer
@@ -43,7 +43,7 @@ Partial Public Class MainForm
             e.Graphics.DrawImage(imgLogo, e.MarginBounds.Left, yPos, CType(imgLogo.Width / imgLogo.Height * 48, Int32), 48)
             ' Centres the title within the 48-unit logo band: text 20 high starts 14 below the
             ' top.
-            e.Graphics.DrawString("Diet Diary", boldtitle, Brushes.Black, e.MarginBounds.Left + imgLogo.Width + 10, yPos + ((48 - sizeText.Height) / 2))
+            e.Graphics.DrawString("Diet Diary", boldtitle, Brushes.Black, e.MarginBounds.Left + CType(imgLogo.Width / imgLogo.Height * 48, Int32) + 10, yPos + ((48 - sizeText.Height) / 2))
 
             ' 48 for the logo band plus 20 of space before the body.
             yPos += 68
@@ -70,7 +70,7 @@ Partial Public Class MainForm
 
             ' Covers one calendar day, from midnight of the picked date up to but not including
             ' midnight of the next day, in time order.
-            strSQL = "select * from hdCalories where userid = " + CStr(UserID) + " and datestamp >= #" + dtDiet.Value.ToShortDateString() + "# and datestamp < #" + dtDiet.Value.AddDays(1).ToShortDateString() + "# order by datestamp"
+            strSQL = "select * from hdCalories where userid = " + CStr(UserID) + " and datestamp >= #" + dtDiet.Value.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) + "# and datestamp < #" + dtDiet.Value.AddDays(1).ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) + "# order by datestamp"
 
             reader = db.GetReader(strSQL)
 
@@ -97,7 +97,7 @@ Partial Public Class MainForm
                     title = Convert.ToDateTime(reader("datestamp"), _ci).ToShortDateString()
                     rtfPrinter.SelectedRtf = "{\rtf1\ansi\fs24\b " + title + "\b0 \par \par }"
                 End If
-                rtfPrinter.SelectedRtf = "{\rtf1\ansi {" & reader("fooditem") & " : " & reader("calories") & "}\par }"
+                rtfPrinter.SelectedRtf = "{\rtf1\ansi {" & RtfText(reader("fooditem").ToString()) & " : " & reader("calories") & "}\par }"
                 ' A null calories value makes Convert.ToInt32 throw, which ends this page in the
                 ' error form.
                 daycals += Convert.ToInt32(reader("calories"))
@@ -116,6 +116,7 @@ Partial Public Class MainForm
         Catch excp As Exception
             Dim eform = New ErrorForm(excp, "Print Diet Diary (Daily)")
             eform.ShowDialog()
+            newstart = rtfPrinter.TextLength
         End Try
 
         Return newstart
@@ -218,7 +219,7 @@ Partial Public Class MainForm
                 While readerpts.Read()
                     ' \fs takes half-points, so the setting is doubled: 12 pt becomes \fs24. Each
                     ' point is preceded by a glyph from the Wingdings font declared as f1.
-                    prtpoints = prtpoints + "{\f1\fs24 q} {\f0\fs" + CStr(settings.PrinterFontSize * 2) + "\b0 " & readerpts("point") & "\b0 \par \par " & readerpts("notes") & "}\par "
+                    prtpoints = prtpoints + "{\f1\fs24 q} {\f0\fs" + CStr(settings.PrinterFontSize * 2) + "\b0 " & RtfText(readerpts("point").ToString()) & "\b0 \par \par " & RtfText(readerpts("notes").ToString()) & "}\par "
                 End While
                 readerpts.Close()
                 ' Closes the groups opened in prtpoints above, so the braces here must stay
