@@ -126,6 +126,9 @@ Partial Public Class MainForm
         Dim minfos As Integer = 7
         Dim oinfos As Integer = 4
         Dim hinfos As Integer = 2
+        Dim framePen As New Pen(System.Drawing.Color.FromArgb(CType(128, Byte), CType(128, Byte), CType(128, Byte)))
+        Dim fillBrush As New SolidBrush(containercolor)
+        Dim titleFont As New System.Drawing.Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel)
 
         'height of each type = 24 * (info items) + 16
         perinfo = 24 * pinfos + 16
@@ -145,12 +148,12 @@ Partial Public Class MainForm
 
         ' The frame begins 23 px below the title image drawn at the section top. The fill is inset
         ' 1 px so the grey outline stays visible.
-        e.Graphics.DrawRectangle(New Pen(System.Drawing.Color.FromArgb(CType(128, Byte), CType(128, Byte), CType(128, Byte))), New System.Drawing.Rectangle(11, perinfotab + 23, 184, perinfo))
-        e.Graphics.FillRectangle(New SolidBrush(containercolor), New RectangleF(12, perinfotab + 23, 183, perinfo))
+        e.Graphics.DrawRectangle(framePen, New System.Drawing.Rectangle(11, perinfotab + 23, 184, perinfo))
+        e.Graphics.FillRectangle(fillBrush, New RectangleF(12, perinfotab + 23, 183, perinfo))
         e.Graphics.DrawImage(titlebarimage, 11, perinfotab)
 
 
-        e.Graphics.DrawString("Personal Information", New System.Drawing.Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, 16, perinfotab + 5)
+        e.Graphics.DrawString("Personal Information", titleFont, Brushes.Black, 16, perinfotab + 5)
         ' Icon y positions are literals spaced 24 px apart, starting about 28 px below each
         ' section top (44 = 16+28). Changing the item counts above does not move the icons, so
         ' these must be edited by hand to match.
@@ -162,11 +165,11 @@ Partial Public Class MainForm
         e.Graphics.DrawImage(ImageList1.Images(4), 20, 164)
         e.Graphics.DrawImage(ImageList1.Images(7), 20, 188)
 
-        e.Graphics.DrawRectangle(New Pen(System.Drawing.Color.FromArgb(CType(128, Byte), CType(128, Byte), CType(128, Byte))), New System.Drawing.Rectangle(11, medinfotab + 23, 184, medinfo))
-        e.Graphics.FillRectangle(New SolidBrush(containercolor), New RectangleF(12, medinfotab + 23, 183, medinfo))
+        e.Graphics.DrawRectangle(framePen, New System.Drawing.Rectangle(11, medinfotab + 23, 184, medinfo))
+        e.Graphics.FillRectangle(fillBrush, New RectangleF(12, medinfotab + 23, 183, medinfo))
         e.Graphics.DrawImage(titlebarimage, 11, medinfotab)
 
-        e.Graphics.DrawString("Medical Information", New System.Drawing.Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, 16, medinfotab + 5)
+        e.Graphics.DrawString("Medical Information", titleFont, Brushes.Black, 16, medinfotab + 5)
         e.Graphics.DrawImage(ImageList1.Images(5), 20, 260)
         e.Graphics.DrawImage(ImageList1.Images(13), 20, 284)
         e.Graphics.DrawImage(ImageList1.Images(6), 20, 308)
@@ -176,24 +179,27 @@ Partial Public Class MainForm
         e.Graphics.DrawImage(ImageList1.Images(9), 20, 380)
         e.Graphics.DrawImage(ImageList1.Images(21), 20, 404)
 
-        e.Graphics.DrawRectangle(New Pen(System.Drawing.Color.FromArgb(CType(128, Byte), CType(128, Byte), CType(128, Byte))), New System.Drawing.Rectangle(11, otherinfotab + 23, 184, otherinfo))
-        e.Graphics.FillRectangle(New SolidBrush(containercolor), New RectangleF(12, otherinfotab + 23, 183, otherinfo))
+        e.Graphics.DrawRectangle(framePen, New System.Drawing.Rectangle(11, otherinfotab + 23, 184, otherinfo))
+        e.Graphics.FillRectangle(fillBrush, New RectangleF(12, otherinfotab + 23, 183, otherinfo))
         e.Graphics.DrawImage(titlebarimage, 11, otherinfotab)
 
-        e.Graphics.DrawString("Other", New System.Drawing.Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, 16, otherinfotab + 5)
+        e.Graphics.DrawString("Other", titleFont, Brushes.Black, 16, otherinfotab + 5)
         e.Graphics.DrawImage(ImageList1.Images(10), 20, 476)
         e.Graphics.DrawImage(ImageList1.Images(14), 20, 500)
 
         e.Graphics.DrawImage(ImageList1.Images(11), 20, 524)
         e.Graphics.DrawImage(ImageList1.Images(15), 20, 548)
 
-        e.Graphics.DrawRectangle(New Pen(System.Drawing.Color.FromArgb(CType(128, Byte), CType(128, Byte), CType(128, Byte))), New System.Drawing.Rectangle(11, helpinfotab + 23, 184, helpinfo))
-        e.Graphics.FillRectangle(New SolidBrush(containercolor), New RectangleF(12, helpinfotab + 23, 183, helpinfo))
+        e.Graphics.DrawRectangle(framePen, New System.Drawing.Rectangle(11, helpinfotab + 23, 184, helpinfo))
+        e.Graphics.FillRectangle(fillBrush, New RectangleF(12, helpinfotab + 23, 183, helpinfo))
         e.Graphics.DrawImage(titlebarimage, 11, helpinfotab)
 
-        e.Graphics.DrawString("Help Information", New System.Drawing.Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, 16, helpinfotab + 5)
+        e.Graphics.DrawString("Help Information", titleFont, Brushes.Black, 16, helpinfotab + 5)
         e.Graphics.DrawImage(ImageList1.Images(12), 20, 624)
         e.Graphics.DrawImage(ImageList1.Images(22), 20, 648)
+        framePen.Dispose()
+        fillBrush.Dispose()
+        titleFont.Dispose()
 
 
     End Sub
@@ -345,7 +351,11 @@ Partial Public Class MainForm
         containercolor = containcolor
         PictureBox1.Invalidate()
     End Sub
+    Private panelSwitching As Boolean
+
     Private Sub ShowPanel(ByVal currpanel As Panel)
+        If panelSwitching Then Return
+        panelSwitching = True
 
         Try
 
@@ -472,6 +482,8 @@ Partial Public Class MainForm
             Dim frmError As New ErrorForm(ex, "Change Panel")
             frmError.ShowDialog()
 
+        Finally
+            panelSwitching = False
         End Try
 
     End Sub
