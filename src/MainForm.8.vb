@@ -188,6 +188,7 @@ Partial Public Class MainForm
                             ' Drawn one pixel larger than the bitmap; the extra row and column
                             ' fall outside it and are clipped.
                             mygdi.DrawImage(i, 0, 0, thumb.Width + 1, thumb.Height + 1)
+                            mygdi.Dispose()
                             pbSignin.Image = thumb
                             ' Centres the photo in the group box. For a 300 wide box and a 267
                             ' wide photo, Left is about 16.
@@ -255,6 +256,7 @@ Partial Public Class MainForm
             Dim mygdi As System.Drawing.Graphics
             mygdi = Graphics.FromImage(thumb)
             mygdi.DrawImage(My.Resources.nopic, 0, 0, thumb.Width, thumb.Height)
+            mygdi.Dispose()
             pb.Image = thumb
             ' Nothing to remove while the default picture is shown.
             btnNoPhoto.Enabled = False
