@@ -402,8 +402,11 @@ Partial Public Class MainForm
         btnSelectPhotoSignin.Enabled = False
         btnScanPhotoSignin.Enabled = False
         rtfInsurance.Clear()
+        lbDoctorList.Items.Clear()
         txtDocFName.Clear()
+        txtDocMName.Clear()
         txtDocLName.Clear()
+        txtCredentials.Clear()
         txtDocAddress.Clear()
         txtDocWorkPhone.Clear()
         txtDocPractice.Clear()
