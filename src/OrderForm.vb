@@ -75,7 +75,7 @@ Public Class OrderForm
         gr.DrawImage(imgClear, ARect.Left, currentPosY, CInt(imgClear.Width / imgClear.Height * 48), 48)
         ' Centres the caption in the 48-unit logo band. For example, a caption 26 high starts 11
         ' below the top.
-        gr.DrawString("GalsaLia!™ Order Form", fCaption, Brushes.Black, ARect.Left + imgClear.Width + 10, currentPosY + (48 - siz.Height) / 2)
+        gr.DrawString("GalsaLia!™ Order Form", fCaption, Brushes.Black, ARect.Left + CInt(imgClear.Width / imgClear.Height * 48) + 10, currentPosY + (48 - siz.Height) / 2)
 
         ' Draws the rule 10 below the logo band, then moves 10 past the rule.
         gr.DrawLine(Pens.Black, ARect.Left, currentPosY + 58, ARect.Right, currentPosY + 58)
@@ -154,6 +154,11 @@ Public Class OrderForm
         siz = gr.MeasureString(txt, fText)
         gr.DrawString(txt, fText, Brushes.Black, ARect.Left, currentPosY)
         currentPosY += siz.Height + 24
+
+        fCaption.Dispose()
+        fText.Dispose()
+        fSmall.Dispose()
+        imgClear.Dispose()
 
         ' Everything fits on one page, so no second PrintPage call is requested.
         e.HasMorePages = False
@@ -270,19 +275,13 @@ Public Class OrderForm
         ' edit menu.
         Dim textBox As TextBox = CType(menu.SourceControl(), TextBox)
 
-        If textBox.CanUndo Then
-            miUndo.Enabled = True
-        End If
+        miUndo.Enabled = textBox.CanUndo
 
-        If Clipboard.ContainsText Then
-            miPaste.Enabled = True
-        End If
+        miPaste.Enabled = Clipboard.ContainsText
 
-        If (textBox.SelectionLength > 0) Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miCut.Enabled = (textBox.SelectionLength > 0)
+        miCopy.Enabled = (textBox.SelectionLength > 0)
+        miDelete.Enabled = (textBox.SelectionLength > 0)
 
         miSelectAll.Enabled = True
 
