@@ -85,7 +85,7 @@ Public Class PainChart
         ' The end date is pushed one day ahead and compared with "<", so the whole end day is
         ' included. For example, an end date of 03/15 gives datestamp < #03/16#. The order by
         ' datestamp lets the line chart join the points left to right in time order.
-        selCommand = "select * from hdPain where topicid = " & pt.ID & " and userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToShortDateString & "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToShortDateString & "# order by datestamp"
+        selCommand = "select * from hdPain where topicid = " & pt.ID & " and userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# order by datestamp"
 
         dt = db.GetDataTable(selCommand)
 
@@ -145,6 +145,7 @@ Public Class PainChart
 
                 ' The title is centred at y 100, above the chart area, which starts at 200.
                 g.DrawString(PrintText, font1, Brushes.Black, (sx - TextSize.Width) / 2, 100)
+                font1.Dispose()
 
             Else
                 ' The 50 pixels on the left hold the axis labels.
@@ -336,7 +337,7 @@ Public Class PainChart
                         y2.Y = Y1.Y - 18
 
                         If i + 1 < num_results Then
-                            If Convert.ToInt32(dt.Rows(j).Item("painlevel")) < Convert.ToInt32(dt.Rows(j).Item("painlevel")) Then
+                            If Convert.ToInt32(dt.Rows(j).Item("painlevel")) < Convert.ToInt32(dt.Rows(i + 1).Item("painlevel")) Then
                                 y2.Y = Y1.Y + 4
                             End If
                         End If
@@ -346,7 +347,7 @@ Public Class PainChart
                     y2.Y = Y1.Y - 18
 
                     If i + 2 < num_results Then
-                        If Convert.ToInt32(dt.Rows(j).Item("painlevel")) < Convert.ToInt32(dt.Rows(j).Item("painlevel")) Then
+                        If Convert.ToInt32(dt.Rows(j).Item("painlevel")) < Convert.ToInt32(dt.Rows(i + 1).Item("painlevel")) Then
                             y2.Y = Y1.Y + 4
                         End If
                     End If
@@ -365,6 +366,9 @@ Public Class PainChart
                 Next i
 
             End If
+            font.Dispose()
+            pen.Dispose()
+            brush.Dispose()
         Catch ex As Exception
             Dim err As New ErrorForm(ex, "Draw Pain Level Chart")
             err.ShowDialog()
