@@ -160,7 +160,7 @@ Public Class Pedometer
         Dim sql As String
         ' Using "< end + 1 day" keeps every time of day on the end date. The dates are written as
         ' #...# literals for the OleDb query.
-        sql = "select * from hdSteps where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToShortDateString & "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToShortDateString & "# order by datestamp"
+        sql = "select * from hdSteps where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# order by datestamp"
         dt = db.GetDataTable(sql)
     End Sub
 
@@ -199,8 +199,13 @@ Public Class Pedometer
 
             Dim offset_y As Integer = 20
 
-            graphwidth = g.VisibleClipBounds.Width
-            graphheight = g.VisibleClipBounds.Height
+            If forprint Then
+                graphwidth = g.VisibleClipBounds.Width
+                graphheight = g.VisibleClipBounds.Height
+            Else
+                graphwidth = Panel1.ClientSize.Width
+                graphheight = Panel1.ClientSize.Height
+            End If
 
             f = New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
 
@@ -218,6 +223,7 @@ Public Class Pedometer
                 graphheight = graphwidth * 3 / 4
                 gd = New Rectangle(((pw - graphwidth) / 2) + 50, 200, graphwidth - 60, graphheight - 40)
                 g.DrawString(chartname, PrintFont, Brushes.Black, (pw - titlesize.Width) / 2, 100)
+                PrintFont.Dispose()
             Else
                 ' The 50 px left margin leaves room for the scale labels drawn at gd.Left - 48.
                 gd = New Rectangle(50, offset_y, graphwidth - 60, graphheight - 50)
@@ -374,11 +380,16 @@ Public Class Pedometer
                 Dim orpen As New Pen(Color.DarkOrange)
                 Dim toge As Decimal = ((m_GoalSteps - m_LowerRange) / range) * gd.Height
                 g.DrawLine(Pens.DarkOrange, gd.Left + 1, gd.Bottom - toge, gd.Right - 1, gd.Bottom - toge)
+                orpen.Dispose()
             End If
 
         Catch ex As Exception
             Dim EForm As New ErrorForm(ex, "Draw Pedometer Chart")
             EForm.ShowDialog()
+        Finally
+            If f IsNot Nothing Then f.Dispose()
+            If linepen IsNot Nothing Then linepen.Dispose()
+            If sb IsNot Nothing Then sb.Dispose()
         End Try
     End Sub
 
