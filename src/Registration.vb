@@ -196,23 +196,17 @@ Public Class Registration
     End Sub
 
     Private Sub EditContext_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditContext.Popup
-        ' The menu items start disabled in the designer and are enabled here from the box's
-        ' current state.
+        ' The menu items start disabled in the designer and are enabled or disabled here from
+        ' the box's current state.
         Dim ctx As ContextMenu = sender
         Dim c As TextBox = ctx.SourceControl
 
         'enable options depending on controls state
-        If c.CanUndo Then
-            miUndo.Enabled = True
-        End If
-        If Clipboard.ContainsText Then
-            miPaste.Enabled = True
-        End If
-        If c.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miUndo.Enabled = c.CanUndo
+        miPaste.Enabled = Clipboard.ContainsText
+        miCut.Enabled = c.SelectionLength > 0
+        miCopy.Enabled = c.SelectionLength > 0
+        miDelete.Enabled = c.SelectionLength > 0
 
         miSelectAll.Enabled = True
 
