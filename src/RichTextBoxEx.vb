@@ -318,7 +318,8 @@ Public Class RichTextBoxEx
         Dim wpar As IntPtr = Marshal.AllocCoTaskMem(Marshal.SizeOf(cf))
         Marshal.StructureToPtr(cf, wpar, False)
         Dim res As Integer = SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, wpar)
-        If res = 0 Then
+        Marshal.FreeCoTaskMem(wpar)
+        If res <> 0 Then
             Return True
         End If
         Return False
@@ -327,13 +328,14 @@ Public Class RichTextBoxEx
     Public Function SetSelectionSize(ByVal size As Integer) As Boolean
         Dim cf As New STRUCT_CHARFORMAT
         cf.cbSize = Marshal.SizeOf(cf)
-        cf.dwMask = Convert.ToUInt32(CFM_SIZE)
+        cf.dwMask = Convert.ToUInt32(CFM_SIZE And &HFFFFFFFFL)
         ' Points to twips: 12 pt gives a yHeight of 240.
         cf.yHeight = (size * 20)
         Dim wpar As IntPtr = Marshal.AllocCoTaskMem(Marshal.SizeOf(cf))
         Marshal.StructureToPtr(cf, wpar, False)
         Dim res As Integer = SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, wpar)
-        If res = 0 Then
+        Marshal.FreeCoTaskMem(wpar)
+        If res <> 0 Then
             Return True
         End If
         Return False
@@ -403,6 +405,7 @@ Public Class RichTextBoxEx
             wpar = Marshal.AllocCoTaskMem(Marshal.SizeOf(format))
             Marshal.StructureToPtr(format, wpar, False)
             Dim res As Integer = SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, wpar)
+            Marshal.FreeCoTaskMem(wpar)
         End Set
     End Property
 
@@ -443,9 +446,10 @@ Public Class RichTextBoxEx
         Marshal.StructureToPtr(cf, wpar, False)
 
         Dim res As Integer = SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, wpar)
+        Marshal.FreeCoTaskMem(wpar)
 
         ' 1 = success, 0 = fail
-        If res = 0 Then
+        If res <> 0 Then
             Return True
         End If
         Return False
