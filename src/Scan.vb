@@ -52,7 +52,9 @@ Public Class Scan
                         ' through ImageAcquired, which fills the picture box.
                         dev.ModalAcquire = True
                         dev.Acquire()
-                        Button1.Text = "Done"
+                        If PictureBox1.Image IsNot Nothing Then
+                            Button1.Text = "Done"
+                        End If
                     End If
                 Case "Done"
                     ' A description is required, and a blank or whitespace-only one is rejected.
@@ -71,16 +73,16 @@ Public Class Scan
                         Else
                             If IsImage Then
                                 ' The name is month, day, year, hours, minutes and seconds (14
-                                ' digits) plus ".png". The row is read back by this name, so it
-                                ' must be unique among rows.
-                                pname = DateTime.Now.ToString("MMddyyyyHHmmss") & ".png"
+                                ' digits), then a GUID, plus ".png". The row is read back by this
+                                ' name, so it must be unique among rows.
+                                pname = DateTime.Now.ToString("MMddyyyyHHmmss") & Guid.NewGuid().ToString("N") & ".png"
                                 If Not IO.Directory.Exists(WorkingFolder & "\images") Then
                                     IO.Directory.CreateDirectory(WorkingFolder & "\images")
                                 End If
                                 PictureBox1.Image.Save(WorkingFolder & "/images/" & pname)
                                 ' Single quotes in text values are doubled so they stay inside the
-                                ' SQL string literal. Dates are delimited with #.
-                                sql = "insert into hdScans(userid, refid, descr, filename, datestamp, type) values(" & UserID & ", " & RefID & ", '" & TextBox1.Text.Replace("'", "''") & "', '" & pname & "', #" & DateTime.Now & "#, '" & Type.Replace("'", "''") & "')"
+                                ' SQL string literal. Dates are delimited with # in month/day/year form.
+                                sql = "insert into hdScans(userid, refid, descr, filename, datestamp, type) values(" & UserID & ", " & RefID & ", '" & TextBox1.Text.Replace("'", "''") & "', '" & pname & "', #" & DateTime.Now.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#, '" & Type.Replace("'", "''") & "')"
                                 db.Execute(sql)
                                 db.Reopen()
                                 ' The row is read back by its file name to get the id the database
@@ -94,13 +96,13 @@ Public Class Scan
                             Else
                                 Dim fi As New IO.FileInfo(Me.cfile)
                                 ' The original extension is kept. For example, "report.pdf" is
-                                ' stored as the 14-digit stamp plus ".pdf".
-                                pname = DateTime.Now.ToString("MMddyyyyHHmmss") & fi.Extension
+                                ' stored as the 14-digit stamp and a GUID plus ".pdf".
+                                pname = DateTime.Now.ToString("MMddyyyyHHmmss") & Guid.NewGuid().ToString("N") & fi.Extension
                                 If Not IO.Directory.Exists(WorkingFolder & "\images") Then
                                     IO.Directory.CreateDirectory(WorkingFolder & "\images")
                                 End If
                                 System.IO.File.Copy(Me.cfile, WorkingFolder & "\images\" & pname)
-                                sql = "insert into hdScans(userid, refid, descr, filename, datestamp, type) values(" & UserID & ", " & RefID & ", '" & TextBox1.Text.Replace("'", "''") & "', '" & pname & "', #" & DateTime.Now & "#, '" & Type.Replace("'", "''") & "')"
+                                sql = "insert into hdScans(userid, refid, descr, filename, datestamp, type) values(" & UserID & ", " & RefID & ", '" & TextBox1.Text.Replace("'", "''") & "', '" & pname & "', #" & DateTime.Now.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#, '" & Type.Replace("'", "''") & "')"
                                 db.Execute(sql)
                                 db.Reopen()
                                 sql = "select * from hdScans where filename = '" & pname & "'"
@@ -240,19 +242,13 @@ Public Class Scan
         Dim edit As ContextMenu = DirectCast(sender, ContextMenu)
         Dim target As TextBox = DirectCast(edit.SourceControl, TextBox)
 
-        If (target.CanUndo = True) Then
-            miUndo.Enabled = True
-        End If
+        miUndo.Enabled = target.CanUndo
 
-        If Clipboard.ContainsText = True Then
-            miPaste.Enabled = True
-        End If
+        miPaste.Enabled = Clipboard.ContainsText
 
-        If target.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miCut.Enabled = target.SelectionLength > 0
+        miCopy.Enabled = target.SelectionLength > 0
+        miDelete.Enabled = target.SelectionLength > 0
 
         miSelectAll.Enabled = True
     End Sub
