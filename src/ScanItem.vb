@@ -100,6 +100,7 @@ Public Class ScanItem
                 Dim result As DialogResult = MessageBox.Show(msg, "GalsaLia!™", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                 If result = Windows.Forms.DialogResult.Yes Then
                     Dim dbc As New SysDB
+                    Try
                     For Each myScan As ListViewItem In lvScans.SelectedItems
                         Dim si As ScannedImage = myScan.Tag
                         ' The delete also matches on userid, so it removes no row belonging to
@@ -111,7 +112,9 @@ Public Class ScanItem
                         File.Delete(WorkingFolder & "\images\" & si.FileName)
                         lvScans.Items.Remove(myScan)
                     Next
+                    Finally
                     dbc.CloseConnection()
+                    End Try
                     LoadScans()
                 End If
             End If
@@ -134,7 +137,8 @@ Public Class ScanItem
         lvScans.Columns.Item(0).Width = 230
         lvScans.Columns.Item(1).Width = 65
         lvScans.Items.Clear()
-        Dim reader As OleDb.OleDbDataReader
+        Dim reader As OleDb.OleDbDataReader = Nothing
+        Try
         ' Single quotes in the type are doubled to keep it a valid string literal. Ordering by
         ' datestamp descending puts the newest item first.
         Dim sqlstr As String = "select id, descr, filename, datestamp from hdScans where userid = " & CStr(m_UserID) & " and refid = " & CStr(m_RefID) & " and type = '" & Replace(m_ScanType, "'", "''") & "' order by datestamp desc"
@@ -158,7 +162,10 @@ Public Class ScanItem
             btnRemoveScan.Enabled = False
             btnViewScan.Enabled = False
         End If
-        dbc.CloseConnection()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            dbc.CloseConnection()
+        End Try
 
     End Sub
 
