@@ -51,7 +51,7 @@ Public Class SleepChart
     End Sub
 
     Private Sub SleepChart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim reader As OleDbDataReader
+        Dim reader As OleDbDataReader = Nothing
         Dim sql As String
         Try
             loading = True
@@ -86,6 +86,7 @@ Public Class SleepChart
             chkBarGraph.Checked = DrawBar
             loading = False
         Catch ex As Exception
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
             Dim err As ErrorForm
             err = New ErrorForm(ex, "Load Sleep Chart Info")
             err.ShowDialog()
@@ -96,8 +97,8 @@ Public Class SleepChart
         Dim sql As String
         ' The end bound is the day after dtpEnd, compared with <, so rows at any time on the end
         ' day are included. For example, an end of 03/15 gives datestamp < #03/16#.
-        sql = "select * from hdSleep where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToShortDateString _
-        & "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToShortDateString & "# order by datestamp"
+        sql = "select * from hdSleep where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) _
+        & "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# order by datestamp"
         dt = db.GetDataTable(sql)
     End Sub
 
@@ -292,7 +293,12 @@ Public Class SleepChart
                 Dim myPen2 As New Pen(Color.DarkOrange)
                 goal = ((m_GoalSleep - m_LowerRange) / range) * r.Height
                 g.DrawLine(Pens.DarkOrange, r.Left + 1, CSng(r.Bottom - goal), r.Right - 1, CSng(r.Bottom - goal))
+                myPen2.Dispose()
             End If
+            myPen.Dispose()
+            myBrush.Dispose()
+            cf.Dispose()
+            If forprint Then item.Dispose()
         Catch ex As Exception
             Dim err As ErrorForm
             err = New ErrorForm(ex, "Draw Sleep Chart")
