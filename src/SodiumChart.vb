@@ -86,16 +86,16 @@ Public Class SodiumChart
                 sqlcmd = "select sum(sodium) as tsodium, " & _
                     "cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as thedate from hdSodium " & _
                     "where userid = " & UserID & " and " & _
-                    "datestamp >= #" & Me.dtpStart.Value.ToShortDateString & "# and " & _
-                    "datestamp < #" & Me.dtpEnd.Value.AddDays(1).ToShortDateString & "# " & _
+                    "datestamp >= #" & DateTime.Now.AddMonths(-1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# and " & _
+                    "datestamp < #" & DateTime.Now.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# " & _
                     "group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) " & _
                     "order by sum(sodium)"
                 ' dtpStart and dtpEnd are not set to the one-month range until further down, so
-                ' this query uses their initial values.
+                ' this query uses that one-month range directly.
                 dr = db.GetReader(sqlcmd)
                 If dr.Read Then
                     'gotta determine ranges...the vertical ranges
-                    m_LowerRange = Convert.ToInt32(dr("tsodium")) - 100
+                    m_LowerRange = Math.Max(0, Convert.ToInt32(dr("tsodium")) - 100)
                 Else
                     ' No sodium rows in the range, so a fixed default is used.
                     m_LowerRange = 1000
@@ -117,8 +117,8 @@ Public Class SodiumChart
                 sqlcmd = "select sum(sodium) as tsodium, " & _
                     "cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as thedate from hdSodium " & _
                     "where userid = " & UserID & " and " & _
-                    "datestamp >= #" & Me.dtpStart.Value.ToShortDateString & "# and " & _
-                    "datestamp < #" & Me.dtpEnd.Value.AddDays(1).ToShortDateString & "# " & _
+                    "datestamp >= #" & DateTime.Now.AddMonths(-1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# and " & _
+                    "datestamp < #" & DateTime.Now.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# " & _
                     "group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) " & _
                     "order by sum(sodium) desc"
                 dr = db.GetReader(sqlcmd)
@@ -459,6 +459,12 @@ Public Class SodiumChart
                 goal = CType(((m_GoalSodium - m_LowerRange) / RangeDiff * r.Height), Decimal)
                 g.DrawLine(Pens.DarkOrange, r.Left + 1, CType(r.Bottom - goal, Single), r.Right - 1, CType(r.Bottom - goal, Single))
             End If
+
+            If Not p Is Nothing Then p.Dispose()
+            If Not w Is Nothing Then w.Dispose()
+            chartbrush.Dispose()
+            chartline.Dispose()
+            ewfont.Dispose()
 
         Catch ex As Exception
             Dim newerr As New ErrorForm(ex, "Draw Sodium Chart")
