@@ -71,7 +71,7 @@ Public Class SysDB
         If sql <> "" Then
             Try
                 Dim olecmdI As OleDbCommand
-                Dim cnd As New OleDbConnection
+                Using cnd As New OleDbConnection
                 cnd.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.GetDirectoryName(Application.ExecutablePath) & "\data.db;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
                 cnd.Open()
 
@@ -79,6 +79,7 @@ Public Class SysDB
                 olecmdI.ExecuteNonQuery()
                 cnd.Close()
                 cnd.Dispose()
+                End Using
             Catch ex As Exception
                 Dim ef As New ErrorForm(ex, sql)
                 ef.ShowDialog()
