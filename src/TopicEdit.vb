@@ -52,6 +52,7 @@ Public Class TopicEdit
                     ' topic.
                     If ss.Read Then
                         ss.Close()
+                        sys.CloseConnection()
                         MessageBox.Show("That topic already exists. Please use another topic.", "Topic", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         ss.Close()
@@ -69,6 +70,7 @@ Public Class TopicEdit
                         ' is compared.
                         If TopicID <> Convert.ToInt32(ss("id")) Then
                             ss.Close()
+                            sys.CloseConnection()
                             MessageBox.Show("That topic already exists. Please use another topic.", "Topic", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
                             ss.Close()
