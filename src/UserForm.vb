@@ -20,9 +20,11 @@ Public Class UserForm
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim db As SysDB = Nothing
+        Dim reader As OleDbDataReader = Nothing
         Try
-            Dim db As New SysDB
-            Dim reader As OleDbDataReader, sql As String
+            db = New SysDB
+            Dim sql As String
 
             ' Single quotes are doubled so a name like O'Neil stays inside the SQL string literal;
             ' the same escaping is used for the insert.
@@ -135,6 +137,8 @@ Public Class UserForm
             End If
 
         Catch ex As Exception
+            If Not (reader Is Nothing) Then reader.Close()
+            If Not (db Is Nothing) Then db.CloseConnection()
             ' Any failure is reported here and the dialog stays open; DialogResult is not set.
             Dim ef As New ErrorForm(ex, "Add New Profile")
             ef.ShowDialog()
@@ -200,23 +204,20 @@ Public Class UserForm
 #Region " Edit Context Menu Catcher "
 
     ''' <summary>
-    ''' Items start disabled in the designer and are only switched on here, so an item enabled for
-    ''' one popup stays enabled for later ones.
+    ''' Items start disabled in the designer and are set here on each popup to match the text box.
     ''' </summary>
     Private Sub EditContext_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditContext.Popup
         Dim cm As ContextMenu = CType(sender, ContextMenu)
         ' The cast assumes this menu is attached only to text boxes.
         Dim tb As TextBox = CType(cm.SourceControl, TextBox)
 
-        If tb.CanUndo = True Then miUndo.Enabled = True
+        miUndo.Enabled = tb.CanUndo
 
-        If Clipboard.ContainsText Then miPaste.Enabled = True
+        miPaste.Enabled = Clipboard.ContainsText
 
-        If tb.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miCut.Enabled = tb.SelectionLength > 0
+        miCopy.Enabled = tb.SelectionLength > 0
+        miDelete.Enabled = tb.SelectionLength > 0
 
         miSelectAll.Enabled = True
     End Sub
