@@ -175,8 +175,8 @@ Public Class Weight
         ' stamped at any time on the end day are included; for an end date of 3/15 the filter is
         ' datestamp < 3/16. The # delimiters mark date literals in Jet/Access SQL.
         strSQL = "select * from hdWeight where userid = " & UserID & " and " & _
-        "datestamp >= #" & dtpStart.Value.ToShortDateString() & _
-        "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToShortDateString & "# order by datestamp"
+        "datestamp >= #" & dtpStart.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & _
+        "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# order by datestamp"
         dt = db.GetDataTable(strSQL)
     End Sub
 
@@ -222,6 +222,7 @@ Public Class Weight
                 y = CInt(x * 3 / 4)
                 r = New Rectangle(CInt((w - x) / 2 + 50), 200, x - 60, y - 40)
                 g.DrawString(p1, fnt2, Brushes.Black, (w - textsize.Width) / 2, 100)
+                fnt2.Dispose()
             Else
                 ' The 50 px left margin holds the weight labels, which are drawn at r.Left - 48.
                 r = New Rectangle(50, 20, x - 60, y - 50)
@@ -352,7 +353,7 @@ Public Class Weight
                     If bFirstTime Then
                         Dim PointY As Decimal = pt1.Y - 18
                         If i + 1 < numRecords Then
-                            If Convert.ToInt32(dt.Rows(j).Item("weight")) < Convert.ToInt32(dt.Rows(j).Item("weight")) Then
+                            If Convert.ToInt32(dt.Rows(i).Item("weight")) < Convert.ToInt32(dt.Rows(j).Item("weight")) Then
                                 PointY = pt1.Y + 4
                             End If
                         End If
@@ -361,7 +362,7 @@ Public Class Weight
                     textsize = g.MeasureString(FormatDateTime(CDate(dt.Rows(j).Item("datestamp").ToString), DateFormat.ShortDate), fnt)
                     Dim PointY2 As Decimal = pt2.Y - 18
                     If i + 2 < numRecords Then
-                        If Convert.ToInt32(dt.Rows(j).Item("weight")) < Convert.ToInt32(dt.Rows(j).Item("weight")) Then
+                        If Convert.ToInt32(dt.Rows(j).Item("weight")) < Convert.ToInt32(dt.Rows(j + 1).Item("weight")) Then
                             PointY2 = pt2.Y + 4
                         End If
                     End If
@@ -391,7 +392,12 @@ Public Class Weight
                 ' 180 and a height of 250, it is 30 / 50 * 250 = 150 px.
                 Dim goalX As Decimal = (m_GoalWeight - m_LowerRange) / unitrange * r.Height
                 g.DrawLine(Pens.DarkOrange, r.Left + 1, CSng(r.Bottom - goalX), r.Right - 1, CSng(r.Bottom - goalX))
+                goalpen.Dispose()
             End If
+
+            pen.Dispose()
+            textbrush.Dispose()
+            fnt.Dispose()
 
         Catch ex As Exception
             Dim myerr As New ErrorForm(ex, "Draw Weight Chart")
