@@ -57,8 +57,8 @@ Public Class DietChart
             Else
                 dr.Close()
                 ' determine min. & max. calorie counts
-                SQL = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as thedate from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToShortDateString & _
-                      "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToShortDateString & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by sum(calories)"
+                SQL = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as thedate from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & _
+                      "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by sum(calories)"
                 dr = db.GetReader(SQL)
                 If dr.Read() = True Then
                     ' Rows are ordered by daily total ascending, so the first row is the lowest
@@ -81,8 +81,8 @@ Public Class DietChart
                 m_UpperRange = Convert.ToInt32(dr("val_int"))
             Else
                 dr.Close()
-                SQL = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as thedate from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToShortDateString & _
-                      "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToShortDateString & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by sum(calories) desc"
+                SQL = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as thedate from hdCalories where userid = " & UserID & " and datestamp >= #" & dtpStart.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & _
+                      "# and datestamp < #" & dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by sum(calories) desc"
                 dr = db.GetReader(SQL)
                 If dr.Read() = True Then
                     ' Descending order makes the first row the highest day. Example: a highest day

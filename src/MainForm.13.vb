@@ -391,7 +391,7 @@ Partial Public Class MainForm
                 f.mydate = s.DateStamp
                 If f.ShowDialog(Me) = DialogResult.OK Then
                     Dim sdb As New SysDB
-                    Dim k As String = "update hdSymptoms set title = '" & f.s.Title.Replace("'", "''") & "', datestamp = #" & f.s.DateStamp & "# where id = " & s.ID & " and userid = " & UserID
+                    Dim k As String = "update hdSymptoms set title = '" & f.s.Title.Replace("'", "''") & "', datestamp = #" & f.s.DateStamp.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "# where id = " & s.ID & " and userid = " & UserID
                     sdb.Execute(k)
                     sdb.CloseConnection()
                     s.Title = f.s.Title
@@ -416,8 +416,9 @@ Partial Public Class MainForm
                 f.mydate = r.DateStamp
                 If f.ShowDialog(Me) = DialogResult.OK Then
                     Dim sdb As New SysDB
-                    Dim k As String = "update hdRecommendations set title = '" & f.r.Title.Replace("'", "''") & "', datestamp = #" & f.r.DateStamp & "# where id = " & r.ID & " and userid = " & UserID
+                    Dim k As String = "update hdRecommendations set title = '" & f.r.Title.Replace("'", "''") & "', datestamp = #" & f.r.DateStamp.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "# where id = " & r.ID & " and userid = " & UserID
                     sdb.Execute(k)
+                    sdb.CloseConnection()
                     r.Title = f.r.Title
                     r.DateStamp = f.r.DateStamp
                     cbRecommendDate.Items(cbRecommendDate.SelectedIndex) = r

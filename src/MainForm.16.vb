@@ -176,7 +176,7 @@ Partial Public Class MainForm
 
             sizeText = e.Graphics.MeasureString("Appointments", boldtitle)
             e.Graphics.DrawImage(imgLogo, e.MarginBounds.Left, yPos, CType(imgLogo.Width / imgLogo.Height * 48, Int32), 48)
-            e.Graphics.DrawString("Appointments", boldtitle, Brushes.Black, e.MarginBounds.Left + imgLogo.Width + 10, yPos + ((48 - sizeText.Height) / 2))
+            e.Graphics.DrawString("Appointments", boldtitle, Brushes.Black, e.MarginBounds.Left + CType(imgLogo.Width / imgLogo.Height * 48, Int32) + 10, yPos + ((48 - sizeText.Height) / 2))
 
             yPos += 68
 
@@ -190,11 +190,11 @@ Partial Public Class MainForm
             If printapptsdirect Then
                 '	selected just like the form - no date
                 strSQL = "select a.id as apptid, a.datestamp, a.subject, d.* from hdAppointments a inner join hdDoctor d on d.id = a.doctorid where a.userid = " _
-                + CStr(UserID) + " and a.datestamp >= #" + dtApptFrom.Value + "# and a.datestamp <= #" + dtApptTo.Value _
+                + CStr(UserID) + " and a.datestamp >= #" + dtApptFrom.Value.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) + "# and a.datestamp <= #" + dtApptTo.Value.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) _
                     + "# order by a.datestamp"
             Else
                 strSQL = "select a.id as apptid, a.datestamp, a.subject, d.* from hdAppointments a inner join hdDoctor d on d.id = a.doctorid where a.userid = " _
-                + CStr(UserID) + " and a.datestamp >= #" + dtApptStart.Value + "# and a.datestamp < #" + (dtApptEnd.Value.AddDays(1)) _
+                + CStr(UserID) + " and a.datestamp >= #" + dtApptStart.Value.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) + "# and a.datestamp < #" + dtApptEnd.Value.AddDays(1).ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) _
                     + "# order by a.datestamp"
             End If
 
@@ -205,12 +205,12 @@ Partial Public Class MainForm
                 drDoc = New DoctorInfo(Convert.ToInt32(reader("id")), reader("firstname").ToString(), reader("middle").ToString(), reader("lastname").ToString(), reader("title").ToString(), reader("creds").ToString(), reader("doctype").ToString(), reader("practice").ToString(), reader("phone").ToString(), reader("address").ToString(), reader("notes").ToString())
                 dtAppt = Convert.ToDateTime(reader("datestamp"), _ci)
                 rtfPrinter.Select(rtfPrinter.TextLength, 0)
-                rtfPrinter.SelectedRtf = "{\rtf1\ansi\fs24\b " + dtAppt.ToShortDateString() + " at " + dtAppt.ToString("h:mm tt") + " - " + reader("subject").ToString + "\b0 \par }"
+                rtfPrinter.SelectedRtf = "{\rtf1\ansi\fs24\b " + dtAppt.ToShortDateString() + " at " + dtAppt.ToString("h:mm tt") + " - " + RtfText(reader("subject").ToString) + "\b0 \par }"
                 rtfPrinter.Select(rtfPrinter.TextLength, 0)
                 ' RTF indents are in twips: 720 is half an inch, 1080 three quarters.
                 prtpoints = "{\rtf1\ansi" & _
                     "{\fonttbl{\f0\fswiss\fcharset0 " + settings.PrinterFont + ";}{\f1\fnil\fprq2\fcharset2 Wingdings;}}" & _
-                    "{\li720\ri720 " + drDoc.ToString() + "\par\par\i Discussion Topics:\i0\par {\li1080\ri1080 "
+                    "{\li720\ri720 " + RtfText(drDoc.ToString()) + "\par\par\i Discussion Topics:\i0\par {\li1080\ri1080 "
                 '   and now add points discussed at this appointment
                 strSQL = "select [pointid], [point], notes from hdDiscussion where apptid = " + reader("apptid").ToString + " and userid = " + CStr(UserID)
                 ' This second reader is opened while the appointment reader is still open. It is
@@ -234,6 +234,7 @@ Partial Public Class MainForm
         Catch excp As Exception
             Dim eform = New ErrorForm(excp, "Print Appointments")
             eform.ShowDialog()
+            newstart = rtfPrinter.TextLength
         End Try
 
         Return newstart
@@ -274,7 +275,7 @@ Partial Public Class MainForm
 
             sizeText = e.Graphics.MeasureString("Diet Worksheet", boldfont)
             e.Graphics.DrawImage(imgLogo, e.MarginBounds.Left, yPos, CType(imgLogo.Width / imgLogo.Height * 48, Int32), 48)
-            e.Graphics.DrawString("Diet Worksheet", boldfont, Brushes.Black, e.MarginBounds.Left + imgLogo.Width + 10, yPos + ((48 - sizeText.Height) / 2))
+            e.Graphics.DrawString("Diet Worksheet", boldfont, Brushes.Black, e.MarginBounds.Left + CType(imgLogo.Width / imgLogo.Height * 48, Int32) + 10, yPos + ((48 - sizeText.Height) / 2))
 
             yPos += 68
 
@@ -354,6 +355,7 @@ Partial Public Class MainForm
         title = "Printed on " & DateTime.Now.ToShortDateString() & " at " & DateTime.Now.ToShortTimeString() & " by GalsaLia!™ Software (www.software-vendor.example)"
         sizeText = e.Graphics.MeasureString(title, docfont)
         e.Graphics.DrawString(title, docfont, Brushes.Black, (e.PageBounds.Width - sizeText.Width) / 2, e.MarginBounds.Bottom + 10)
+        docfont.Dispose()
         bottompos = CInt(bottompos + (sizeText.Height + 10))
 
         Select Case printpos

@@ -202,8 +202,8 @@ Public Class SodiumChart
         sqlcmd = "select sum(sodium) as tsodium, " & _
             "cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as datestamp from hdSodium " & _
             "where userid = " & UserID & " and " & _
-            "datestamp >= #" & dtpStart.Value.ToShortDateString & "# and " & _
-            "datestamp < #" & dtpEnd.Value.AddDays(1).ToShortDateString & "# " & _
+            "datestamp >= #" & dtpStart.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# and " & _
+            "datestamp < #" & dtpEnd.Value.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# " & _
             "group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) " & _
             "order by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp)))"
         dt = db.GetDataTable(sqlcmd)
