@@ -204,7 +204,7 @@ Partial Public Class MainForm
         ' The date part is rebuilt from month, day and year so entries with different times group
         ' into one day. The upper bound is midnight after the To date, so that whole day is
         ' included.
-        sql = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as datestamp from hdCalories where userid = " & UserID & " and datestamp >= #" & dtAvgStart.Value.ToShortDateString & "# and datestamp < #" & dtAvgEnd.Value.AddDays(1).ToShortDateString & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp)))"
+        sql = "select sum(calories) as tcalories, cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as datestamp from hdCalories where userid = " & UserID & " and datestamp >= #" & dtAvgStart.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & dtAvgEnd.Value.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) order by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp)))"
         r = c.GetReader(sql)
         cals = 0
         days2 = 0
@@ -261,7 +261,7 @@ Partial Public Class MainForm
             ' ticks per second, so 7 days is 6,048,000,000,000 ticks, which gives 7. It is
             ' replaced whenever the count query below returns a non-null total.
             days = ((((dtAvgEnd.Value.Ticks - dtAvgStart.Value.Ticks) / 10000000) / 60) / 60) / 24
-            sql = "select sum(steps) as total from hdSteps where datestamp >= #" & dtAvgStepsStart.Value.ToShortDateString & "# and datestamp < #" & dtAvgStepsEnd.Value.AddDays(1).ToShortDateString & "# and userid = " & UserID
+            sql = "select sum(steps) as total from hdSteps where datestamp >= #" & dtAvgStepsStart.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & dtAvgStepsEnd.Value.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# and userid = " & UserID
             r = c.GetReader(sql)
             r.Read()
             steps = 0
@@ -273,7 +273,7 @@ Partial Public Class MainForm
             r.Close()
             ' Rows are grouped by the date part of datestamp and the groups are counted. The result
             ' is the number of days in the range with steps, and that is the divisor used below.
-            sql = "select count(*) as total from (select cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as stepday from hdSteps where userid = " & UserID & " and datestamp >= #" & dtAvgStepsStart.Value.ToShortDateString & "# and datestamp < #" & dtAvgStepsEnd.Value.AddDays(1).ToShortDateString & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))))"
+            sql = "select count(*) as total from (select cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))) as stepday from hdSteps where userid = " & UserID & " and datestamp >= #" & dtAvgStepsStart.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# and datestamp < #" & dtAvgStepsEnd.Value.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# group by cvdate(cstr(month(datestamp)) + '/' + cstr(day(datestamp)) + '/' + cstr(year(datestamp))))"
             r = c.GetReader(sql)
             r.Read()
             If Not r("total").ToString = "" Then

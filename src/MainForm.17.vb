@@ -21,7 +21,7 @@ Partial Public Class MainForm
                 sql = "delete from hdAppointments where id = " & appt.ID
                 db.Execute(sql)
                 ' Called after both deletes and before LoadAppts reads the list again.
-                db.Reopen()
+                db.CloseConnection()
                 LoadAppts(dtApptFrom.Value, dtApptTo.Value)
             End If
         End If
@@ -313,8 +313,9 @@ Partial Public Class MainForm
                     Dim db As New SysDB
                     ' Apostrophes are doubled so names such as O'Brien don't end the SQL string.
                     ' The date goes between # marks, the Access date literal.
-                    Dim sql As String = "update hdImmunizations set vaccination = '" & frm.i.Vaccination.Replace("'", "''") & "', datestamp = #" & frm.i.DateStamp & "# where id = " & j.ID & " and userid = " & UserID
+                    Dim sql As String = "update hdImmunizations set vaccination = '" & frm.i.Vaccination.Replace("'", "''") & "', datestamp = #" & frm.i.DateStamp.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "# where id = " & j.ID & " and userid = " & UserID
                     db.Execute(sql)
+                    db.CloseConnection()
                     ' The record in the row's Tag is changed in place so the list shows the new
                     ' name and date straight away.
                     j.Vaccination = frm.i.Vaccination
@@ -354,9 +355,9 @@ Partial Public Class MainForm
                 ' Later inserts leave notes out, and a null there reads back through ToString as
                 ' an empty string.
                 If lvImmune.Items.Count = 0 Then
-                    sql = "insert into hdImmunizations(vaccination, datestamp, userid, notes) values('" & frm.i.Vaccination.Replace("'", "''") & "', #" & frm.i.DateStamp & "#, " & UserID & ", '" & rtfImmune.Rtf.Replace("'", "''") & "')"
+                    sql = "insert into hdImmunizations(vaccination, datestamp, userid, notes) values('" & frm.i.Vaccination.Replace("'", "''") & "', #" & frm.i.DateStamp.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "#, " & UserID & ", '" & rtfImmune.Rtf.Replace("'", "''") & "')"
                 Else
-                    sql = "insert into hdImmunizations(vaccination, datestamp, userid) values('" & frm.i.Vaccination.Replace("'", "''") & "', #" & frm.i.DateStamp & "#, " & UserID & ")"
+                    sql = "insert into hdImmunizations(vaccination, datestamp, userid) values('" & frm.i.Vaccination.Replace("'", "''") & "', #" & frm.i.DateStamp.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "#, " & UserID & ")"
                 End If
                 db.Execute(sql)
                 db.Reopen()
@@ -547,8 +548,8 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Rebuilds the whole pain text from the database on each call and lays it out from character
-    ''' offset start to the end. On an exception it shows an error and returns 0, the default for an
-    ''' Integer function with no Return.
+    ''' offset start to the end. On an exception it shows an error and returns the end of the text,
+    ''' so the print job stops.
     ''' </summary>
     Private Function PrintPainData(ByRef db As SysDB, ByVal start As Integer, ByVal e As System.Drawing.Printing.PrintPageEventArgs) As Integer
         Try
@@ -570,7 +571,9 @@ Partial Public Class MainForm
             ' drawn 96x48.
             e.Graphics.DrawImage(opsImage, e.MarginBounds.Left, textHeight, CInt(opsImage.Width / opsImage.Height * 48), 48)
             ' The title is centred vertically on the 48-high icon.
-            e.Graphics.DrawString("Pain Chart Data", printTitleFont, Brushes.Black, e.MarginBounds.Left + opsImage.Width + 10, textHeight + (48 - sizeText.Height) / 2)
+            e.Graphics.DrawString("Pain Chart Data", printTitleFont, Brushes.Black, e.MarginBounds.Left + CInt(opsImage.Width / opsImage.Height * 48) + 10, textHeight + (48 - sizeText.Height) / 2)
+            printTitleFont.Dispose()
+            opsImage.Dispose()
             ' 68 is the 48-high icon plus 20 of space before the body text.
             textHeight = textHeight + 68
 
@@ -582,7 +585,7 @@ Partial Public Class MainForm
             ' and the Catch below handles it.
             pt = cbPainTopic.SelectedItem
             ' Newest readings first, within the range from btnPrintPainData_Click.
-            sql = "select painlevel, datestamp, resolution from hdPain where topicid = " & pt.ID & " and userid = " & UserID & " and datestamp >= #" & dtPainData1.ToShortDateString & "# and datestamp < #" & dtPainData2.ToShortDateString & "# order by datestamp desc"
+            sql = "select painlevel, datestamp, resolution from hdPain where topicid = " & pt.ID & " and userid = " & UserID & " and datestamp >= #" & dtPainData1.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "# and datestamp < #" & dtPainData2.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "# order by datestamp desc"
             dr = db.GetReader(sql)
             While dr.Read
                 ' The heading is written only when there is at least one row, so a range with no
@@ -594,7 +597,7 @@ Partial Public Class MainForm
                 ' The caret goes to the end so SelectedRtf below appends instead of replacing.
                 rtfPrinter.Select(rtfPrinter.TextLength, 0)
                 ' One line per reading, with tabs between pain level, date, time and resolution.
-                rtfPrinter.SelectedRtf = "{\rtf1\ansi {" & dr("painlevel").ToString & Chr(9) & Convert.ToDateTime(dr("datestamp"), _ci).ToShortDateString & Chr(9) & Convert.ToDateTime(dr("datestamp"), _ci).ToShortTimeString & Chr(9) & dr("resolution").ToString & "}\par }"
+                rtfPrinter.SelectedRtf = "{\rtf1\ansi {" & dr("painlevel").ToString & Chr(9) & Convert.ToDateTime(dr("datestamp"), _ci).ToShortDateString & Chr(9) & Convert.ToDateTime(dr("datestamp"), _ci).ToShortTimeString & Chr(9) & RtfText(dr("resolution").ToString) & "}\par }"
             End While
             rtfPrinter.Select(rtfPrinter.TextLength, 0)
             dr.Close()
@@ -604,6 +607,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim w As New ErrorForm(ex, "Print Pain Chart Data")
             w.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
 

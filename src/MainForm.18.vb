@@ -86,6 +86,7 @@ Partial Public Class MainForm
                     Dim g As Graphics = Graphics.FromImage(bm2)
                     g.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
                     g.DrawImage(bm, 0, 0, bm2.Width + 1, bm2.Height + 1)
+                    g.Dispose()
                     pbPhoto.Image = bm2
                     pbPhoto.Width = bm2.Width
                     ' Releases the file, which the Bitmap would otherwise keep locked.

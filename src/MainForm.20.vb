@@ -433,7 +433,9 @@ Partial Public Class MainForm
             Dim sizeText As SizeF
             sizeText = e.Graphics.MeasureString("Blood Pressure Data", printTitleFont)
             e.Graphics.DrawImage(opsImage, e.MarginBounds.Left, textHeight, CInt(opsImage.Width / opsImage.Height * 48), 48)
-            e.Graphics.DrawString("Blood Pressure Data", printTitleFont, Brushes.Black, e.MarginBounds.Left + opsImage.Width + 10, textHeight + (48 - sizeText.Height) / 2)
+            e.Graphics.DrawString("Blood Pressure Data", printTitleFont, Brushes.Black, e.MarginBounds.Left + CInt(opsImage.Width / opsImage.Height * 48) + 10, textHeight + (48 - sizeText.Height) / 2)
+            printTitleFont.Dispose()
+            opsImage.Dispose()
             textHeight = textHeight + 68
 
             rtfPrinter.Clear()
@@ -455,6 +457,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim w As New ErrorForm(ex, "Print Blood Pressure Data")
             w.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
 

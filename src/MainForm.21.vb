@@ -219,7 +219,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub HLYellow_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles HLYellow.DrawItem, HLGreen.DrawItem, HLPink.DrawItem, HLBlue.DrawItem
-        e.Graphics.FillRectangle(New SolidBrush(HighlightColor(sender)), New Rectangle(e.Bounds.Left + 1, e.Bounds.Top + 1, 68, 14))
+        Using b As New SolidBrush(HighlightColor(sender))
+            e.Graphics.FillRectangle(b, New Rectangle(e.Bounds.Left + 1, e.Bounds.Top + 1, 68, 14))
+        End Using
         e.Graphics.DrawRectangle(Pens.Black, New Rectangle(e.Bounds.Left + 1, e.Bounds.Top + 1, 68, 14))
     End Sub
 

@@ -640,9 +640,9 @@ Partial Public Class MainForm
                 If cbRecommendDate.Items.Count = 0 Then
                     ' The #...# delimiters mark a date literal in Access SQL, so DateStamp's
                     ' string form must be one the database can parse.
-                    q = "insert into hdRecommendations(title, datestamp, userid, notes) values('" & newrecommend.r.Title.Replace("'", "''") & "', #" & newrecommend.r.DateStamp & "#, " & UserID & ", '" & rtfRecommend.Rtf.Replace("'", "''") & "')"
+                    q = "insert into hdRecommendations(title, datestamp, userid, notes) values('" & newrecommend.r.Title.Replace("'", "''") & "', #" & newrecommend.r.DateStamp.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#, " & UserID & ", '" & rtfRecommend.Rtf.Replace("'", "''") & "')"
                 Else
-                    q = "insert into hdRecommendations(title, datestamp, userid) values('" & newrecommend.r.Title.Replace("'", "''") & "', #" & newrecommend.r.DateStamp & "#, " & UserID & ")"
+                    q = "insert into hdRecommendations(title, datestamp, userid) values('" & newrecommend.r.Title.Replace("'", "''") & "', #" & newrecommend.r.DateStamp.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#, " & UserID & ")"
                 End If
                 db.Execute(q)
                 ' Takes the row with the highest id for this user as the one just inserted.
@@ -695,6 +695,7 @@ Partial Public Class MainForm
                 ' 'recommend'.
                 q = "delete from hdScans where refid = " & r.ID & " and userid = " & UserID & " and type = 'recommend'"
                 db.Execute(q)
+                db.CloseConnection()
 
                 ' Set before RemoveAt, because the removal changes the selection and runs
                 ' ChangeRecommend. The flag makes it skip saving the notes under
