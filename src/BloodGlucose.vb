@@ -34,7 +34,7 @@ Public Class BloodGlucose
             sql = "update hdConfig set val_int = " & i & " where option = 'barglucose' and userid = " & UserID
             db.Execute(sql)
 
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
             db.CloseConnection()
 
         Catch ex As Exception
