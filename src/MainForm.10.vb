@@ -24,7 +24,7 @@ Partial Public Class MainForm
                 ' 96x64 icon is drawn 72 wide. The title is centred in that 48-unit band by (48 -
                 ' height) / 2.
                 e.Graphics.DrawImage(img, e.MarginBounds.Left, y, CSng((img.Width / img.Height) * 48), 48)
-                e.Graphics.DrawString("Immunization Records", titlef, System.Drawing.Brushes.Black, e.MarginBounds.Left + img.Width + 10, y + ((48 - size.Height) / 2))
+                e.Graphics.DrawString("Immunization Records", titlef, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng((img.Width / img.Height) * 48) + 10, y + ((48 - size.Height) / 2))
                 y += 68
                 Dim sql As String = "select * from hdScans where userid = " & UserID & " and type = 'immune'"
                 Dim rd As OleDbDataReader = db.GetReader(sql)
@@ -34,7 +34,7 @@ Partial Public Class MainForm
                     Dim icon As Image = My.Resources.picts
                     Dim sz As SizeF = e.Graphics.MeasureString("Scans Available", regf)
                     e.Graphics.DrawImage(icon, e.MarginBounds.Left, y, CSng((icon.Width / icon.Height) * 32), 32)
-                    e.Graphics.DrawString("Scans Available", regf, System.Drawing.Brushes.Black, e.MarginBounds.Left + icon.Width + 10, y + ((32 - sz.Height) / 2))
+                    e.Graphics.DrawString("Scans Available", regf, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng((icon.Width / icon.Height) * 32) + 10, y + ((32 - sz.Height) / 2))
                     y += 68
                 End If
                 rd.Close()
@@ -51,7 +51,7 @@ Partial Public Class MainForm
                     ' Collapsing the selection to the end makes each SelectedRtf append rather
                     ' than overwrite.
                     rtfPrinter.Select(rtfPrinter.TextLength, 0)
-                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs20\b " & Convert.ToDateTime(rd("datestamp"), _ci).ToString("M/d/yyyy") & "" & vbTab & rd("vaccination").ToString() & "\par } }"
+                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs20\b " & Convert.ToDateTime(rd("datestamp"), _ci).ToString("M/d/yyyy") & "" & vbTab & RtfText(rd("vaccination").ToString()) & "\par } }"
                     ' The notes are loaded into a scratch box only to see whether they hold
                     ' visible text. Empty RTF markup still produces a non-empty string, so testing
                     ' the raw field would print a bare "Notes:" line.
@@ -61,6 +61,7 @@ Partial Public Class MainForm
 
                 Loop
                 rd.Close()
+                tmprtf.Dispose()
                 rtfPrinter.SelectionStart = 0
                 ' The whole text and the control get a white background before layout, so screen
                 ' colours are not carried onto paper.
@@ -74,6 +75,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Print Recommendations")
             ef.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
     ''' <summary>
@@ -107,7 +109,7 @@ Partial Public Class MainForm
                 size = e.Graphics.MeasureString("Menstrual Cycle", titlef)
 
                 e.Graphics.DrawImage(img, e.MarginBounds.Left, y, CSng((img.Width / img.Height) * 48), 48)
-                e.Graphics.DrawString("Menstrual Cycle", titlef, System.Drawing.Brushes.Black, e.MarginBounds.Left + img.Width + 10, y + ((48 - size.Height) / 2))
+                e.Graphics.DrawString("Menstrual Cycle", titlef, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng((img.Width / img.Height) * 48) + 10, y + ((48 - size.Height) / 2))
                 y += 68
 
 
@@ -144,6 +146,8 @@ Partial Public Class MainForm
                 e.Graphics.DrawRectangle(System.Drawing.Pens.Black, New Rectangle(e.MarginBounds.X, y, size.Width + 40, size.Height + 40))
                 e.Graphics.DrawString(st1, regf, System.Drawing.Brushes.Black, e.MarginBounds.X + 20, y + 20)
                 y += (size.Height + 60)
+                titlef.Dispose()
+                regf.Dispose()
 
 
                 rtfPrinter.Clear()
@@ -187,6 +191,7 @@ Partial Public Class MainForm
                     End If
                 Loop
                 rd.Close()
+                tmprtf.Dispose()
                 rtfPrinter.SelectionStart = 0
                 rtfPrinter.SelectionLength = rtfPrinter.TextLength
                 rtfPrinter.SelectionBackColor = Color.White
@@ -198,8 +203,8 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Print Menstrual Cycle")
             ef.ShowDialog()
-            ' On failure the incoming start is returned unchanged.
-            Return start
+            ' On failure the end of the text is returned, so the job stops.
+            Return rtfPrinter.TextLength
         End Try
     End Function
     ''' <summary>
@@ -245,7 +250,7 @@ Partial Public Class MainForm
                 Else
 
                     e.Graphics.DrawImage(img, e.MarginBounds.Left, y, CSng((img.Width / img.Height) * 48), 48)
-                    e.Graphics.DrawString(headerString, titlef, System.Drawing.Brushes.Black, e.MarginBounds.Left + img.Width + 10, y + ((48 - size.Height) / 2))
+                    e.Graphics.DrawString(headerString, titlef, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng((img.Width / img.Height) * 48) + 10, y + ((48 - size.Height) / 2))
                     y += 68
                 End If
                 rtfPrinter.Clear()
@@ -281,13 +286,15 @@ Partial Public Class MainForm
                 size = e.Graphics.MeasureString(temp, regf)
                 e.Graphics.DrawString(temp, regf, System.Drawing.Brushes.Black, rect.Left, y)
                 y += (size.Height + 50)
+                titlef.Dispose()
+                regf.Dispose()
 
                 ' The reader is still open because the child's name is read here. rd.Close has to
                 ' stay after this block.
                 rtfPrinter.Rtf = "{\rtf1\ansi " & _
                     "\fs20\b0 I hereby give permission for any and all " & _
                     "medical attention necessary to be administered to my child {\b " & _
-                    rd("firstname") & " " & rd("lastname") & "} in the event of accident, " & _
+                    RtfText(rd("firstname").ToString) & " " & RtfText(rd("lastname").ToString) & "} in the event of accident, " & _
                     "injury, sickness, etc. until such " & _
                     "time as I may be contacted. \par\par " & _
                     "I give permission for treatment of my child as may be required " & _
@@ -320,7 +327,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Print Release Form")
             ef.ShowDialog()
-            Return start
+            Return rtfPrinter.TextLength
         End Try
     End Function
     ''' <summary>
@@ -339,7 +346,8 @@ Partial Public Class MainForm
             Dim size As SizeF
             size = e.Graphics.MeasureString("Diet Diary", titlef)
             e.Graphics.DrawImage(img, e.MarginBounds.Left, y, CSng((img.Width / img.Height) * 48), 48)
-            e.Graphics.DrawString("Diet Diary", titlef, System.Drawing.Brushes.Black, e.MarginBounds.Left + img.Width + 10, y + ((48 - size.Height) / 2))
+            e.Graphics.DrawString("Diet Diary", titlef, System.Drawing.Brushes.Black, e.MarginBounds.Left + CSng((img.Width / img.Height) * 48) + 10, y + ((48 - size.Height) / 2))
+            titlef.Dispose()
             y += 68
             rtfPrinter.Clear()
             rtfPrinter.Font = regf
@@ -391,7 +399,7 @@ Partial Public Class MainForm
                             "\fs24\b " & dt & "\b0 \par \par }"
                     End If
                     rtfPrinter.SelectedRtf = "{\rtf1\ansi " & _
-                        "{" & rd("fooditem") & " : " & _
+                        "{" & RtfText(rd("fooditem").ToString) & " : " & _
                         rd("calories") & "}\par " & _
                     "}"
                     ' Each calories value must convert to Int32, or the catch ends the page.
@@ -416,8 +424,9 @@ Partial Public Class MainForm
             Return start
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Print Diet Diary")
-            ' After the error form closes, no value is returned, so the function yields 0.
+            ' After the error form closes, the end of the text is returned, so the job stops.
             ef.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
 

@@ -71,7 +71,7 @@ Partial Public Class MainForm
                     ' Collapsing the selection at the end of the text makes the next SelectedRtf
                     ' append instead of replacing what is already loaded.
                     rtfPrinter.Select(rtfPrinter.TextLength, 0)
-                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & rdr("title").ToString & "\par}}"
+                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & RtfText(rdr("title").ToString) & "\par}}"
                     ' Notes are indented 720 twips (half an inch) on both sides, and \page ends
                     ' each entry with an RTF page break. Empty notes are not filtered out here,
                     ' unlike in the dated sections.
@@ -98,6 +98,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim message As New ErrorForm(ex, "Print Research")
             message.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
 
@@ -158,7 +159,7 @@ Partial Public Class MainForm
                     ' with _ci, and a DBNull throws, which lands in the Catch. The "/" in
                     ' "M/d/yyyy" becomes the current culture's date separator, not _ci's. A time
                     ' of 14:05 prints as "2:05 PM".
-                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & rdr("title").ToString & " (" & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("h:mm tt") & " on " & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("M/d/yyyy") & ")\par } }"
+                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & RtfText(rdr("title").ToString) & " (" & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("h:mm tt") & " on " & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("M/d/yyyy") & ")\par } }"
 
                     'Store the current value in a temp richtextbox so that we can strip it's text and then check
                     'it's length
@@ -187,6 +188,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim message As New ErrorForm(ex, "Print Eye Exams")
             message.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
 
@@ -271,6 +273,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim message As New ErrorForm(ex, "Print Supplements")
             message.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
 
@@ -354,6 +357,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim message As New ErrorForm(ex, "Print Prescriptions")
             message.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
 
@@ -411,7 +415,7 @@ Partial Public Class MainForm
 
                 Do While rdr.Read
                     rtfPrinter.Select(rtfPrinter.TextLength, 0)
-                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & rdr("title").ToString & " (" & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("h:mm tt") & " on " & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("M/d/yyyy") & ")\par } }"
+                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & RtfText(rdr("title").ToString) & " (" & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("h:mm tt") & " on " & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("M/d/yyyy") & ")\par } }"
 
                     'Store the current value in a temp richtextbox so that we can strip it's text and then check
                     'it's length
@@ -437,6 +441,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim message As New ErrorForm(ex, "Print Recommendations")
             message.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
 
@@ -493,7 +498,7 @@ Partial Public Class MainForm
 
                 Do While rdr.Read
                     rtfPrinter.Select(rtfPrinter.TextLength, 0)
-                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & rdr("title").ToString & " (" & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("h:mm tt") & " on " & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("M/d/yyyy") & ")\par } }"
+                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & RtfText(rdr("title").ToString) & " (" & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("h:mm tt") & " on " & Convert.ToDateTime(rdr("datestamp"), _ci).ToString("M/d/yyyy") & ")\par } }"
 
                     'Store the current value in a temp richtextbox so that we can strip it's text and then check
                     'it's length
@@ -519,6 +524,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim message As New ErrorForm(ex, "Print GalsaLia!")
             message.ShowDialog()
+            Return rtfPrinter.TextLength
         End Try
     End Function
 
@@ -578,7 +584,7 @@ Partial Public Class MainForm
                 rdr = db.GetReader(sql)
                 Do While rdr.Read
                     rtfPrinter.Select(rtfPrinter.TextLength, 0)
-                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & rdr("condition").ToString & "\par } }"
+                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & RtfText(rdr("condition").ToString) & "\par } }"
 
                     'Store the current value in a temp richtextbox so that we can strip it's text and then check
                     'it's length
@@ -599,7 +605,7 @@ Partial Public Class MainForm
                 rdr = db.GetReader(sql)
                 Do While rdr.Read
                     rtfPrinter.Select(rtfPrinter.TextLength, 0)
-                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & rdr("condition").ToString & "\par } }"
+                    rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fcharset0 Tahoma;}} \par {\fs24\b " & RtfText(rdr("condition").ToString) & "\par } }"
 
                     'Store the current value in a temp richtextbox so that we can strip it's text and then check
                     'it's length
@@ -624,8 +630,8 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim message As New ErrorForm(ex, "Print History")
             message.ShowDialog()
-            ' After the error dialog, the offset it was given is returned unchanged.
-            Return start
+            ' After the error dialog, the end of the text is returned, so the job stops.
+            Return rtfPrinter.TextLength
         End Try
     End Function
 

@@ -54,7 +54,7 @@ Partial Public Class MainForm
                     Dim pic1Size As SizeF = e.Graphics.MeasureString("Scans Available", textFont)
 
                     e.Graphics.DrawImage(pic1, e.MarginBounds.Left, yPos, CInt(pic1.Width / pic1.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + pic1.Width + 10, yPos + (32 - pic1Size.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + CInt(pic1.Width / pic1.Height * 32) + 10, yPos + (32 - pic1Size.Height) / 2)
                     yPos = yPos + 68
                 End If
                 dr.Close()
@@ -98,6 +98,8 @@ Partial Public Class MainForm
                     yPos = yPos + (nameSize.Height + 10)
                 End If
                 dr.Close()
+                titleFont.Dispose()
+                textFont.Dispose()
 
                 rtfPrinter.SelectionStart = 0
                 rtfPrinter.SelectionLength = rtfPrinter.TextLength
@@ -152,10 +154,11 @@ Partial Public Class MainForm
                     Dim pic1Size As SizeF = e.Graphics.MeasureString("Scans Available", textFont)
 
                     e.Graphics.DrawImage(pic1, e.MarginBounds.Left, yPos, CInt(pic1.Width / pic1.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + pic1.Width + 10, yPos + (32 - pic1Size.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + CInt(pic1.Width / pic1.Height * 32) + 10, yPos + (32 - pic1Size.Height) / 2)
                     yPos = yPos + 68
                 End If
                 dr.Close()
+                titleFont.Dispose()
 
                 rtfPrinter.Clear()
                 text = "select * from hdDoctor where userid = " & UserID
@@ -207,7 +210,7 @@ Partial Public Class MainForm
             Dim err As New ErrorForm(ex, "Print Doctor")
             err.ShowDialog()
 
-            chars = start
+            chars = rtfPrinter.TextLength
         End Try
 
         Return chars
@@ -244,10 +247,12 @@ Partial Public Class MainForm
                     nameSize = e.Graphics.MeasureString("Scans Available", textFont)
 
                     e.Graphics.DrawImage(pic, e.MarginBounds.Left, yPos, CInt(pic.Width / pic.Height * 32), 32)
-                    e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + pic.Width + 10, yPos + (32 - nameSize.Height) / 2)
+                    e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + CInt(pic.Width / pic.Height * 32) + 10, yPos + (32 - nameSize.Height) / 2)
                     yPos = yPos + 68
                 End If
                 dr.Close()
+                titleFont.Dispose()
+                textFont.Dispose()
 
                 rtfPrinter.Clear()
                 text = "select notes from hdInsurance where userid = " & UserID
@@ -274,7 +279,7 @@ Partial Public Class MainForm
             Dim err As New ErrorForm(ex, "Print Insurance")
             err.ShowDialog()
 
-            chars = start
+            chars = rtfPrinter.TextLength
         End Try
         Return chars
     End Function
@@ -337,7 +342,7 @@ Partial Public Class MainForm
                 Dim pic1Size As SizeF = e.Graphics.MeasureString("Scans Available", textFont)
 
                 e.Graphics.DrawImage(pic1, e.MarginBounds.Left, yPos, CInt(pic1.Width / pic1.Height * 32), 32)
-                e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + pic1.Width + 10, yPos + (32 - pic1Size.Height) / 2)
+                e.Graphics.DrawString("Scans Available", textFont, Brushes.Black, e.MarginBounds.Left + CInt(pic1.Width / pic1.Height * 32) + 10, yPos + (32 - pic1Size.Height) / 2)
                 yPos = yPos + 68
             End If
             dr.Close()
@@ -403,6 +408,9 @@ Partial Public Class MainForm
                 rtfPrinter.BackColor = System.Drawing.Color.White
             End If
             dr.Close()
+            titleFont.Dispose()
+            nameFont.Dispose()
+            textFont.Dispose()
 
         Catch ex As Exception
             If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
@@ -465,6 +473,9 @@ Partial Public Class MainForm
         ' The footer is centred on the page 10 below the bottom margin, outside the area the
         ' sections print in.
         e.Graphics.DrawString(name, smallFont, Brushes.Black, (e.PageBounds.Width - size.Width) / 2, e.MarginBounds.Bottom + 10)
+        newFont.Dispose()
+        oldFont.Dispose()
+        smallFont.Dispose()
     End Sub
 
     Private Sub PrintDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDoc.BeginPrint
@@ -515,6 +526,7 @@ Partial Public Class MainForm
         Dim yPos As Integer = (e.MarginBounds.Top - size.Height) / 2
 
         e.Graphics.DrawString(text, font, Brushes.Black, imgLeft, yPos)
+        font.Dispose()
     End Sub
 
     Private Sub PrintDoc_EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDoc.EndPrint

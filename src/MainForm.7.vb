@@ -7,6 +7,7 @@ Partial Public Class MainForm
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim db As New SysDB
+            db.CloseConnection()
             Dim any As Boolean = True
             regme = New RegInfo
             regme.Users = 0

@@ -503,6 +503,7 @@ Partial Public Class MainForm
         textSize = e.Graphics.MeasureString(text, printFont) 'This gives the 1st print value from the bottom up
         'Print below the margin, centered
         e.Graphics.DrawString(text, printFont, System.Drawing.Brushes.Black, (e.PageBounds.Width - textSize.Width) / 2, e.MarginBounds.Bottom + 10)
+        printFont.Dispose()
         'Base last printvalue on new bottom of margin
         boundMargin += textSize.Height + 10 'Adds 10 to math to space text from e.margins.bottom
         ' When printpos is already past the end of the list, only the footer is drawn and
