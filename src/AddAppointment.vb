@@ -319,7 +319,7 @@ Public Class AddAppointment
             Dim strSQL As String = "insert into hdAppointments(userid, subject, datestamp, doctorid) values(" & _
                 m_UserID & ", '" & _
                 Me.TextBox1.Text.Replace("'", "''") & "', '" & _
-                Me.dtApptTime.Value & "', " & _
+                Me.dtApptTime.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "', " & _
                 doc.ID & ")"
             dbAppt.Execute(strSQL)
             dbAppt.Reopen()
@@ -578,6 +578,7 @@ Public Class AddAppointment
         Dim yPos As Integer = e.MarginBounds.Bottom + 10
         Dim mainSize As SizeF = e.Graphics.MeasureString("Printed on " & DateTime.Now.ToShortDateString & " at " & DateTime.Now.ToShortTimeString & " by GalsaLia!™ Software (www.product-site.example)", fnt)
         e.Graphics.DrawString("Printed on " & DateTime.Now.ToShortDateString & " at " & DateTime.Now.ToShortTimeString & " by GalsaLia!™ Software (www.product-site.example)", fnt, Brushes.Black, (e.PageBounds.Width - mainSize.Width) / 2, e.MarginBounds.Bottom + 10)
+        fnt.Dispose()
         yPos += (mainSize.Height + 10)
         Select Case printpos
             Case 0

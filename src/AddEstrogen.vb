@@ -22,10 +22,10 @@ Public Class AddEstrogen
             Dim command As String
             If Updating Then
                 ' The userid condition limits the update to this user's row. The date goes in as
-                ' the default string form of DateTimePicker1.Value.
-                command = "update hdEstrogen set [level] = " & Convert.ToInt32(TextBox1.Text) & ", datestamp = '" & DateTimePicker1.Value & "' where userid = " & UserID & " and id = " & es.ID
+                ' invariant yyyy-MM-dd HH:mm:ss text.
+                command = "update hdEstrogen set [level] = " & level & ", datestamp = '" & DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "' where userid = " & UserID & " and id = " & es.ID
             Else
-                command = "insert into hdEstrogen([level], datestamp, userid) values(" & Convert.ToInt32(TextBox1.Text) & ", '" & DateTimePicker1.Value & "', " & UserID & ")"
+                command = "insert into hdEstrogen([level], datestamp, userid) values(" & level & ", '" & DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', " & UserID & ")"
             End If
             sdb.Execute(command)
             sdb.CloseConnection()

@@ -26,10 +26,10 @@ Public Class AddHeight
                 Dim sql As String
                 If Updating Then
                     ' Updating needs h to be set, since its ID picks the row.
-                    sql = "update hdHeight set height = " & inches.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", datestamp = '" & DateTimePicker1.Value & _
+                    sql = "update hdHeight set height = " & inches.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", datestamp = '" & DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & _
                             "' where userid = " & UserID & " and id = " & h.ID
                 Else
-                    sql = "insert into hdHeight(height, datestamp, userid) values(" & inches.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & DateTimePicker1.Value & _
+                    sql = "insert into hdHeight(height, datestamp, userid) values(" & inches.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & _
                               "', " & UserID & ")"
                 End If
                 s.Execute(sql)

@@ -155,7 +155,7 @@ Public Class AddPeriod
             If CycleID = -1 Then
                 ' A new cycle starts with startdate and lastday both equal to this entry's date.
                 ' UpdateMain recomputes both afterwards. # delimits date literals in this SQL.
-                sql = "insert into hdMenstrual(startdate, lastday, userid) values(#" & pd.CurrentDate & "#, #" & pd.CurrentDate & "#, " & UserID & ")"
+                sql = "insert into hdMenstrual(startdate, lastday, userid) values(#" & SqlDate(pd.CurrentDate) & "#, #" & SqlDate(pd.CurrentDate) & "#, " & UserID & ")"
                 db.Execute(sql)
                 db.Reopen()
                 ' The newest id for this user is taken as the row just inserted.

@@ -22,9 +22,9 @@ Public Class AddSleep
 
             ' Updating needs s to be set, because its ID picks the row to change.
             If Updating = True Then
-                query = "update hdSleep set hours = " & hoursText & ", datestamp = '" & Me.DateTimePicker1.Value & "' where userid = " & UserID & " and id = " & s.ID
+                query = "update hdSleep set hours = " & hoursText & ", datestamp = '" & Me.DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "' where userid = " & UserID & " and id = " & s.ID
             Else
-                query = "insert into hdSleep(hours, datestamp, userid) values(" & hoursText & ", '" & Me.DateTimePicker1.Value & "', " & UserID & ")"
+                query = "insert into hdSleep(hours, datestamp, userid) values(" & hoursText & ", '" & Me.DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', " & UserID & ")"
             End If
 
             sys.Execute(query)

@@ -113,23 +113,17 @@ Public Class AddSodiumItem
     End Sub
     Private Sub EditContext_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditContext.Popup
         Dim TargetMenu As Windows.Forms.ContextMenu = sender
-        Dim TargetControl As TextBox = TargetMenu.SourceControl
+        Dim TargetControl As TextBox = TryCast(TargetMenu.SourceControl, TextBox)
 
-        If TargetControl.CanUndo Then
-            miUndo.Enabled = True
-        End If
+        miUndo.Enabled = TargetControl IsNot Nothing AndAlso TargetControl.CanUndo
 
-        If Clipboard.ContainsText Then
-            miPaste.Enabled = True
-        End If
+        miPaste.Enabled = TargetControl IsNot Nothing AndAlso Clipboard.ContainsText
 
-        If TargetControl.SelectionLength > 0 Then
-            miCut.Enabled = True
-            miCopy.Enabled = True
-            miDelete.Enabled = True
-        End If
+        miCut.Enabled = TargetControl IsNot Nothing AndAlso TargetControl.SelectionLength > 0
+        miCopy.Enabled = miCut.Enabled
+        miDelete.Enabled = miCut.Enabled
 
-        miSelectAll.Enabled = True
+        miSelectAll.Enabled = TargetControl IsNot Nothing
     End Sub
 
     Private Sub miSelectAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miSelectAll.Click
@@ -209,7 +203,7 @@ Public Class AddSodiumItem
     Private Sub ComboBox1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.Leave, ComboBox1.SelectedIndexChanged
         Dim iIndex As Integer = ComboBox1.FindStringExact(ComboBox1.Text)
         If iIndex >= 0 Then
-            Dim csd As CSodium = ComboBox1.SelectedItem
+            Dim csd As CSodium = ComboBox1.Items(iIndex)
             udSodium.Value = csd.Sodium
         End If
     End Sub

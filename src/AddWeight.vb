@@ -33,9 +33,9 @@ Public Class AddWeight
             If Updating Then
                 ' The weight is written with invariant culture so the SQL always gets a "."
                 ' separator, e.g. 72.5 stays "72.5".
-                StrSQL = "update hdWeight set weight = " & weight.ToString(CultureInfo.InvariantCulture) & ", datestamp = '" & DateTimePicker1.Value & "' where userid = " & UserID & " and id = " & w.ID
+                StrSQL = "update hdWeight set weight = " & weight.ToString(CultureInfo.InvariantCulture) & ", datestamp = '" & DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "' where userid = " & UserID & " and id = " & w.ID
             Else
-                StrSQL = "insert into hdWeight(weight, datestamp, userid) values(" & weight.ToString(CultureInfo.InvariantCulture) & ", '" & DateTimePicker1.Value & "', " & UserID & ")"
+                StrSQL = "insert into hdWeight(weight, datestamp, userid) values(" & weight.ToString(CultureInfo.InvariantCulture) & ", '" & DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "', " & UserID & ")"
             End If
 
             sysdata.Execute(StrSQL)

@@ -296,7 +296,8 @@ Public Class KeyotiRichTextBoxEx
 
 
         Dim res = SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, l)
-        If res = 0 Then
+        Marshal.FreeCoTaskMem(l)
+        If res <> 0 Then
             Return True
         Else
             Return False
@@ -317,7 +318,8 @@ Public Class KeyotiRichTextBoxEx
         Marshal.StructureToPtr(cfm, l, False)
 
         Dim res = SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, l)
-        If res = 0 Then
+        Marshal.FreeCoTaskMem(l)
+        If res <> 0 Then
             Return True
         Else
             Return False
@@ -381,6 +383,7 @@ Public Class KeyotiRichTextBoxEx
             Marshal.StructureToPtr(cf2, wpar, False)
 
             SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, wpar)
+            Marshal.FreeCoTaskMem(wpar)
         End Set
     End Property
 
@@ -411,13 +414,14 @@ Public Class KeyotiRichTextBoxEx
         Marshal.StructureToPtr(cf, wpar, False)
 
         Dim res = SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, wpar)
+        Marshal.FreeCoTaskMem(wpar)
         ' Where the message is not answered (Mono answers 0), bold, italic and underline are set
         ' through SelectionFont: their CFM_/CFE_ bits match FontStyle's.
         Dim styleBits As Integer = mask And (CFM_BOLD Or CFM_ITALIC Or CFM_UNDERLINE)
         If res = 0 AndAlso styleBits <> 0 AndAlso SelectionFont IsNot Nothing Then
             SelectionFont = New Font(SelectionFont, CType((SelectionFont.Style And Not styleBits) Or (effect And styleBits), FontStyle))
         End If
-        If res = 0 Then
+        If res <> 0 Then
             Return True
         Else
             Return False

@@ -108,13 +108,14 @@ Public Class SysDB
     ''' </summary>
     Public Function ExecuteParams(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
         Try
-            Dim cnd As New OleDbConnection
+            Using cnd As New OleDbConnection
             cnd.ConnectionString = cn.ConnectionString
             cnd.Open()
             Dim n As Integer = ParamCommand(sql, cnd, values).ExecuteNonQuery()
             cnd.Close()
             cnd.Dispose()
             Return n
+            End Using
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, sql)
             ef.ShowDialog()
