@@ -51,6 +51,10 @@ Public Class BloodPressure
         Try
             Dim width As Integer = g.VisibleClipBounds.Width
             Dim height As Integer = g.VisibleClipBounds.Height
+            If Not forprint Then
+                width = Panel1.ClientSize.Width
+                height = Panel1.ClientSize.Height
+            End If
             Dim font As New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
             Dim r As Rectangle
             If forprint Then
@@ -62,6 +66,7 @@ Public Class BloodPressure
                 height = ((width * 3) / 4)
                 r = New Rectangle(((m_print - width) / 2 + 40), 200, width - 50, height - 40)
                 g.DrawString(text, font2, Brushes.Black, (m_print - size.Width) / 2, 100)
+                font2.Dispose()
             Else
                 r = New Rectangle(30, 20, width - 40, height - 50)
             End If
@@ -83,7 +88,9 @@ Public Class BloodPressure
             Dim names() As String = {"Systolic", "Diastolic", "Pulse"}
             Dim legendX As Single = r.Left + 4
             For s As Integer = 0 To 2
-                g.DrawString(names(s), font, New SolidBrush(colours(s)), legendX, r.Top + 4)
+                Using b As New SolidBrush(colours(s))
+                    g.DrawString(names(s), font, b, legendX, r.Top + 4)
+                End Using
                 legendX = legendX + g.MeasureString(names(s), font).Width + 8
             Next
 
@@ -99,9 +106,13 @@ Public Class BloodPressure
                     If n > 0 Then
                         Dim before() As Integer = {readings(n - 1).Systolic, readings(n - 1).Diastolic, readings(n - 1).Pulse}
                         Dim y0 As Single = r.Bottom - Math.Min(Math.Max(before(s), 0), maxvalue) / maxvalue * r.Height
-                        g.DrawLine(New Pen(colours(s), 3), x - stepX, y0, x, y)
+                        Using p As New Pen(colours(s), 3)
+                            g.DrawLine(p, x - stepX, y0, x, y)
+                        End Using
                     End If
-                    g.FillEllipse(New SolidBrush(colours(s)), x - 4, y - 4, 8, 8)
+                    Using b As New SolidBrush(colours(s))
+                        g.FillEllipse(b, x - 4, y - 4, 8, 8)
+                    End Using
                 Next
                 ' A date is written under its reading unless it would overlap the one before it.
                 Dim label As String = FormatDateTime(readings(n).CurrentDate, DateFormat.ShortDate)
@@ -112,6 +123,7 @@ Public Class BloodPressure
                     lastLabelRight = labelX + labelSize.Width + 4
                 End If
             Next
+            font.Dispose()
         Catch ex As Exception
             Dim oForm As New ErrorForm(ex, "Draw Blood Pressure Chart")
             oForm.ShowDialog()
@@ -133,6 +145,7 @@ Public Class BloodPressure
         Dim footersize As SizeF = e.Graphics.MeasureString(footertext, footerfont)
         ' The footer goes 10 units below the bottom margin and is centred on the full page width.
         e.Graphics.DrawString(footertext, footerfont, Brushes.Black, (e.PageBounds.Width - footersize.Width) / 2, e.MarginBounds.Bottom + 10)
+        footerfont.Dispose()
         DrawGraph(e.Graphics, True)
     End Sub
 

@@ -20,7 +20,7 @@ Public Class Cholesterol
         sql = "update hdConfig set val_int = " & val & _
             " where [option] = 'barchol' and userid = " & UserID
         db.Execute(sql)
-        dt.Clear()
+        If dt IsNot Nothing Then dt.Clear()
         db.CloseConnection()
     End Sub
 
@@ -79,6 +79,10 @@ Public Class Cholesterol
             Dim topMargin As Integer = 20
             Dim sizeX As Integer = g.VisibleClipBounds.Width
             Dim sizeY As Integer = g.VisibleClipBounds.Height
+            If Not forprint Then
+                sizeX = Panel1.ClientSize.Width
+                sizeY = Panel1.ClientSize.Height
+            End If
             Dim gFont As New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
             Dim graphRec As Rectangle
 
@@ -386,7 +390,7 @@ Public Class Cholesterol
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
-        ' Drawing uses the panel's visible clip size, so the chart scales with the panel.
+        ' Drawing uses the panel's client size, so the chart scales with the panel.
         If Not loading AndAlso dt IsNot Nothing Then DrawGraph(e.Graphics)
     End Sub
 
@@ -448,6 +452,7 @@ Public Class Cholesterol
 
         'draw the footer
         e.Graphics.DrawString(printHeader, printFont, Brushes.Black, (e.PageBounds.Width - emSize.Width) / 2, e.MarginBounds.Bottom + 10)
+        printFont.Dispose()
 
         ' The page graphics are passed with forprint True, so the chart is sized from the page and
         ' given a title.

@@ -46,7 +46,7 @@ Public Class EstrogenChart
             sql = "update hdConfig set val_int = " & bar & " where option = 'barestrogen' and userid = " & UserID
             db.Execute(sql)
 
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
             db.CloseConnection()
         Catch ex As Exception
             Dim ef As New ErrorForm(ex, "Save Estrogen Chart Info")
@@ -218,9 +218,12 @@ Public Class EstrogenChart
             SectionWidth = 70
             Dim paddingTop As Integer = 20
 
-            ' The size comes from the Graphics, so the same code draws on the panel and on the
-            ' printed page.
+            ' The size comes from the page's Graphics when printing and from the panel's client
+            ' area on screen.
             Dim r As RectangleF = g.VisibleClipBounds
+            If Not forprint Then
+                r = New RectangleF(0, 0, Panel1.ClientSize.Width, Panel1.ClientSize.Height)
+            End If
             Dim xdist As Integer = r.Width
             Dim ydist As Integer = r.Height
             f1 = New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -535,6 +538,7 @@ Public Class EstrogenChart
         FooterString = "Printed on " & Date.Now.ToShortDateString & " at " & Date.Now.ToShortTimeString & " by Fabrikam Health (www.fabrikamhealth.example)"
         FooterSize = e.Graphics.MeasureString(FooterString, pf)
         e.Graphics.DrawString(FooterString, pf, Brushes.Black, (e.PageBounds.Width - FooterSize.Width) / 2, e.MarginBounds.Bottom + 10)
+        pf.Dispose()
 
         DrawGraph(e.Graphics, True)
     End Sub

@@ -33,7 +33,7 @@ Public Class FatigueChart
             db.Execute(strSQL)
             ' The update runs before the connection is closed. Errors are only reported and do not
             ' stop the form closing.
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
             db.CloseConnection()
         Catch ex As Exception
             Dim err As New ErrorForm(ex, "Save Fatigue Chart Info")
@@ -132,10 +132,14 @@ Public Class FatigueChart
 
             Dim leftmargin As Integer = 20
 
-            ' Both sizes come from the visible clip, so the chart fills the panel on screen and
-            ' the printable area on paper.
+            ' Both sizes come from the panel's client area on screen and from the visible clip,
+            ' the printable area, on paper.
             pageWidth = g.VisibleClipBounds.Width
             pageHeight = g.VisibleClipBounds.Height
+            If Not forprint Then
+                pageWidth = Panel1.ClientSize.Width
+                pageHeight = Panel1.ClientSize.Height
+            End If
             font = New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
 
             If forprint Then
@@ -394,6 +398,7 @@ Public Class FatigueChart
         s = e.Graphics.MeasureString(printstring, font)
         ' The footer is centred on the full page width, 10 units below the bottom margin.
         e.Graphics.DrawString(printstring, font, System.Drawing.Brushes.Black, (e.PageBounds.Width - s.Width) / 2, e.MarginBounds.Bottom + 10)
+        font.Dispose()
         ' The chart draws its own title on the same page.
         DrawGraph(e.Graphics, True)
     End Sub

@@ -37,7 +37,7 @@ Public Class FeverChart
                 " where option = 'barfever' and userid = " & UserID
             db.Execute(qy)
 
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
             db.CloseConnection()
 
         Catch ex As Exception
@@ -143,6 +143,10 @@ Public Class FeverChart
 
             w = CInt(g.VisibleClipBounds.Width)
             h = CInt(g.VisibleClipBounds.Height)
+            If Not forprint Then
+                w = Panel1.ClientSize.Width
+                h = Panel1.ClientSize.Height
+            End If
 
             font = New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
 
@@ -458,6 +462,7 @@ Public Class FeverChart
         info = "Printed on " & Date.Now.ToShortDateString & " at " & Date.Now.ToShortTimeString & " by GalsaLia!™ Software (www.vendor-site.example)"
         s = e.Graphics.MeasureString(info, ft)
         e.Graphics.DrawString(info, ft, Brushes.Black, (e.PageBounds.Width - s.Width) / 2, e.MarginBounds.Bottom + 10)
+        ft.Dispose()
 
         DrawGraph(e.Graphics, True)
 

@@ -24,7 +24,7 @@ Public Class HeightChart
             Dim sql As String = "update hdConfig set val_int = " & barValue & " where option = 'barheight' and userid = " & UserID
             db.Execute(sql)
 
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
             db.CloseConnection()
 
         Catch ex As Exception
@@ -49,10 +49,13 @@ Public Class HeightChart
             'figure out if the drawbar is on or not
             Dim sql As String = "select val_int from hdConfig where option = 'barheight' and userid = " & UserID
             Dim dr As OleDb.OleDbDataReader = db.GetReader(sql)
-            dr.Read()
-            'if it doesn't exist this will throw an exception
-            DrawBar = Convert.ToBoolean(dr("val_int"))
-            dr.Close()
+            Try
+                dr.Read()
+                'if it doesn't exist this will throw an exception
+                DrawBar = Convert.ToBoolean(dr("val_int"))
+            Finally
+                dr.Close()
+            End Try
 
             RefreshDataTable()
 
@@ -89,6 +92,9 @@ Public Class HeightChart
             Dim marginScale As Integer = 20
 
             Dim area As RectangleF = g.VisibleClipBounds
+            If Not forprint Then
+                area = New RectangleF(0, 0, Panel1.ClientSize.Width, Panel1.ClientSize.Height)
+            End If
             Dim graphWidth As Integer = area.Width
             Dim graphHeight As Integer = area.Height
 
@@ -390,6 +396,7 @@ Public Class HeightChart
         Dim sf As SizeF = e.Graphics.MeasureString(footer, f)
         ' The footer is centred on the full page width, 10 units below the bottom margin.
         e.Graphics.DrawString(footer, f, Brushes.Black, (e.PageBounds.Width - sf.Width) / 2, e.MarginBounds.Bottom + 10)
+        f.Dispose()
 
         DrawGraph(e.Graphics, True)
 

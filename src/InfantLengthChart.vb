@@ -51,7 +51,7 @@ Public Class InfantLengthChart
             sql = "update hdConfig set val_int = " & i & " where option = 'barinfantlength' and userid = " & UserID
             db.Execute(sql)
 
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
 
             db.CloseConnection()
         Catch ex As Exception
@@ -439,6 +439,7 @@ Public Class InfantLengthChart
         ' The footer is centred on the page, 10 units below the bottom margin. Nothing sets
         ' HasMorePages, so one page is printed.
         e.Graphics.DrawString(ln, font1, Brushes.Black, (e.PageBounds.Width - size.Width) / 2, e.MarginBounds.Bottom + 10)
+        font1.Dispose()
 
         DrawGraph(e.Graphics, True)
 

@@ -113,6 +113,10 @@ Public Class InfantWeightChart
 
 			w = g.VisibleClipBounds.Width
 			h = g.VisibleClipBounds.Height
+			If Not forprint Then
+				w = Panel1.ClientSize.Width
+				h = Panel1.ClientSize.Height
+			End If
 			Dim fntCaption As New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
 
 			'Print Page needs to be handled just slightly different. Need also center the graphic

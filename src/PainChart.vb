@@ -29,7 +29,7 @@ Public Class PainChart
 
             ' Clears the rows and closes the shared connection, so nothing can redraw from them
             ' after the form closes.
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
             db.CloseConnection()
         Catch ex As Exception
             Dim err As New ErrorForm(ex, "Save Pain Chart Info")
@@ -119,11 +119,15 @@ Public Class PainChart
 
             Dim bmp_hgt As Integer
 
-            ' Gives the panel's area on screen and the printable area on a page.
+            ' Gives the printable area on a page; on screen the panel's client area is used.
             With g.VisibleClipBounds()
                 bmp_wid = .Width
                 bmp_hgt = .Height
             End With
+            If Not forprint Then
+                bmp_wid = Panel1.ClientSize.Width
+                bmp_hgt = Panel1.ClientSize.Height
+            End If
 
 
             If forprint Then
@@ -427,6 +431,7 @@ Public Class PainChart
         ' The footer sits 10 units below the bottom margin. The chart is then drawn on the same
         ' page.
         e.Graphics.DrawString(text, footer_font, Brushes.Black, (e.PageBounds.Width - text_size.Width) / 2, e.MarginBounds.Bottom + 10)
+        footer_font.Dispose()
         DrawGraph(e.Graphics, True)
     End Sub
 

@@ -49,7 +49,7 @@ Public Class Pedometer
 
             ' Any failure here is shown in ErrorForm, and the form still closes because e.Cancel
             ' is never set.
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
             db.CloseConnection()
 
         Catch ex As Exception
@@ -60,9 +60,9 @@ Public Class Pedometer
 
     Private Sub Pedometer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        Dim dr As OleDbDataReader = Nothing
         Try
             Dim sql As String
-            Dim dr As OleDbDataReader
 
             ' While loading is True, the ValueChanged handlers and Paint do nothing, so filling
             ' the controls below cannot re-clamp min/max or draw from a half-read state.
@@ -150,6 +150,7 @@ Public Class Pedometer
             loading = False
 
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             Dim EForm As New ErrorForm(ex, "Load Pedometer Chart")
             EForm.ShowDialog()
         End Try
@@ -518,6 +519,7 @@ Public Class Pedometer
         dpo = "Printed on " & DateTime.Now.ToShortDateString() & " at " & DateTime.Now.ToShortTimeString() & " by GalsaLia!™ Software (www.galsalia.example)"
         z = e.Graphics.MeasureString(dpo, f)
         e.Graphics.DrawString(dpo, f, Brushes.Black, (e.PageBounds.Width - z.Width) / 2, e.MarginBounds.Bottom + 10)
+        f.Dispose()
 
         DrawGraph(e.Graphics, True)
     End Sub

@@ -41,7 +41,7 @@ Public Class SleepChart
             db.Execute(sql)
             sql = "update hdConfig set val_int = " & bar & " where option = 'barsleep' and userid = " & UserID
             db.Execute(sql)
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
             db.CloseConnection()
         Catch ex As Exception
             Dim err As ErrorForm
@@ -126,6 +126,10 @@ Public Class SleepChart
 
             x = CInt(g.VisibleClipBounds.Width)
             y = CInt(g.VisibleClipBounds.Height)
+            If Not forprint Then
+                x = Panel1.ClientSize.Width
+                y = Panel1.ClientSize.Height
+            End If
 
             cf = New Font(fontName, 12, FontStyle.Regular, GraphicsUnit.Pixel)
 
@@ -390,6 +394,7 @@ Public Class SleepChart
         Dim size As SizeF = e.Graphics.MeasureString(copyRightPrint, itemheight)
         ' The footer is centered on the page, 10 units below the margin area.
         e.Graphics.DrawString(copyRightPrint, itemheight, Brushes.Black, (e.PageBounds.Width - size.Width) / 2, e.MarginBounds.Bottom + 10)
+        itemheight.Dispose()
         'draw graph
         DrawGraph(e.Graphics, True)
     End Sub

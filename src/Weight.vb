@@ -68,7 +68,7 @@ Public Class Weight
             db.Execute(strSQL)
             strSQL = "update hdConfig set val_int = " & c & " where option = 'barweight' and userid = " & UserID
             db.Execute(strSQL)
-            dt.Clear()
+            If dt IsNot Nothing Then dt.Clear()
             db.CloseConnection()
         Catch ex As Exception
             Dim myerr As New ErrorForm(ex, "Save Weight Chart Info")
@@ -77,8 +77,8 @@ Public Class Weight
     End Sub
 
     Private Sub Weight_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim dr As Data.OleDb.OleDbDataReader = Nothing
         Try
-            Dim dr As Data.OleDb.OleDbDataReader
             Dim strSQL As String
 
             ' Keeps the ValueChanged and Paint handlers idle while the spinners are filled.
@@ -88,9 +88,9 @@ Public Class Weight
 
             _ci = Globalization.CultureInfo.CurrentCulture
 
-            ' With no saved minimum, the lightest recorded weight minus 5 is used (162 gives 157),
-            ' or 100 if the user has no weights. The value is inserted so later loads read it
-            ' back.
+            ' With no saved minimum, the lightest recorded weight minus 5, not below 0, is used
+            ' (162 gives 157), or 100 if the user has no weights. The value is inserted so later
+            ' loads read it back.
             strSQL = "select val_int from hdConfig where option = 'minweight' and userid = " & UserID
             dr = db.GetReader(strSQL)
             If dr.Read Then
@@ -100,7 +100,7 @@ Public Class Weight
                 strSQL = "select weight from hdWeight where userid = " & UserID & " order by weight"
                 dr = db.GetReader(strSQL)
                 If dr.Read Then
-                    m_LowerRange = Convert.ToInt32(dr.Item("weight")) - 5
+                    m_LowerRange = Math.Max(0, Convert.ToInt32(dr.Item("weight")) - 5)
                 Else
                     m_LowerRange = 100
                 End If
@@ -164,6 +164,7 @@ Public Class Weight
 
             loading = False
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             Dim myerr As New ErrorForm(ex, "Load Weight Chart Info")
             myerr.ShowDialog()
         End Try
@@ -207,6 +208,10 @@ Public Class Weight
             'get the client area
             x = CInt(g.VisibleClipBounds.Width)
             y = CInt(g.VisibleClipBounds.Height)
+            If Not forprint Then
+                x = Panel1.ClientSize.Width
+                y = Panel1.ClientSize.Height
+            End If
 
             'get the canvas size
             fnt = New Font("Tahoma", 12, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -535,6 +540,7 @@ Public Class Weight
 
         Dim textsize As SizeF = e.Graphics.MeasureString(p1, fnt)
         e.Graphics.DrawString(p1, fnt, Brushes.Black, (e.PageBounds.Width - textsize.Width) / 2, e.MarginBounds.Bottom + 10)
+        fnt.Dispose()
 
         DrawGraph(e.Graphics, True)
     End Sub
