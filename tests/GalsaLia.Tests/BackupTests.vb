@@ -39,7 +39,10 @@ Public Class BackupTests
         Dim bak As String = Directory.CreateDirectory(Path.Combine(dir, "bak")).FullName
         mf.txtBackup.Text = bak
         mf.chkBackupExit.Checked = True
+        ' The backup finds the photo in the program's folder from wherever it was started.
+        Environment.CurrentDirectory = bak
         Assert.Equal({"BRProgress: Backing up . . .", "MessageBoxForm: GalsaLia!™"}, Run(Sub() mf.btnBackupNow.PerformClick()))
+        Environment.CurrentDirectory = dir
 
         ' The photo lost, a second profile, and Ana's notes changed and stored by leaving the panel.
         File.Delete(Path.Combine(dir, "UID1.png"))

@@ -31,6 +31,13 @@ Public Class ChartListTests
         Dim expected As String() = {"149|" & New Date(2024, 3, 9).ToShortDateString(), "150.5|" & New Date(2024, 3, 5).ToShortDateString()}
         Assert.Equal(expected, Rows(mf.lvWeight))
         Assert.Equal(149D, DirectCast(mf.lvWeight.Items(0).Tag, GalsaLia.WeightClass).Weight)
+        ' On a machine that writes a decimal comma, an edit left as it is keeps the weight and day.
+        InCulture("de-DE", Sub()
+                               mf.lvWeight.Items(1).Selected = True
+                               Answering(Sub(f) DirectCast(f, GalsaLia.AddWeight).Button1.PerformClick(), Sub() mf.btnEditWeightItem.PerformClick())
+                           End Sub)
+        Assert.Equal({"150.5", "149"}, Stored("select weight as v from hdWeight order by id"))
+        Assert.Equal({New Date(2024, 3, 5), New Date(2024, 3, 9)}, Stored("select datestamp as v from hdWeight order by id").Select(Function(d) Date.Parse(d).Date).ToArray())
         mf.Close()
 
         mf = StartMain()
@@ -99,6 +106,23 @@ Public Class ChartListTests
         mf.dtDiet.Value = New Date(2024, 3, 5)
         Assert.Equal({"Apple|95"}, Rows(mf.lvCalories))
         mf.Close()
+
+        ' On a machine that writes the day first, the 6th of March is stored as that day.
+        InCulture("en-GB", Sub()
+                               FreshData()
+                               mf = StartMain()
+                               NewProfile(mf, "Ana")
+                               CallPrivate(mf, "ShowPanel", mf.pnlDiet)
+                               mf.dtDiet.Value = New Date(2024, 3, 6)
+                               Answering(Sub(f)
+                                             Dim af As GalsaLia.AddFoodItem = f
+                                             af.ComboBox1.Text = "Pear"
+                                             af.TextBox2.Text = "50"
+                                             af.Button1.PerformClick()
+                                         End Sub, Sub() mf.btnAddFoodItem.PerformClick())
+                               mf.Close()
+                           End Sub)
+        Assert.Equal({"2024-03-06"}, Stored("select datestamp as v from hdCalories where fooditem = 'Pear'").Select(Function(d) Date.Parse(d).ToString("yyyy-MM-dd")).ToArray())
     End Sub
 
     ' Duration counts both ends; Cycle runs from a period's last day to the day after the newer

@@ -211,6 +211,10 @@ Public Class DialogTests
         PickChart(mf, "Infant Weight Chart")
         Refused(Of GalsaLia.AddInfantWeight)(mf.btnAddInfantWeight, Sub(d) d.TextBox1.Text = "9.5")
         Assert.Equal(0, mf.lvInfantWeight.Items.Count)
+        ' Pasted text is not checked by the key filter.
+        PickChart(mf, "Estrogen Chart")
+        Refused(Of GalsaLia.AddEstrogen)(mf.btnAddEstrogen, Sub(d) d.TextBox1.Text = "1.5")
+        Assert.Equal(0, mf.lvEstrogen.Items.Count)
         CloseMain(mf)
     End Sub
 

@@ -54,4 +54,38 @@ Public Class PrintTests
         Dismissing(Sub() mf.Close())
     End Sub
 
+    ''' <summary>The day's diet prints after its cover, food names as they were typed, braces too.</summary>
+    <Fact>
+    Public Sub DailyDietPrintsTheFoodsAsTyped()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        CallPrivate(mf, "ShowPanel", mf.pnlDiet)
+        Answering(Sub(f)
+                      Dim af As GalsaLia.AddFoodItem = f
+                      af.ComboBox1.Text = "Salad {light}"
+                      af.TextBox2.Text = "95"
+                      af.Button1.PerformClick()
+                  End Sub, Sub() mf.btnAddFoodItem.PerformClick())
+        mf.PrintTodayDoc.DocumentName = "GalsaLia Daily Diet"
+        Dim pages As Integer = 0
+        Dim seen As List(Of Form) = Dismissing(
+            Sub()
+                CallPrivate(mf, "PrintTodayDoc_BeginPrint", mf.PrintTodayDoc, New System.Drawing.Printing.PrintEventArgs())
+                Dim more As Boolean = True
+                Do While more AndAlso pages < 40
+                    Using b As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(b)
+                        Dim args As New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing)
+                        CallPrivate(mf, "PrintTodayDoc_PrintPage", mf.PrintTodayDoc, args)
+                        more = args.HasMorePages
+                        pages += 1
+                    End Using
+                Loop
+            End Sub)
+        Assert.Empty(seen.Select(Function(f) f.GetType().Name))
+        Assert.Equal(2, pages)
+        Assert.Contains("Salad {light} : 95", mf.rtfPrinter.Text)
+        Dismissing(Sub() mf.Close())
+    End Sub
+
 End Class

@@ -107,6 +107,17 @@ Public Module TestEnv
         Return rows.ToArray()
     End Function
 
+    ''' <summary>Runs act with the thread's culture set to name, as on a machine set up that way.</summary>
+    Public Sub InCulture(ByVal name As String, ByVal act As Action)
+        Dim was As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+        Try
+            act()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = was
+        End Try
+    End Sub
+
     ''' <summary>Lets the window's queued events run.</summary>
     Public Sub Pump()
         For i As Integer = 1 To 5
