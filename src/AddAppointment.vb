@@ -640,7 +640,7 @@ Public Class AddAppointment
                 Me.rtfPrinter.SelectedRtf = "{\rtf1\ansi{\fonttbl{\f0\fnil\fprq2\fcharset2 Wingdings;}" & _
                             "{\f1\fswiss\fcharset0 " & settings.PrinterFont & ";}}" & _
                             "{\f0\fs24 q} {\f1\fs" & _
-                            CInt(settings.PrinterFontSize * 2) & "\b0 " & _
+                            settings.PrinterFontSize * 2 & "\b0 " & _
                             RtfEscape(item.PointText) & "\b0 \par \par " & _
                             RtfEscape(item.PointNotes) & "}\par }"
             Next

@@ -364,7 +364,7 @@ Partial Public Class MainForm
                     Dim sdb As New SysDB
                     ' The date is written as a Jet #...# literal built from DateStamp in
                     ' month-first invariant form.
-                    Dim k As String = "update hdOptometry set title = '" & f.s.Title.Replace("'", "''") & "', datestamp = #" & CDate(f.s.DateStamp).ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "# where id = " & s.ID & " and userid = " & UserID
+                    Dim k As String = "update hdOptometry set title = '" & f.s.Title.Replace("'", "''") & "', datestamp = #" & f.s.DateStamp.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "# where id = " & s.ID & " and userid = " & UserID
                     sdb.Execute(k)
                     sdb.CloseConnection()
                     s.Title = f.s.Title
