@@ -67,4 +67,23 @@ Public Class DatabaseTests
         db.CloseConnection()
     End Sub
 
+    ' Opening and closing the glucose chart keeps a stored lower target above the designer's
+    ' upper one of 130.
+    <Fact>
+    Public Sub GlucoseChartKeepsTheStoredTargets()
+        FreshData()
+        Dim db As New GalsaLia.SysDB
+        For Each opt In {Tuple.Create("targetlow", 140), Tuple.Create("targethigh", 180), Tuple.Create("barglucose", 0)}
+            db.Execute("insert into hdConfig(userid, [option], val_int) values(1, '" & opt.Item1 & "', " & opt.Item2 & ")")
+        Next
+        db.CloseConnection()
+        Dim bg As New GalsaLia.BloodGlucose With {.UserID = 1}
+        Assert.Empty(Dismissing(Sub()
+                                    bg.Show()
+                                    Pump()
+                                    bg.Close()
+                                End Sub))
+        Assert.Equal({"140", "180"}, Stored("select val_int as v from hdConfig where [option] in ('targetlow', 'targethigh') order by [option] desc"))
+    End Sub
+
 End Class
