@@ -140,7 +140,7 @@ Public Class AddCondition
         t.SelectedText = ""
     End Sub
 
-    Private Sub TextBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCondition.Click
+    Private Sub txtCondition_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCondition.Click
         If sender IsNot Nothing Then
             Dim tb As TextBox = CType(sender, TextBox)
             If tb.Tag.ToString = "enter" Then
@@ -154,7 +154,7 @@ Public Class AddCondition
     ''' Tag "enter" marks focus that has just arrived. The first click would otherwise place the
     ''' caret and drop the select-all, so Click selects again once.
     ''' </summary>
-    Private Sub TextBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCondition.Enter
+    Private Sub txtCondition_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCondition.Enter
         If sender IsNot Nothing Then
             Dim tb As TextBox = CType(sender, TextBox)
             tb.SelectAll()
@@ -162,7 +162,7 @@ Public Class AddCondition
         End If
     End Sub
 
-    Private Sub TextBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCondition.GotFocus
+    Private Sub txtCondition_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCondition.GotFocus
         If sender IsNot Nothing Then
             Dim tb As TextBox = CType(sender, TextBox)
             tb.SelectAll()
@@ -172,7 +172,7 @@ Public Class AddCondition
     ''' <summary>
     ''' Clearing the mark keeps later clicks from selecting everything.
     ''' </summary>
-    Private Sub TextBox1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCondition.Leave
+    Private Sub txtCondition_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCondition.Leave
         If sender IsNot Nothing Then
             Dim tb As TextBox = CType(sender, TextBox)
             tb.Tag = ""

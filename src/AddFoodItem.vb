@@ -387,7 +387,7 @@ Public Class AddFoodItem
         End If
     End Sub
 
-    Private Sub TextBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Click
+    Private Sub TextBox2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Click
         If Not sender Is Nothing Then
             Dim t As TextBox = DirectCast(sender, TextBox)
 
@@ -401,7 +401,7 @@ Public Class AddFoodItem
         End If
     End Sub
 
-    Private Sub TextBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Enter
+    Private Sub TextBox2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Enter
         If Not sender Is Nothing Then
             Dim t As TextBox = DirectCast(sender, TextBox)
 
@@ -410,7 +410,7 @@ Public Class AddFoodItem
         End If
     End Sub
 
-    Private Sub TextBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus
+    Private Sub TextBox2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus
         If Not sender Is Nothing Then
             Dim t As TextBox = DirectCast(sender, TextBox)
 
@@ -418,7 +418,7 @@ Public Class AddFoodItem
         End If
     End Sub
 
-    Private Sub TextBox1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Leave
+    Private Sub TextBox2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Leave
         If Not sender Is Nothing Then
             Dim t As TextBox = DirectCast(sender, TextBox)
 

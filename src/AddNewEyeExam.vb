@@ -112,7 +112,7 @@ Public Class AddNewEyeExam
 
     End Sub
 
-    Private Sub TextBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Click
+    Private Sub txtTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Click
         If Not sender Is Nothing Then
             Dim t As TextBox = CType(sender, TextBox)
 
@@ -126,7 +126,7 @@ Public Class AddNewEyeExam
         End If
     End Sub
 
-    Private Sub TextBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Enter
+    Private Sub txtTitle_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Enter
         If Not sender Is Nothing Then
             Dim t As TextBox = CType(sender, TextBox)
 
@@ -135,7 +135,7 @@ Public Class AddNewEyeExam
         End If
     End Sub
 
-    Private Sub TextBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.GotFocus
+    Private Sub txtTitle_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.GotFocus
         If Not sender Is Nothing Then
             Dim t As TextBox = CType(sender, TextBox)
 
@@ -143,7 +143,7 @@ Public Class AddNewEyeExam
         End If
     End Sub
 
-    Private Sub TextBox1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Leave
+    Private Sub txtTitle_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Leave
         If Not sender Is Nothing Then
             Dim t As TextBox = CType(sender, TextBox)
 

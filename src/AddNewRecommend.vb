@@ -128,7 +128,7 @@ Public Class AddNewRecommend
 
     End Sub
 
-    Private Sub TextBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Click
+    Private Sub txtTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Click
 
         If sender IsNot Nothing Then
             Dim tb As TextBox = CType(sender, TextBox)
@@ -143,7 +143,7 @@ Public Class AddNewRecommend
 
     End Sub
 
-    Private Sub TextBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Enter
+    Private Sub txtTitle_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Enter
 
         If sender IsNot Nothing Then
             Dim tb As TextBox = CType(sender, TextBox)
@@ -158,7 +158,7 @@ Public Class AddNewRecommend
 
     End Sub
 
-    Private Sub TextBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.GotFocus
+    Private Sub txtTitle_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.GotFocus
 
         If sender IsNot Nothing Then
             Dim tb As TextBox = CType(sender, TextBox)
@@ -167,7 +167,7 @@ Public Class AddNewRecommend
 
     End Sub
 
-    Private Sub TextBox1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Leave
+    Private Sub txtTitle_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTitle.Leave
 
         If sender IsNot Nothing Then
             Dim tb As TextBox = CType(sender, TextBox)

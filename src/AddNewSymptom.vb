@@ -97,7 +97,7 @@ Public Class AddNewSymptom
         txtTitle.ContextMenu = EditContext
     End Sub
 
-    Private Sub TextBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.Click
+    Private Sub txtTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.Click
         If Not sender Is Nothing Then
             Dim tb As TextBox = DirectCast(sender, TextBox)
             ' A mouse click right after Enter would drop the selection made on Enter, so the first
@@ -109,7 +109,7 @@ Public Class AddNewSymptom
         End If
     End Sub
 
-    Private Sub TextBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.Enter
+    Private Sub txtTitle_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.Enter
         If Not sender Is Nothing Then
             Dim tb As TextBox = DirectCast(sender, TextBox)
             tb.SelectAll()
@@ -118,14 +118,14 @@ Public Class AddNewSymptom
         End If
     End Sub
 
-    Private Sub TextBox1_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.GotFocus
+    Private Sub txtTitle_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.GotFocus
         If Not sender Is Nothing Then
             Dim tb As TextBox = DirectCast(sender, TextBox)
             tb.SelectAll()
         End If
     End Sub
 
-    Private Sub TextBox1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.Leave
+    Private Sub txtTitle_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.Leave
         If Not sender Is Nothing Then
             Dim tb As TextBox = DirectCast(sender, TextBox)
             tb.Tag = ""

@@ -349,7 +349,7 @@ Public Class AddPeriod
         End If
     End Sub
 
-    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar8.ButtonClick
+    Private Sub ToolBar8_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar8.ButtonClick
         Dim t As ToolBar = CType(sender, ToolBar)
         Dim MyFont As Font
         Dim tmpRTF As KeyotiRichTextBoxEx = Nothing

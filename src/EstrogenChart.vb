@@ -564,7 +564,7 @@ Public Class EstrogenChart
         Panel1.Invalidate()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
+    Private Sub chkBarGraph_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
         If chkBarGraph.Checked = True Then
             DrawBar = True
         Else

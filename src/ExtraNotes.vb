@@ -107,7 +107,7 @@ Public Class ExtraNotes
 #End Region
 
 #Region "Buttonclick"
-    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar8.ButtonClick
+    Private Sub ToolBar8_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar8.ButtonClick
         'This event is raised when a button is clicked
         Dim i, a As Integer
         Dim myButton As ToolBar = CType(sender, ToolBar)

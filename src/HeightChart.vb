@@ -416,7 +416,7 @@ Public Class HeightChart
         Panel1.Invalidate()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
+    Private Sub chkBarGraph_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
         If chkBarGraph.Checked Then
             DrawBar = True
         Else

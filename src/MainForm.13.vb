@@ -85,7 +85,7 @@ Partial Public Class MainForm
 
 #End Region
 
-    Private Sub Button38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSavePersonal.Click
+    Private Sub btnSavePersonal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSavePersonal.Click
         SaveNameInfo()
     End Sub
 
@@ -110,7 +110,7 @@ Partial Public Class MainForm
         SaveHistory()
     End Sub
 
-    Private Sub Button42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNoPhoto.Click
+    Private Sub btnNoPhoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNoPhoto.Click
         Try
             If MessageBox.Show("Are you sure you want to remove your photo?", "GalsaLia!™", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 Dim sdb As New SysDB
@@ -127,7 +127,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectPhotoSignin.Click
+    Private Sub btnSelectPhotoSignin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectPhotoSignin.Click
         SelectUserImage()
     End Sub
 
@@ -406,7 +406,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub Button54_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRenameRecommend.Click
+    Private Sub btnRenameRecommend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRenameRecommend.Click
         Try
             If cbRecommendDate.SelectedIndex <> -1 Then
                 Dim f As New AddNewRecommend
@@ -485,7 +485,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub Button58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFoodItem.Click
+    Private Sub btnAddFoodItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFoodItem.Click
         Dim f As New AddFoodItem
         f.UserID = UserID
         ' The day comes from dtDiet and the time of day from the clock. The short date and time
@@ -496,7 +496,7 @@ Partial Public Class MainForm
         LoadCalorieChart()
     End Sub
 
-    Private Sub Button59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditFoodItem.Click
+    Private Sub btnEditFoodItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditFoodItem.Click
         If lvCalories.SelectedItems.Count > 0 Then
             Dim f As New AddFoodItem
             f.UserID = UserID
@@ -508,7 +508,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Button60_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveFoodItem.Click
+    Private Sub btnRemoveFoodItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveFoodItem.Click
         Try
             If lvCalories.SelectedIndices.Count > 0 Then
                 Dim s As String

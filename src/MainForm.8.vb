@@ -422,7 +422,7 @@ Partial Public Class MainForm
 
 #Region " Blood Pressure And Glucose Tab "
 
-    Private Sub Button25_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddBPressure.Click
+    Private Sub btnAddBPressure_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddBPressure.Click
         Dim addbp As New AddBPressure
         addbp.UserID = UserID
         addbp.ShowDialog(Me)
@@ -436,7 +436,7 @@ Partial Public Class MainForm
         LoadBGlucoseChart()
     End Sub
 
-    Private Sub Button23_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEditBPressure.Click
+    Private Sub btnEditBPressure_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEditBPressure.Click
         If lvBPressure.SelectedItems.Count > 0 Then
             Dim w As New AddBPressure
             w.UserID = UserID
@@ -466,7 +466,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Button24_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemoveBPressure.Click
+    Private Sub btnRemoveBPressure_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemoveBPressure.Click
         Try
             If lvBPressure.SelectedIndices.Count > 0 Then
                 Dim prompttext As String
@@ -566,7 +566,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Button26_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnViewBPressure.Click
+    Private Sub btnViewBPressure_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnViewBPressure.Click
         Dim bp As New BloodPressure
         bp.UserID = UserID
         bp.StartPosition = FormStartPosition.CenterParent

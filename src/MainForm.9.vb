@@ -217,7 +217,7 @@ Partial Public Class MainForm
 
 
 #Region "Backup/Restore Tab Control Events"
-    Private Sub Button31_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBackupBrowse.Click
+    Private Sub btnBackupBrowse_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBackupBrowse.Click
         'Call the folder browser dialog for the user to select folder to backup to
         Try
             Dim fbdialog As New FolderBrowserDialog
@@ -239,7 +239,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub Button33_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBackupNow.Click
+    Private Sub btnBackupNow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBackupNow.Click
         Try
             ' The folder is checked again here because the text box can be typed into directly,
             ' not only filled by Browse.
@@ -269,7 +269,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub Button32_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRestoreBrowse.Click
+    Private Sub btnRestoreBrowse_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRestoreBrowse.Click
         'Call the folder browser dialog for the user to select folder to restore from
         Try
             Dim fbdialog As New FolderBrowserDialog
@@ -297,7 +297,7 @@ Partial Public Class MainForm
     ''' up again in the restored database. The lookup runs whether the restore finished or was
     ''' cancelled, because UnloadAll has already cleared the form either way.
     ''' </summary>
-    Private Sub Button34_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRestoreNow.Click
+    Private Sub btnRestoreNow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRestoreNow.Click
         Dim oldid As Integer
 
         Try

@@ -549,7 +549,7 @@ Public Class Pedometer
     ''' <summary>
     ''' DrawBar is saved as 1/0 on close.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
+    Private Sub chkBarGraph_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
         If chkBarGraph.Checked Then
             DrawBar = True
         Else

@@ -422,7 +422,7 @@ Public Class SleepChart
         Panel1.Invalidate()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
+    Private Sub chkBarGraph_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
         If chkBarGraph.Checked Then DrawBar = True Else DrawBar = False
         Panel1.Invalidate()
     End Sub

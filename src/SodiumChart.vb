@@ -636,7 +636,7 @@ Public Class SodiumChart
     ''' <summary>
     ''' The choice is written to 'barsodium' when the form closes.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
+    Private Sub chkBarGraph_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBarGraph.CheckedChanged
         If chkBarGraph.Checked Then
             DrawBar = True
         Else
