@@ -89,12 +89,7 @@ Public Class ChartListTests
         NewProfile(mf, "Ana")
         CallPrivate(mf, "ShowPanel", mf.pnlDiet)
         mf.dtDiet.Value = New Date(2024, 3, 5)
-        Answering(Sub(f)
-                      Dim af As GalsaLia.AddFoodItem = f
-                      af.ComboBox1.Text = "Apple"
-                      af.TextBox2.Text = "95"
-                      af.Button1.PerformClick()
-                  End Sub, Sub() mf.btnAddFoodItem.PerformClick())
+        AddFood(mf, "Apple", "95")
         Assert.Equal({"Apple|95"}, Rows(mf.lvCalories))
         Assert.Equal("Total Daily Calories: 95", mf.lblCalories.Text)
 
@@ -114,12 +109,7 @@ Public Class ChartListTests
                                NewProfile(mf, "Ana")
                                CallPrivate(mf, "ShowPanel", mf.pnlDiet)
                                mf.dtDiet.Value = New Date(2024, 3, 6)
-                               Answering(Sub(f)
-                                             Dim af As GalsaLia.AddFoodItem = f
-                                             af.ComboBox1.Text = "Pear"
-                                             af.TextBox2.Text = "50"
-                                             af.Button1.PerformClick()
-                                         End Sub, Sub() mf.btnAddFoodItem.PerformClick())
+                               AddFood(mf, "Pear", "50")
                                mf.Close()
                            End Sub)
         Assert.Equal({"2024-03-06"}, Stored("select datestamp as v from hdCalories where fooditem = 'Pear'").Select(Function(d) Date.Parse(d).ToString("yyyy-MM-dd")).ToArray())

@@ -12,6 +12,32 @@ Public Class PrintTests
     End Function
 
     ''' <summary>
+    ''' Drives the document's own BeginPrint and PrintPage handlers (named handler_...) on bitmaps
+    ''' until no more pages are asked for, at most 40, and fails if any window opens meanwhile.
+    ''' Each page's bitmap goes to page with the call that draws it. Returns the pages drawn.
+    ''' </summary>
+    Private Shared Function PrintAll(ByVal mf As GalsaLia.MainForm, ByVal doc As System.Drawing.Printing.PrintDocument, ByVal handler As String, Optional ByVal page As Action(Of Bitmap, Action) = Nothing) As Integer
+        Dim pages As Integer = 0
+        Dim seen As List(Of Form) = Dismissing(
+            Sub()
+                CallPrivate(mf, handler & "_BeginPrint", doc, New System.Drawing.Printing.PrintEventArgs())
+                Dim more As Boolean = True
+                Do While more AndAlso pages < 40
+                    Using b As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(b)
+                        g.Clear(Color.White)
+                        Dim args As New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing)
+                        Dim draw As Action = Sub() CallPrivate(mf, handler & "_PrintPage", doc, args)
+                        If page Is Nothing Then draw() Else page(b, draw)
+                        more = args.HasMorePages
+                        pages += 1
+                    End Using
+                Loop
+            End Sub)
+        Assert.Empty(seen.Select(Function(f) f.GetType().Name))
+        Return pages
+    End Function
+
+    ''' <summary>
     ''' Every section ticked: the program's own page handlers, driven on bitmaps, end within a few
     ''' pages, and the insurance notes are drawn below the section's heading.
     ''' </summary>
@@ -27,28 +53,16 @@ Public Class PrintTests
         mf.rtfInsurance.Text = "Member 4471 of the Blue Plan"
         CallPrivate(mf, "ShowPanel", mf.pnlPrint)
 
-        Dim pages As Integer = 0
         Dim notesInked As Boolean = False
-        Dim seen As List(Of Form) = Dismissing(
-            Sub()
-                CallPrivate(mf, "PrintDoc_BeginPrint", mf.PrintDoc, New System.Drawing.Printing.PrintEventArgs())
-                Dim more As Boolean = True
-                Do While more AndAlso pages < 40
-                    Using b As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(b)
-                        g.Clear(Color.White)
-                        Dim sections As ArrayList = GetField(mf, "prnarraylist")
-                        Dim pos As Integer = GetField(mf, "printpos")
-                        Dim insurance As Boolean = Not GetField(mf, "printcover") AndAlso pos < sections.Count AndAlso CInt(sections(pos)) = 1
-                        Dim args As New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing)
-                        CallPrivate(mf, "PrintDoc_PrintPage", mf.PrintDoc, args)
-                        ' The heading takes 68 units from the top margin; the notes start below it.
-                        If insurance Then notesInked = notesInked OrElse Inked(b, 168, 230)
-                        more = args.HasMorePages
-                        pages += 1
-                    End Using
-                Loop
+        Dim pages As Integer = PrintAll(mf, mf.PrintDoc, "PrintDoc",
+            Sub(b, draw)
+                Dim sections As ArrayList = GetField(mf, "prnarraylist")
+                Dim pos As Integer = GetField(mf, "printpos")
+                Dim insurance As Boolean = Not GetField(mf, "printcover") AndAlso pos < sections.Count AndAlso CInt(sections(pos)) = 1
+                draw()
+                ' The heading takes 68 units from the top margin; the notes start below it.
+                If insurance Then notesInked = notesInked OrElse Inked(b, 168, 230)
             End Sub)
-        Assert.Empty(seen.Select(Function(f) f.GetType().Name))
         Assert.InRange(pages, 2, 20)
         Assert.True(notesInked)
         Dismissing(Sub() mf.Close())
@@ -61,29 +75,9 @@ Public Class PrintTests
         Dim mf As GalsaLia.MainForm = StartMain()
         NewProfile(mf, "Ana")
         CallPrivate(mf, "ShowPanel", mf.pnlDiet)
-        Answering(Sub(f)
-                      Dim af As GalsaLia.AddFoodItem = f
-                      af.ComboBox1.Text = "Salad {light}"
-                      af.TextBox2.Text = "95"
-                      af.Button1.PerformClick()
-                  End Sub, Sub() mf.btnAddFoodItem.PerformClick())
+        AddFood(mf, "Salad {light}", "95")
         mf.PrintTodayDoc.DocumentName = "GalsaLia Daily Diet"
-        Dim pages As Integer = 0
-        Dim seen As List(Of Form) = Dismissing(
-            Sub()
-                CallPrivate(mf, "PrintTodayDoc_BeginPrint", mf.PrintTodayDoc, New System.Drawing.Printing.PrintEventArgs())
-                Dim more As Boolean = True
-                Do While more AndAlso pages < 40
-                    Using b As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(b)
-                        Dim args As New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing)
-                        CallPrivate(mf, "PrintTodayDoc_PrintPage", mf.PrintTodayDoc, args)
-                        more = args.HasMorePages
-                        pages += 1
-                    End Using
-                Loop
-            End Sub)
-        Assert.Empty(seen.Select(Function(f) f.GetType().Name))
-        Assert.Equal(2, pages)
+        Assert.Equal(2, PrintAll(mf, mf.PrintTodayDoc, "PrintTodayDoc"))
         Assert.Contains("Salad {light} : 95", mf.rtfPrinter.Text)
         Dismissing(Sub() mf.Close())
     End Sub

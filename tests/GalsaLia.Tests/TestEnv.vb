@@ -107,6 +107,16 @@ Public Module TestEnv
         Return rows.ToArray()
     End Function
 
+    ''' <summary>Adds a food with its calories through the Diet panel's Add dialog, as a user does.</summary>
+    Public Sub AddFood(ByVal mf As GalsaLia.MainForm, ByVal food As String, ByVal calories As String)
+        Answering(Sub(f)
+                      Dim af As GalsaLia.AddFoodItem = f
+                      af.ComboBox1.Text = food
+                      af.TextBox2.Text = calories
+                      af.Button1.PerformClick()
+                  End Sub, Sub() mf.btnAddFoodItem.PerformClick())
+    End Sub
+
     ''' <summary>Runs act with the thread's culture set to name, as on a machine set up that way.</summary>
     Public Sub InCulture(ByVal name As String, ByVal act As Action)
         Dim was As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
