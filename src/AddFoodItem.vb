@@ -162,9 +162,10 @@ Public Class AddFoodItem
 
     Private Sub EditContext_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditContext.Popup
         Dim c As ContextMenu = DirectCast(sender, ContextMenu)
-        Dim t As TextBox = TryCast(c.SourceControl, TextBox)
+        ' TextBox2 or ComboBox1: both have SelectAll, SelectedText and SelectionLength.
+        Dim t As Object = c.SourceControl
 
-        miUndo.Enabled = t IsNot Nothing AndAlso t.CanUndo
+        miUndo.Enabled = TypeOf t Is TextBox AndAlso t.CanUndo
         miPaste.Enabled = t IsNot Nothing AndAlso Clipboard.ContainsText
         miCut.Enabled = t IsNot Nothing AndAlso t.SelectionLength > 0
         miCopy.Enabled = miCut.Enabled
@@ -175,7 +176,7 @@ Public Class AddFoodItem
     Private Sub miSelectAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miSelectAll.Click
         Dim m As MenuItem = DirectCast(sender, MenuItem)
         Dim c As ContextMenu = DirectCast(m.Parent, ContextMenu)
-        Dim t As TextBox = DirectCast(c.SourceControl, TextBox)
+        Dim t As Object = c.SourceControl
 
         t.SelectAll()
     End Sub
@@ -191,31 +192,32 @@ Public Class AddFoodItem
     Private Sub miCut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miCut.Click
         Dim m As MenuItem = DirectCast(sender, MenuItem)
         Dim c As ContextMenu = DirectCast(m.Parent, ContextMenu)
-        Dim t As TextBox = DirectCast(c.SourceControl, TextBox)
+        Dim t As Object = c.SourceControl
 
-        t.Cut()
+        Clipboard.SetText(t.SelectedText)
+        t.SelectedText = ""
     End Sub
 
     Private Sub miCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miCopy.Click
         Dim m As MenuItem = DirectCast(sender, MenuItem)
         Dim c As ContextMenu = DirectCast(m.Parent, ContextMenu)
-        Dim t As TextBox = DirectCast(c.SourceControl, TextBox)
+        Dim t As Object = c.SourceControl
 
-        t.Copy()
+        Clipboard.SetText(t.SelectedText)
     End Sub
 
     Private Sub miPaste_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miPaste.Click
         Dim m As MenuItem = DirectCast(sender, MenuItem)
         Dim c As ContextMenu = DirectCast(m.Parent, ContextMenu)
-        Dim t As TextBox = DirectCast(c.SourceControl, TextBox)
+        Dim t As Object = c.SourceControl
 
-        t.Paste()
+        t.SelectedText = Clipboard.GetText()
     End Sub
 
     Private Sub miDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miDelete.Click
         Dim m As MenuItem = DirectCast(sender, MenuItem)
         Dim c As ContextMenu = DirectCast(m.Parent, ContextMenu)
-        Dim t As TextBox = DirectCast(c.SourceControl, TextBox)
+        Dim t As Object = c.SourceControl
 
         ' Delete removes the selection without touching the clipboard, unlike Cut.
         t.SelectedText = ""

@@ -113,9 +113,10 @@ Public Class AddSodiumItem
     End Sub
     Private Sub EditContext_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditContext.Popup
         Dim TargetMenu As Windows.Forms.ContextMenu = sender
-        Dim TargetControl As TextBox = TryCast(TargetMenu.SourceControl, TextBox)
+        Dim TargetControl As ComboBox = TryCast(TargetMenu.SourceControl, ComboBox)
 
-        miUndo.Enabled = TargetControl IsNot Nothing AndAlso TargetControl.CanUndo
+        ' The menu is on ComboBox1, which keeps no undo of its own.
+        miUndo.Enabled = False
 
         miPaste.Enabled = TargetControl IsNot Nothing AndAlso Clipboard.ContainsText
 
@@ -129,7 +130,7 @@ Public Class AddSodiumItem
     Private Sub miSelectAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miSelectAll.Click
         Dim TargetMenuItem As MenuItem = sender
         Dim TargetMenu As Windows.Forms.ContextMenu = TargetMenuItem.Parent
-        Dim TargetControl As TextBox = TargetMenu.SourceControl
+        Dim TargetControl As ComboBox = TargetMenu.SourceControl
         TargetControl.SelectAll()
     End Sub
 
@@ -143,28 +144,29 @@ Public Class AddSodiumItem
     Private Sub miCut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miCut.Click
         Dim TargetMenuItem As MenuItem = sender
         Dim TargetMenu As Windows.Forms.ContextMenu = TargetMenuItem.Parent
-        Dim TargetControl As TextBox = TargetMenu.SourceControl
-        TargetControl.Cut()
+        Dim TargetControl As ComboBox = TargetMenu.SourceControl
+        Clipboard.SetText(TargetControl.SelectedText)
+        TargetControl.SelectedText = ""
     End Sub
 
     Private Sub miCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miCopy.Click
         Dim TargetMenuItem As MenuItem = sender
         Dim TargetMenu As Windows.Forms.ContextMenu = TargetMenuItem.Parent
-        Dim TargetControl As TextBox = TargetMenu.SourceControl
-        TargetControl.Copy()
+        Dim TargetControl As ComboBox = TargetMenu.SourceControl
+        Clipboard.SetText(TargetControl.SelectedText)
     End Sub
 
     Private Sub miPaste_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miPaste.Click
         Dim TargetMenuItem As MenuItem = sender
         Dim TargetMenu As Windows.Forms.ContextMenu = TargetMenuItem.Parent
-        Dim TargetControl As TextBox = TargetMenu.SourceControl
-        TargetControl.Paste()
+        Dim TargetControl As ComboBox = TargetMenu.SourceControl
+        TargetControl.SelectedText = Clipboard.GetText()
     End Sub
 
     Private Sub miDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miDelete.Click
         Dim TargetMenuItem As MenuItem = sender
         Dim TargetMenu As Windows.Forms.ContextMenu = TargetMenuItem.Parent
-        Dim TargetControl As TextBox = TargetMenu.SourceControl
+        Dim TargetControl As ComboBox = TargetMenu.SourceControl
         TargetControl.SelectedText = ""
     End Sub
 

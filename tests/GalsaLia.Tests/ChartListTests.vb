@@ -115,6 +115,41 @@ Public Class ChartListTests
         Assert.Equal({"2024-03-06"}, Stored("select datestamp as v from hdCalories where fooditem = 'Pear'").Select(Function(d) Date.Parse(d).ToString("yyyy-MM-dd")).ToArray())
     End Sub
 
+    ''' <summary>
+    ''' The food box of the diet and sodium dialogs has the edit menu, and Cut and Paste act on the box's text.
+    ''' Mono's menu loop can't be driven here, so the menu is handed its box as Show hands it.
+    ''' </summary>
+    <Fact>
+    Public Sub FoodBoxesOfDietAndSodiumCutAndPaste()
+        FreshData()
+        Dim mf As GalsaLia.MainForm = StartMain()
+        NewProfile(mf, "Ana")
+        CallPrivate(mf, "ShowPanel", mf.pnlDiet)
+        Dim texts As New List(Of String)
+        Dim cutAndPaste = Sub(box As ComboBox, cut As MenuItem, paste As MenuItem)
+                              box.Text = "Pickle"
+                              box.SelectAll()
+                              GetType(ContextMenu).GetField("src_control", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(box.ContextMenu, box)
+                              For Each item As MenuItem In {cut, paste}
+                                  CallPrivate(box.ContextMenu, "OnPopup", EventArgs.Empty)
+                                  If item.Enabled Then item.PerformClick()
+                                  texts.Add(box.Text)
+                              Next
+                              box.FindForm().DialogResult = DialogResult.Cancel
+                          End Sub
+        Answering(Sub(f)
+                      Dim af As GalsaLia.AddFoodItem = f
+                      cutAndPaste(af.ComboBox1, af.miCut, af.miPaste)
+                  End Sub, Sub() mf.btnAddFoodItem.PerformClick())
+        ShowChart(mf, "Dietary Sodium Chart")
+        Answering(Sub(f)
+                      Dim asod As GalsaLia.AddSodiumItem = f
+                      cutAndPaste(asod.ComboBox1, asod.miCut, asod.miPaste)
+                  End Sub, Sub() mf.btnAddSodium.PerformClick())
+        Assert.Equal({"", "Pickle", "", "Pickle"}, texts)
+        mf.Close()
+    End Sub
+
     ' Duration counts both ends; Cycle runs from a period's last day to the day after the newer
     ' period's last day, and the newest period has none.
     <Fact>
