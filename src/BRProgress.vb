@@ -98,6 +98,9 @@ Public Class BRProgress
                         IO.File.Copy(WorkingFolder & "\" & img, BRFolder & "\" & img, True)
 
                     ProgressBar1.PerformStep()
+                    ' The work runs on the form's thread, so the bar is repainted and a Cancel
+                    ' click is taken between files.
+                    Application.DoEvents()
 
                     If Me.cancelled Then BeDone(True) : Exit Sub
                 Next
@@ -205,6 +208,7 @@ Public Class BRProgress
                         IO.File.Copy(BRFolder & "\" & img, WorkingFolder & "\" & img, True)
 
                         ProgressBar1.PerformStep()
+                        Application.DoEvents()
                         If Me.cancelled Then BeDone(True) : Exit Sub
                     Next
 
@@ -271,6 +275,11 @@ Public Class BRProgress
 #Region " Cancel button "
     'Set up a global cancel variable
     Dim cancelled As Boolean = False
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        cancelled = True
+    End Sub
+
     ''' <summary>
     ''' This only sets DialogResult. On a modal form that closes the dialog once control gets back
     ''' to the message loop. The routine that called it keeps running.

@@ -94,7 +94,7 @@ Partial Public Class MainForm
                     frmProgress.BRFolder = settings.BackupDirectory
                     frmProgress.WorkingFolder = WorkingFolder
                     frmProgress.Text = "Backing up . . ."
-                    frmProgress.ShowDialog(Me)
+                    If frmProgress.ShowDialog(Me) = DialogResult.OK Then _
                     MessageBox.Show("Backup is complete!", "GalsaLia!" & ChrW(8482), MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 Else
                     'directory doesn't exist? ask where

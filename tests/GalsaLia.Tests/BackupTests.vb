@@ -2,11 +2,11 @@
 Public Class BackupTests
 
     ''' <summary>
-    ''' Runs act and answers Yes to each window it opens, but Scan, which scans, and BRProgress,
-    ''' which works and closes by itself once activated: Xvfb has no window manager to activate it,
-    ''' so this does. Returns the windows seen.
+    ''' Runs act and answers Yes (or as reply answers) to each window it opens, but Scan, which
+    ''' scans, and BRProgress, which works and closes by itself once activated: Xvfb has no window
+    ''' manager to activate it, so this does. Returns the windows seen.
     ''' </summary>
-    Private Shared Function Run(ByVal act As Action) As String()
+    Private Shared Function Run(ByVal act As Action, Optional ByVal reply As Action(Of Form) = Nothing) As String()
         Return Answering(Sub(f)
                              If TypeOf f Is GalsaLia.BRProgress Then
                                  CallPrivate(f, "OnActivated", EventArgs.Empty)
@@ -14,6 +14,8 @@ Public Class BackupTests
                                  ' Acquire, then Done.
                                  DirectCast(f, GalsaLia.Scan).Button1.PerformClick()
                                  DirectCast(f, GalsaLia.Scan).Button1.PerformClick()
+                             ElseIf reply IsNot Nothing Then
+                                 reply(f)
                              Else
                                  f.DialogResult = DialogResult.Yes
                              End If
@@ -43,6 +45,17 @@ Public Class BackupTests
         Environment.CurrentDirectory = bak
         Assert.Equal({"BRProgress: Backing up . . .", "MessageBoxForm: GalsaLia!™"}, Run(Sub() mf.btnBackupNow.PerformClick()))
         Environment.CurrentDirectory = dir
+        ' Cancel, clicked as the next backup starts copying, leaves this one as it was. The click
+        ' waits until the question whether to overwrite it is answered.
+        Dim bakData As String = Path.Combine(bak, "data.db")
+        File.SetLastWriteTime(bakData, New Date(2000, 1, 1))
+        Run(Sub() mf.btnBackupNow.PerformClick(), Sub(f)
+                                                      For Each p In Application.OpenForms.OfType(Of GalsaLia.BRProgress)().ToList()
+                                                          p.BeginInvoke(New MethodInvoker(AddressOf p.Button1.PerformClick))
+                                                      Next
+                                                      f.DialogResult = DialogResult.Yes
+                                                  End Sub)
+        Assert.Equal(New Date(2000, 1, 1), File.GetLastWriteTime(bakData))
 
         ' The photo lost, a second profile, and Ana's notes changed and stored by leaving the panel.
         File.Delete(Path.Combine(dir, "UID1.png"))
@@ -61,7 +74,11 @@ Public Class BackupTests
         ShowPanel(mf, mf.pnlName)
         Assert.True(mf.btnNoPhoto.Enabled) ' the photo is shown
 
-        ' The restored options back up again on exit.
+        ' The restored options back up again on exit; answered No to overwriting, that backup is not
+        ' reported complete.
+        Assert.Equal({"BRProgress: Backing up . . .", "MessageBoxForm: GalsaLia!™"}, Run(Sub() mf.Close(), Sub(f) f.DialogResult = DialogResult.No))
+        mf = StartMain()
+        mf.WorkingFolder = dir
         File.Delete(Path.Combine(bak, "data.db"))
         Assert.Equal({"BRProgress: Backing up . . .", "MessageBoxForm: GalsaLia!™"}, Run(Sub() mf.Close()))
         Assert.True(File.Exists(Path.Combine(bak, "data.db")))
