@@ -46,7 +46,7 @@ Public Class UserForm
                 db.Execute(sql)
                 reader.Close()
                 db.Reopen()
-                ' Set before the read-back, so it already holds the name if a later step throws.
+                ' Set before the read-back, so the row can be removed if a later step throws.
                 NewUserName = TextBox1.Text
                 ' Takes the new user's id as the highest userid, which holds only while no other
                 ' row is inserted between the insert and this read.
@@ -139,6 +139,9 @@ Public Class UserForm
         Catch ex As Exception
             If Not (reader Is Nothing) Then reader.Close()
             If Not (db Is Nothing) Then db.CloseConnection()
+            ' A user row left without its other rows is removed, so the name can be tried again.
+            If NewUserName <> "" Then db.ExecuteParams("delete from hdUsers where username = ?", NewUserName)
+            NewUserName = ""
             ' Any failure is reported here and the dialog stays open; DialogResult is not set.
             Dim ef As New ErrorForm(ex, "Add New Profile")
             ef.ShowDialog()
