@@ -365,7 +365,8 @@ Public Class KeyotiRichTextBoxEx
             SendMessage(Handle, EM_GETCHARFORMAT, SCF_SELECTION, wpar)
             cf2 = CType(Marshal.PtrToStructure(wpar, GetType(STRUCT_CHARFORMAT2)), STRUCT_CHARFORMAT2)
             Marshal.FreeCoTaskMem(wpar)
-            If (cf2.dwMask And CFE_AUTOBACKCOLOR) = 0 Then
+            ' Empty where the selection's background is mixed or the automatic one.
+            If (cf2.dwMask And CFM_BACKCOLOR) = 0 OrElse (cf2.dwEffects And CFE_AUTOBACKCOLOR) <> 0 Then
                 Return Drawing.Color.Empty
             End If
 

@@ -381,8 +381,9 @@ Public Class RichTextBoxEx
             format = CType(Marshal.PtrToStructure(wpar, GetType(STRUCT_CHARFORMAT2)), STRUCT_CHARFORMAT2)
             Marshal.FreeCoTaskMem(wpar)
             ' EM_GETCHARFORMAT clears a mask bit when that attribute differs across the selection.
-            ' A mixed highlight therefore reads as Color.Empty, not as one of its colours.
-            If (format.dwMask And CFM_BACKCOLOR) = 0 Then
+            ' A mixed highlight therefore reads as Color.Empty, not as one of its colours, and so
+            ' does the automatic background.
+            If (format.dwMask And CFM_BACKCOLOR) = 0 OrElse (format.dwEffects And CFE_AUTOBACKCOLOR) <> 0 Then
                 Return System.Drawing.Color.Empty
             Else
                 Dim argb As Integer = format.crBackColor
