@@ -116,8 +116,9 @@ Public Class ChartListTests
     End Sub
 
     ''' <summary>
-    ''' The food box of the diet and sodium dialogs has the edit menu, and Cut and Paste act on the box's text.
-    ''' Mono's menu loop can't be driven here, so the menu is handed its box as Show hands it.
+    ''' The food box of the diet and sodium dialogs has the edit menu, and Cut and Paste act on the
+    ''' box's text. Mono's menu loop can't be driven here, so the menu is handed its box as Show
+    ''' hands it.
     ''' </summary>
     <Fact>
     Public Sub FoodBoxesOfDietAndSodiumCutAndPaste()
